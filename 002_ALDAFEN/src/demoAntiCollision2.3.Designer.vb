@@ -1,0 +1,4 @@
+Partial Class demoAntiCollision2
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class demoFeliCaSAM
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txt5000SPMi As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents num5000STimeout As System.Windows.Forms.NumericUpDown
+    Friend WithEvents btn5000SRelease As System.Windows.Forms.Button
+    Friend WithEvents txt5000SIDi As System.Windows.Forms.TextBox
+    Friend WithEvents num5000SSystemCode As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btn5000SMultiPolling As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txt5000SIDm As System.Windows.Forms.TextBox
+    Friend WithEvents btn5000SFeliCaWriteWithEnc As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txt5000SAuthRwsamDesNodeSysKeyVer As System.Windows.Forms.TextBox
+    Friend WithEvents txt5000SAuthRwsamDesNodeServiceKeyVer As System.Windows.Forms.TextBox
+    Friend WithEvents txt5000SAuthRwsamDesNodeServiceCode As System.Windows.Forms.TextBox
+    Friend WithEvents txt5000SAuthRwsamDesNodeAreaKeyVer As System.Windows.Forms.TextBox
+    Friend WithEvents txt5000SAuthRwsamDesNodeAreaCode As System.Windows.Forms.TextBox
+    Friend WithEvents btn5000SAuthRwsamDesNodeServiceRemove As System.Windows.Forms.Button
+    Friend WithEvents btn5000SAuthRwsamDesNodeServiceAdd As System.Windows.Forms.Button
+    Friend WithEvents btn5000SAuthRwsamDesNodeAreaRemove As System.Windows.Forms.Button
+    Friend WithEvents btn5000SAuthRwsamDesNodeAreaAdd As System.Windows.Forms.Button
+    Friend WithEvents listv5000SAuthRwsamDesNodeArea As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listv5000SAuthRwsamDesNodeService As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents txt5000SAuthRwsamAesDivCode As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txt5000SAuthRwsamAesSysCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txt5000SAuthRwsamAesGkCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txt5000SAuthRwsamAesGkVer As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents listv5000SAuthRwsamAesNodeService As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btn5000SAuthRwsamAesNodeServiceRemove As System.Windows.Forms.Button
+    Friend WithEvents btn5000SAuthRwsamAesNodeServiceAdd As System.Windows.Forms.Button
+    Friend WithEvents txt5000SAuthRwsamAesNodeServiceKeyVer As System.Windows.Forms.TextBox
+    Friend WithEvents txt5000SAuthRwsamAesNodeServiceCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents num5000SAuthRwsamAesNodeServiceCnt As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents rad5000SAuthRwsamAesSelRwsam As System.Windows.Forms.RadioButton
+End Class
