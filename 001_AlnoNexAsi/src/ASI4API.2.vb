@@ -5,10 +5,6 @@ Imports System.IO.Ports
 Partial Public Class ASI4API
 
 
-    ''' <summary>
-    ''' Send packet constant
-    ''' </summary>
-    Const SEND_BUFFER_SIZE As Integer = &H100
 
     '------- Information -------
 

@@ -968,7 +968,6 @@ Partial Public Class ASI4API
 
 #Region "シリアルポート"
 
-    Private Property m_ComPort As SerialPort
 
 #Region "I/Oコマンド"
 

@@ -638,6 +638,7 @@ Exit_Function:
     Public Delegate Sub MultiPollingResponseHandler(ByVal UnitAddress As Byte, ByVal Type As Byte, ByVal Response As Byte())
 
     Public Enum OptionFlag As Integer
+        OPTION_DISABLE = 0
         UID_DIRECT = 1
         UID_CURRENT = 2
         GET_SECURITY = 16
@@ -677,6 +678,10 @@ Exit_Function:
         FELICAPOLLING = 32
         MODERESET = 64
         UNKOWN = 128
+        FELICA = 16
+        SETMODE = 256
+        TAGMODE = 512
+        INVENTORY2 = 1024
     End Enum
 
     Private Enum SubCmd15693 As Byte
@@ -824,6 +829,9 @@ Exit_Function:
     Public Enum SyncType As Byte
         SYNC = 0
         ASYNC = 1
+        COMPLETION = 2
+        Transmission = 3
+        UNCONDITION = 4
     End Enum
 
     Public Structure SystemInfo
