@@ -1,0 +1,99 @@
+' Part of the reader stand-in: the tags file.
+' One entry a line: a kind, then key=value fields; '#' starts a comment.
+'   reader  module=4001 version=318 date=240101 mux=4 sig=C0
+'   15693   uid=E004010000000001 ant=1 blocks=28 size=4 afi=00 dsfid=00 data=0011223344...
+Imports System.IO
+
+Public Class TagFile
+    Public ReadOnly Settings As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+    Public ReadOnly Tags As New List(Of Tag)
+
+    Public Shared Function Load(path As String) As TagFile
+        Dim file As New TagFile
+        For Each raw As String In System.IO.File.ReadAllLines(path)
+            Dim line As String = raw
+            If line.Contains("#") Then line = line.Substring(0, line.IndexOf("#"c))
+            Dim parts As String() = line.Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
+            If parts.Length = 0 Then Continue For
+            Dim fields As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+            For Each p As String In parts.Skip(1)
+                Dim eq As Integer = p.IndexOf("="c)
+                If eq > 0 Then fields(p.Substring(0, eq)) = p.Substring(eq + 1)
+            Next
+            Select Case parts(0).ToLowerInvariant()
+                Case "reader"
+                    For Each kv In fields
+                        file.Settings(kv.Key) = kv.Value
+                    Next
+                Case "15693"
+                    file.Tags.Add(New Tag15693(fields))
+                Case Else
+                    Throw New InvalidDataException("unknown tag kind: " & parts(0))
+            End Select
+        Next
+        Return file
+    End Function
+
+    Public Function Setting(key As String, defaultValue As String) As String
+        If Settings.ContainsKey(key) Then Return Settings(key)
+        Return defaultValue
+    End Function
+
+    ''' <summary>Hex text to bytes ("" gives an empty array).</summary>
+    Public Shared Function HexBytes(text As String) As Byte()
+        text = text.Replace(" ", "").Replace("-", "")
+        Dim b(text.Length \ 2 - 1) As Byte
+        For i As Integer = 0 To b.Length - 1
+            b(i) = Convert.ToByte(text.Substring(i * 2, 2), 16)
+        Next
+        Return b
+    End Function
+End Class
+
+''' <summary>A card or label of any kind; Antenna 0 stands in front of every antenna.</summary>
+Public MustInherit Class Tag
+    Public Antenna As Integer
+
+    Protected Sub New(fields As Dictionary(Of String, String))
+        Antenna = CInt(Field(fields, "ant", "0"))
+    End Sub
+
+    Protected Shared Function Field(fields As Dictionary(Of String, String), key As String, defaultValue As String) As String
+        If fields.ContainsKey(key) Then Return fields(key)
+        Return defaultValue
+    End Function
+End Class
+
+''' <summary>An ISO15693 label: UID (written most significant byte first), block memory, AFI, DSFID.</summary>
+Public Class Tag15693
+    Inherits Tag
+
+    Public Uid As Long
+    Public BlockSize As Integer
+    Public BlockCount As Integer
+    Public Memory As Byte()
+    Public Locked As Boolean()
+    Public Afi As Byte
+    Public Dsfid As Byte
+    Public AfiLocked As Boolean
+    Public DsfidLocked As Boolean
+    Public Quiet As Boolean
+
+    Public Sub New(fields As Dictionary(Of String, String))
+        MyBase.New(fields)
+        Uid = Convert.ToInt64(Field(fields, "uid", "E004010000000001"), 16)
+        BlockCount = CInt(Field(fields, "blocks", "28"))
+        BlockSize = CInt(Field(fields, "size", "4"))
+        Afi = Convert.ToByte(Field(fields, "afi", "00"), 16)
+        Dsfid = Convert.ToByte(Field(fields, "dsfid", "00"), 16)
+        ReDim Memory(BlockCount * BlockSize - 1)
+        ReDim Locked(BlockCount - 1)
+        Dim init As Byte() = TagFile.HexBytes(Field(fields, "data", ""))
+        Array.Copy(init, Memory, Math.Min(init.Length, Memory.Length))
+    End Sub
+
+    ''' <summary>The UID as sent on the wire, least significant byte first.</summary>
+    Public Function UidBytes() As Byte()
+        Return BitConverter.GetBytes(Uid)
+    End Function
+End Class

@@ -1,0 +1,45 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+
+''' <summary>Starts the reader stand-in on a free port of 127.0.0.1 for one test class.</summary>
+Public Class StandIn
+    Implements IDisposable
+
+    Public ReadOnly Port As Integer
+    Private ReadOnly m_Process As Process
+    Public ReadOnly Output As New Text.StringBuilder
+
+    Public Sub New()
+        Me.New(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tags.txt"))
+    End Sub
+
+    Protected Sub New(tagFile As String)
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Port = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReaderStandIn.exe")
+        Dim info As New ProcessStartInfo("mono", """" & exe & """ " & Port & " """ & tagFile & """")
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        m_Process = Process.Start(info)
+        Dim ready As New Threading.ManualResetEventSlim
+        AddHandler m_Process.OutputDataReceived, Sub(s, e)
+                                                     SyncLock Output
+                                                         Output.AppendLine(e.Data)
+                                                     End SyncLock
+                                                     If e.Data IsNot Nothing AndAlso e.Data.Contains("listening") Then ready.Set()
+                                                 End Sub
+        m_Process.BeginOutputReadLine()
+        If Not ready.Wait(20000) Then Throw New TimeoutException("reader stand-in did not start")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            m_Process.Kill()
+        Catch
+        End Try
+    End Sub
+End Class
