@@ -41,6 +41,7 @@ Partial Class MainForm
         Me.cmbBaudRate = New System.Windows.Forms.ComboBox()
         Me.lblIPAddress = New System.Windows.Forms.Label()
         Me.txtIPAddress = New System.Windows.Forms.TextBox()
+        Me.btnUnitSearch = New System.Windows.Forms.Button()
         Me.lblPort = New System.Windows.Forms.Label()
         Me.numPort = New System.Windows.Forms.NumericUpDown()
         Me.btnOpen = New System.Windows.Forms.Button()
@@ -130,6 +131,7 @@ Partial Class MainForm
         Me.grpConnect.Controls.Add(Me.cmbBaudRate)
         Me.grpConnect.Controls.Add(Me.lblIPAddress)
         Me.grpConnect.Controls.Add(Me.txtIPAddress)
+        Me.grpConnect.Controls.Add(Me.btnUnitSearch)
         Me.grpConnect.Controls.Add(Me.lblPort)
         Me.grpConnect.Controls.Add(Me.numPort)
         Me.grpConnect.Controls.Add(Me.btnOpen)
@@ -202,8 +204,17 @@ Partial Class MainForm
         '
         Me.txtIPAddress.Location = New System.Drawing.Point(140, 46)
         Me.txtIPAddress.Name = "txtIPAddress"
-        Me.txtIPAddress.Size = New System.Drawing.Size(130, 19)
+        Me.txtIPAddress.Size = New System.Drawing.Size(96, 19)
         Me.txtIPAddress.TabIndex = 6
+        '
+        'btnUnitSearch
+        '
+        Me.btnUnitSearch.Location = New System.Drawing.Point(238, 44)
+        Me.btnUnitSearch.Name = "btnUnitSearch"
+        Me.btnUnitSearch.Size = New System.Drawing.Size(36, 23)
+        Me.btnUnitSearch.TabIndex = 8
+        Me.btnUnitSearch.Text = "検索"
+        Me.btnUnitSearch.UseVisualStyleBackColor = True
         '
         'lblPort
         '
@@ -395,6 +406,7 @@ Partial Class MainForm
     Friend WithEvents cmbBaudRate As System.Windows.Forms.ComboBox
     Friend WithEvents lblIPAddress As System.Windows.Forms.Label
     Friend WithEvents txtIPAddress As System.Windows.Forms.TextBox
+    Friend WithEvents btnUnitSearch As System.Windows.Forms.Button
     Friend WithEvents lblPort As System.Windows.Forms.Label
     Friend WithEvents numPort As System.Windows.Forms.NumericUpDown
     Friend WithEvents btnOpen As System.Windows.Forms.Button

@@ -84,11 +84,21 @@ Public Class MainForm
         SetConnected(False)
     End Sub
 
+    Private Sub btnUnitSearch_Click(sender As Object, e As EventArgs) Handles btnUnitSearch.Click
+        Using search As New frmUnitSearch
+            If search.ShowDialog(Me) = DialogResult.OK Then
+                txtIPAddress.Text = search.IPAddress
+                rbtnTCP.Checked = True
+            End If
+        End Using
+    End Sub
+
     Private Sub SetConnected(ByVal connected As Boolean)
         btnOpen.Enabled = Not connected
         btnClose.Enabled = connected
         rbtnSerial.Enabled = Not connected
         rbtnTCP.Enabled = Not connected
+        btnUnitSearch.Enabled = Not connected
     End Sub
 
     ''' <summary>True when the reader link is open.</summary>

@@ -92,8 +92,8 @@ Public Class frmUnitSearch
     Private Sub SearchUnitUDP()
         Dim sIPAddress As String
 
-        ' UDP初期処理
-        sIPAddress = "255.255.255.255"
+        ' UDP初期処理 (the search address is a setting of ALDAFEN.ini)
+        sIPAddress = READ_INI_FILE("UNIT_SEARCH", "ADDRESS", "255.255.255.255")
         Try
             ' On a bind or send failure m_Udp is cleared, so the wait in FormClosed does not
             ' block. The list simply stays empty.

@@ -18,7 +18,9 @@ Public Module Program
             Console.Error.WriteLine("usage: ReaderStandIn.exe PORT TAGFILE")
             Return 2
         End If
-        Dim reader As New Reader(TagFile.Load(args(1)))
+        Dim file As TagFile = TagFile.Load(args(1))
+        Dim reader As New Reader(file)
+        Call New UnitSearch(file).Start()
         Dim listener As New TcpListener(IPAddress.Loopback, CInt(args(0)))
         listener.Start()
         Log("listening on 127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port & ", " & reader.Tags.Count & " tags")

@@ -9,11 +9,23 @@ Imports Xunit
 Public Class ProgramFixture
     Implements IDisposable
 
-    Public ReadOnly StandIn As New StandIn()
+    Public ReadOnly StandIn As New ProgramStandIn()
     Public ReadOnly Form As ALDAFEN.MainForm
     Private ReadOnly m_Thread As Thread
+    Private ReadOnly m_IniFile As String = IO.Path.Combine(Application.StartupPath, "ALDAFEN.ini")
+    Private ReadOnly m_IniExisted As Boolean = IO.File.Exists(m_IniFile)
+
+    ''' <summary>The stand-in with the program tests' tags file, answering the unit search.</summary>
+    Public Class ProgramStandIn
+        Inherits StandIn
+        Public Sub New()
+            MyBase.New(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "program.txt"))
+        End Sub
+    End Class
 
     Public Sub New()
+        ' The program's settings, as the shipped ALDAFEN.ini has them: unit search on this machine.
+        ALDAFEN.CommonModule.WRITE_INI_FILE("UNIT_SEARCH", "ADDRESS", "127.0.0.1")
         Dim started As New ManualResetEventSlim
         Dim failure As Exception = Nothing
         m_Thread = New Thread(Sub()
@@ -59,6 +71,7 @@ Public Class ProgramFixture
         Catch
         End Try
         StandIn.Dispose()
+        If Not m_IniExisted Then IO.File.Delete(m_IniFile)
     End Sub
 End Class
 
