@@ -22,11 +22,16 @@ Partial Class MainForm
     'コード エディタを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.tmrLog = New System.Windows.Forms.Timer(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuFlowMode = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemo15693ReadWriteTest = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoInventoryRead = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoISO15693 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoAntTuner = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoIOL2100 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoTypeB = New System.Windows.Forms.ToolStripMenuItem()
@@ -92,7 +97,7 @@ Partial Class MainForm
         '
         'mnuDemo
         '
-        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM})
+        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest})
         Me.mnuDemo.Name = "mnuDemo"
         Me.mnuDemo.Text = "デモ(&D)"
         '
@@ -120,6 +125,21 @@ Partial Class MainForm
         '
         Me.mnuDemoFeliCaSAM.Name = "mnuDemoFeliCaSAM"
         Me.mnuDemoFeliCaSAM.Text = "FeliCa SAM"
+        '
+        'mnuDemoISO15693
+        '
+        Me.mnuDemoISO15693.Name = "mnuDemoISO15693"
+        Me.mnuDemoISO15693.Text = "ISO15693 読み書き"
+        '
+        'mnuDemoInventoryRead
+        '
+        Me.mnuDemoInventoryRead.Name = "mnuDemoInventoryRead"
+        Me.mnuDemoInventoryRead.Text = "インベントリーリード"
+        '
+        'mnuDemo15693ReadWriteTest
+        '
+        Me.mnuDemo15693ReadWriteTest.Name = "mnuDemo15693ReadWriteTest"
+        Me.mnuDemo15693ReadWriteTest.Text = "ISO15693 ブロック読み書きテスト"
         '
         'grpConnect
         '
@@ -359,6 +379,11 @@ Partial Class MainForm
         '
         Me.tstVersion.Name = "tstVersion"
         '
+        'tmrLog
+        '
+        Me.tmrLog.Enabled = True
+        Me.tmrLog.Interval = 100
+        '
         'MainForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
@@ -392,6 +417,9 @@ Partial Class MainForm
     Friend WithEvents mnuFlowMode As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemo15693ReadWriteTest As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoInventoryRead As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoISO15693 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoAntTuner As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoIOL2100 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoTypeB As System.Windows.Forms.ToolStripMenuItem
@@ -424,4 +452,5 @@ Partial Class MainForm
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents tstModel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents tstVersion As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tmrLog As System.Windows.Forms.Timer
 End Class

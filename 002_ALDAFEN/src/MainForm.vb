@@ -18,7 +18,8 @@ Public Class MainForm
 
     Private Const LOG_MAX_LINES As Integer = 1000
 
-    Private Delegate Sub AddLogHandler(ByVal line As String)
+    ''' <summary>Log lines from the receive thread, shown by tmrLog on the window's thread.</summary>
+    Private ReadOnly m_LogQueue As New System.Collections.Concurrent.ConcurrentQueue(Of String)
 
 #Region "Form"
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -110,10 +111,10 @@ Public Class MainForm
 #Region "Packet log"
     ''' <summary>
     ''' The reader's packet callback (ASI4API.IOPacketHandler). It runs on the library's receive
-    ''' thread, so the line is handed to the window's thread; log type 0 logs nothing.
+    ''' thread, so the line is queued for the window's thread; log type 0 logs nothing.
     ''' </summary>
     Public Sub PacketHandler(type As ASI4API.PacketType, baPacket As Byte(), byPacketSize As Integer, status As Integer, pTime As DateTime)
-        If cmbLogType.SelectedIndex = 0 OrElse Not Me.IsHandleCreated Then Return
+        If cmbLogType.SelectedIndex = 0 Then Return
 
         Dim line As String = pTime.ToString("HH:mm:ss.fff") & IIf(type = ASI4API.PacketType.TX_PACKET, " TX ", " RX ") &
                              strByte2HexStr(baPacket.Take(byPacketSize).ToArray(), " ")
@@ -123,12 +124,20 @@ Public Class MainForm
         If status <> 0 Then
             line &= "  " & ASI4API.GetStatusMessage(status, If(byPacketSize > 4, baPacket(4), CByte(0)))
         End If
-        Me.BeginInvoke(New AddLogHandler(AddressOf AddLog), line)
+        m_LogQueue.Enqueue(line)
     End Sub
 
-    Private Sub AddLog(ByVal line As String)
-        lstLog.Items.Add(line)
-        If lstLog.Items.Count > LOG_MAX_LINES Then lstLog.Items.RemoveAt(0)
+    Private Sub tmrLog_Tick(sender As Object, e As EventArgs) Handles tmrLog.Tick
+        If m_LogQueue.IsEmpty Then Return
+        Dim line As String = Nothing
+        lstLog.BeginUpdate()
+        While m_LogQueue.TryDequeue(line)
+            lstLog.Items.Add(line)
+        End While
+        While lstLog.Items.Count > LOG_MAX_LINES
+            lstLog.Items.RemoveAt(0)
+        End While
+        lstLog.EndUpdate()
         lstLog.TopIndex = lstLog.Items.Count - 1
     End Sub
 
@@ -164,6 +173,18 @@ Public Class MainForm
 
     Private Sub mnuDemoFeliCaSAM_Click(sender As Object, e As EventArgs) Handles mnuDemoFeliCaSAM.Click
         ShowDemo(New demoFeliCaSAM())
+    End Sub
+
+    Private Sub mnuDemoISO15693_Click(sender As Object, e As EventArgs) Handles mnuDemoISO15693.Click
+        ShowDemo(New demoISO15693())
+    End Sub
+
+    Private Sub mnuDemoInventoryRead_Click(sender As Object, e As EventArgs) Handles mnuDemoInventoryRead.Click
+        ShowDemo(New demoInventoryRead())
+    End Sub
+
+    Private Sub mnuDemo15693ReadWriteTest_Click(sender As Object, e As EventArgs) Handles mnuDemo15693ReadWriteTest.Click
+        ShowDemo(New demo15693ReadWriteTest())
     End Sub
 #End Region
 

@@ -162,7 +162,7 @@ Partial Class demo15693ReadWriteTest
         '
         Me.numBlocks.Enabled = False
         Me.numBlocks.Location = New System.Drawing.Point(337, 30)
-        Me.numBlocks.Maximum = New Decimal(New Integer() {256, 0, 0, 0})
+        Me.numBlocks.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
         Me.numBlocks.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.numBlocks.Name = "numBlocks"
         Me.numBlocks.Size = New System.Drawing.Size(51, 19)

@@ -38,12 +38,12 @@ Public Class demoISO15693
 		Dim Color As Color = Color.Black
 
 		' Any status other than Success is shown in red.
-		If Not (Status = StatusCode.Success) Then Color = Color.Red
+		If Not (Status = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK) Then Color = Color.Red
 
 		Call SetStatusMessage(AlnoNex.Asi.ASI4API.GetStatusMessage(Status, 0), Color)
 
 		' True only for Success, so callers can branch on the result.
-		Return (Status = StatusCode.Success)
+		Return (Status = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK)
 
 	End Function
 #End Region
@@ -223,8 +223,8 @@ Public Class demoISO15693
 
                 ' The interval is the spin box value, 1 to 65355 ms. Polling starts only if both
                 ' setup calls succeed.
-                If MainForm.AsiRw.SetInventoryInterval(Convert.ToInt32(num15693InventoryCycle.Value), 0) = StatusCode.Success Then
-                    If MainForm.AsiRw.SetMode(ModeType.SearchWaitMtag, CType(0, ModeFlag), 0, 65535, 0, 0, False) = StatusCode.Success Then
+                If MainForm.AsiRw.SetInventoryInterval(Convert.ToInt32(num15693InventoryCycle.Value), 0) = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
+                    If MainForm.AsiRw.SetMode(ModeType.INVENTORY, CType(0, ModeFlag), 0, 65535, 0, 0, False) = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
                         Call MainForm.AsiRw.StartAsyncRecieve()
                         Call SetStatusMessage("Inventory開始!!")
                     End If
@@ -234,7 +234,7 @@ Public Class demoISO15693
                 ' The handler is cleared before the mode is switched off, so late callbacks fail
                 ' the check in ISO15693Inventory_Process.
                 MainForm.AsiRw.InventoryResponse = Nothing
-                Call SetStatusMessage(MainForm.AsiRw.SetMode(ModeType.OFF, CType(0, ModeFlag), 0, 65535, 0, 0, False))
+                Call SetStatusMessage(MainForm.AsiRw.SetMode(ModeType.COMMAND, CType(0, ModeFlag), 0, 65535, 0, 0, False))
                 Call MainForm.AsiRw.StopAsyncRecieve()
                 btn15693Inventory.Text = "検出開始"
                 Me.Update()
@@ -282,14 +282,14 @@ Public Class demoISO15693
                     ' Polling is resumed afterwards whether or not the read succeeded.
                     MainForm.AsiRw.StopAsyncRecieve()
 
-                    If MainForm.AsiRw.SetMode(ModeType.OFF, CType(0, ModeFlag), 0, 65535, 0, 0, False) = StatusCode.Success Then
+                    If MainForm.AsiRw.SetMode(ModeType.COMMAND, CType(0, ModeFlag), 0, 65535, 0, 0, False) = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
 
                         Call SetStatusMessage("読み出し中.....")
 
                         Dim baData As Byte() = Nothing
 
-                        If MainForm.AsiRw.SetCurrentUID(Uid, 0) = StatusCode.Success Then
-                            If MainForm.AsiRw.ReadMultiBlock(0, 28, baData, 0, CType(0, OptionFlag), 0) = StatusCode.Success Then
+                        If MainForm.AsiRw.SetCurrentUID(Uid, 0) = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
+                            If MainForm.AsiRw.ReadMultiBlock(0, 28, baData, 0, CType(0, OptionFlag), 0) = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
                                 Call SetHexEditValue(flp15693DataHex, baData)
                                 SetStatusMessage("読み出し完了!!")
                             End If
@@ -299,7 +299,7 @@ Public Class demoISO15693
 
                     ' Polling restarts only while detection is still on.
                     If Not (MainForm.AsiRw.InventoryResponse Is Nothing) Then
-                        MainForm.AsiRw.SetMode(ModeType.SearchWaitMtag, CType(0, ModeFlag), 0, 65535, 0, 0, False)
+                        MainForm.AsiRw.SetMode(ModeType.INVENTORY, CType(0, ModeFlag), 0, 65535, 0, 0, False)
                         MainForm.AsiRw.StartAsyncRecieve()
                     End If
 
@@ -333,7 +333,7 @@ Public Class demoISO15693
         MainForm.AsiRw.ModeReset(0)
 
 		' If no tag answers, no message box is shown and the status line is left as it was.
-		If MainForm.AsiRw.Inventory(uid, 0, 0) = StatusCode.Success Then
+		If MainForm.AsiRw.Inventory(uid, 0, 0) = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
 
 			Call DetectUID(lb15693List, lb15693Count, uid, True)
 
@@ -347,7 +347,7 @@ Public Class demoISO15693
 
 			Call SetStatusMessage(AsiStatus)
 
-			If AsiStatus = StatusCode.Success Then
+			If AsiStatus = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
 				Call SetHexEditValue(flp15693DataHex, baData)
                 Call MsgBox("タグからのデータ読み出しが終了しました")
             Else
@@ -377,7 +377,7 @@ Public Class demoISO15693
         Call ClearUID(lb15693List, lb15693Count)
         MainForm.AsiRw.ModeReset(0)
 
-        If MainForm.AsiRw.Inventory(uid, 0, 0) = StatusCode.Success Then
+        If MainForm.AsiRw.Inventory(uid, 0, 0) = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
 
             Call DetectUID(lb15693List, lb15693Count, uid, True)
 
@@ -394,13 +394,13 @@ Public Class demoISO15693
 
             AsiStatus = MainForm.AsiRw.WriteBytes(0, baData, 56, 0, CType(0, OptionFlag), 0)
 
-            If AsiStatus = StatusCode.Success Then
+            If AsiStatus = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
 
                 ' The second half goes to block 14, the same 56-byte length as the first write. It
                 ' runs only if the first write succeeded.
                 AsiStatus = MainForm.AsiRw.WriteBytes(14, baData2, 56, 0, CType(0, OptionFlag), 0)
 
-                If AsiStatus = StatusCode.Success Then
+                If AsiStatus = AlnoNex.Asi.ASI4API.AsiStatus.STS_OK Then
                     Call SetStatusMessage(AsiStatus)
                     Call MsgBox("タグへのデータ書き込みが終了しました")
                     Exit Sub

@@ -142,7 +142,7 @@ Public Class demoInventoryRead
     ' StopInventoryRead.
     m_Asi.OnIOPacket = New AlnoNex.Asi.ASI4API.IOPacketHandler(AddressOf PacketHandler)
     Dim byFlags As AlnoNex.Asi.ASI4API.ModeFlag = 0
-        If cbCmdSDMCmd_NO_UID.Checked = True Then byFlags = byFlags Or ASI4API.ModeFlag.ISO15693_NO_UID  '初期データ取得時はUIDなしを設定
+        If cbCmdSDMCmd_NO_UID.Checked = True Then byFlags = byFlags Or ASI4API.ModeFlag.NO_RETURN_UID  '初期データ取得時はUIDなしを設定
         ' UIDあり(MODE_FLAG_NO_UID の ビット OFF)
 
     Dim byAFI As Byte
@@ -211,8 +211,8 @@ Public Class demoInventoryRead
     ' ******************************************************************************/
     Private Sub PacketHandler(PacketType As AlnoNex.Asi.ASI4API.PacketType, baPacket As Byte(), byPacketSize As Integer, Status As Integer, pTime As Date)
         Select Case PacketType
-            Case AlnoNex.Asi.ASI4API.PacketType.REPORT_ASI4
-                ' Only REPORT_ASI4 packets are counted; other types are dropped. BeginInvoke
+            Case AlnoNex.Asi.ASI4API.PacketType.RX_PACKET
+                ' Only received packets are passed on (OnRecv counts the reports); other types are dropped. BeginInvoke
                 ' queues OnRecv on the form's UI thread without waiting, so lblCounter and
                 ' m_ulCounter are only changed there.
                 BeginInvoke(New AddRecvHandler(AddressOf OnRecv), New Object() {baPacket, byPacketSize})

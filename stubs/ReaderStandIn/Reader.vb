@@ -178,6 +178,8 @@ Public Class Reader
     End Function
 
     Private Sub Iso15693(adr As Byte, s As Byte, d As Byte())
+        ' the air time of a command to the tags
+        Thread.Sleep(CInt(m_File.Setting("airtime", "5")))
         Select Case s
             Case &H1
                 Dim found As Tag15693 = InField().FirstOrDefault(Function(l) Not l.Quiet AndAlso (d(1) = 0 OrElse l.Afi = d(1)))

@@ -64,6 +64,49 @@ Public Class ProgramFixture
         Return False
     End Function
 
+    ''' <summary>Connects MainForm to the stand-in over TCP, as a user does.</summary>
+    Public Sub Connect()
+        UI(Sub()
+               Form.rbtnTCP.Checked = True
+               Form.txtIPAddress.Text = "127.0.0.1"
+               Form.numPort.Value = StandIn.Port
+               Form.btnOpen.PerformClick()
+           End Sub)
+    End Sub
+
+    Public Sub Disconnect()
+        UI(Sub() Form.btnClose.PerformClick())
+    End Sub
+
+    ''' <summary>Clicks a control or menu item without waiting, for clicks that open a dialog or message.</summary>
+    Public Sub ClickLater(click As Action)
+        Form.BeginInvoke(click)
+    End Sub
+
+    ''' <summary>Opens a demo screen from MainForm's menu and returns it once shown.</summary>
+    Public Function OpenDemo(Of T As Form)(menuItem As String) As T
+        ClickLater(Sub() Form.mnuDemo.DropDownItems(menuItem).PerformClick())
+        If Not WaitFor(Function() Application.OpenForms.OfType(Of T)().Any(Function(f) f.Visible)) Then Throw New TimeoutException(menuItem & " did not open")
+        Return UI(Function() Application.OpenForms.OfType(Of T)().First())
+    End Function
+
+    Public Sub CloseDemo(demo As Form)
+        UI(Sub() demo.Close())
+        If Not WaitFor(Function() Application.OpenForms.Count = 1) Then Throw New TimeoutException("the screen did not close")
+    End Sub
+
+    ''' <summary>Waits for a message box, closes it and returns its text.</summary>
+    Public Function TakeMessage(Optional seconds As Integer = 10) As String
+        Dim isBox As Func(Of Form, Boolean) = Function(f) f.GetType().Name = "MessageBoxForm"
+        If Not WaitFor(Function() Application.OpenForms.Cast(Of Form)().Any(isBox), seconds) Then Return Nothing
+        Return UI(Function()
+                      Dim box As Form = Application.OpenForms.Cast(Of Form)().First(isBox)
+                      Dim text As String = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                      box.Close()
+                      Return text
+                  End Function)
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             Form.BeginInvoke(New Action(AddressOf Form.Close))
