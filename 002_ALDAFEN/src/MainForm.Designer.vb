@@ -29,6 +29,7 @@ Partial Class MainForm
         Me.mnuFlowMode = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoAntiCollision = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo15693ReadWriteTest = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoInventoryRead = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoISO15693 = New System.Windows.Forms.ToolStripMenuItem()
@@ -97,7 +98,7 @@ Partial Class MainForm
         '
         'mnuDemo
         '
-        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest})
+        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision})
         Me.mnuDemo.Name = "mnuDemo"
         Me.mnuDemo.Text = "デモ(&D)"
         '
@@ -140,6 +141,11 @@ Partial Class MainForm
         '
         Me.mnuDemo15693ReadWriteTest.Name = "mnuDemo15693ReadWriteTest"
         Me.mnuDemo15693ReadWriteTest.Text = "ISO15693 ブロック読み書きテスト"
+        '
+        'mnuDemoAntiCollision
+        '
+        Me.mnuDemoAntiCollision.Name = "mnuDemoAntiCollision"
+        Me.mnuDemoAntiCollision.Text = "アンチコリジョン"
         '
         'grpConnect
         '
@@ -417,6 +423,7 @@ Partial Class MainForm
     Friend WithEvents mnuFlowMode As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoAntiCollision As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo15693ReadWriteTest As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoInventoryRead As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoISO15693 As System.Windows.Forms.ToolStripMenuItem

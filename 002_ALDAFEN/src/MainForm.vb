@@ -147,12 +147,18 @@ Public Class MainForm
 #End Region
 
 #Region "Demo menu"
+    ''' <summary>
+    ''' Shows a screen beside the main window (their Stop buttons carry DialogResult Cancel, which
+    ''' would close a modal dialog). One screen at a time: they share the reader.
+    ''' </summary>
     Private Sub ShowDemo(ByVal demo As Form)
-        Using demo
-            demo.ShowDialog(Me)
-        End Using
-        ' Some screens leave the packet callback empty when they close.
-        AsiRw.OnIOPacket = AddressOf PacketHandler
+        mnuDemo.Enabled = False
+        AddHandler demo.FormClosed, Sub(sender, e)
+                                        ' Some screens leave the packet callback empty when they close.
+                                        AsiRw.OnIOPacket = AddressOf PacketHandler
+                                        mnuDemo.Enabled = True
+                                    End Sub
+        demo.Show(Me)
     End Sub
 
     Private Sub mnuDemoAntTuner_Click(sender As Object, e As EventArgs) Handles mnuDemoAntTuner.Click
@@ -185,6 +191,10 @@ Public Class MainForm
 
     Private Sub mnuDemo15693ReadWriteTest_Click(sender As Object, e As EventArgs) Handles mnuDemo15693ReadWriteTest.Click
         ShowDemo(New demo15693ReadWriteTest())
+    End Sub
+
+    Private Sub mnuDemoAntiCollision_Click(sender As Object, e As EventArgs) Handles mnuDemoAntiCollision.Click
+        ShowDemo(New demoAntiCollision())
     End Sub
 #End Region
 

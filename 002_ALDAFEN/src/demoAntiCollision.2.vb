@@ -224,7 +224,7 @@ Partial Public Class demoAntiCollision
         zgTimeChart.AxisChange()
     End Sub
     '-----
-    Private Sub lvTimeOfUids_SelectionChanged(sender As Object, e As EventArgs)
+    Private Sub lvTimeOfUids_SelectionChanged(sender As Object, e As EventArgs) Handles lvTimeOfUids.SelectionChanged
         Dim SelectItem As OLVListItem
         SelectItem = lvTimeOfUids.SelectedItem
         If SelectItem IsNot Nothing Then
@@ -421,11 +421,11 @@ Partial Public Class demoAntiCollision
         If numWait.Value > 0 Then Thread.Sleep(numWait.Value)
         If chkInventory.Checked Then
             If m_InventoryMode Then
-                ' The handler is attached before ISO_HOST_THROUGH is set and detached after
-                ' STANDBY, so trigger packets are caught only inside this window.
+                ' The handler is attached before INVENTORY is set and detached after
+                ' COMMAND, so trigger packets are caught only inside this window.
                 AsiRw.OnIOPacket = AddressOf PacketHandler
                 Stat.BgwStartTime = Now
-                m_Mode = ASI4API.ModeType.ISO_HOST_THROUGH
+                m_Mode = ASI4API.ModeType.INVENTORY
                 Stat.LastStatus = AsiRw.SetMode(m_Mode, m_PowerMode, 0, &HFFFFUS, 0, 0, False)
                 ' Polls up to 31 times at 5 ms each, roughly 155 ms, for the trigger packet.
                 ' numWait3 is waited only when a trigger arrived.
@@ -439,7 +439,7 @@ Partial Public Class demoAntiCollision
                         Exit For
                     End If
                 Next
-                m_Mode = ASI4API.ModeType.STANDBY
+                m_Mode = ASI4API.ModeType.COMMAND
                 Stat.LastStatus = AsiRw.SetMode(m_Mode, m_PowerMode, 0, &HFFFFUS, 0, 0, False)
                 AsiRw.OnIOPacket = Nothing
             End If

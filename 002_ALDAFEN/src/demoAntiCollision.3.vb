@@ -333,6 +333,7 @@ Partial Public Class demoAntiCollision
                         If ClearFlg Then
                             .Cells(c).Value = Nothing
                             .Cells(c).Tag = ""
+                            .Cells(c).Style.BackColor = Color.Gray
                         End If
                     Next
                     ' Every 5th row header shows "+", and every 10th shows its number. The tooltip

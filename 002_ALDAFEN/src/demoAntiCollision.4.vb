@@ -186,7 +186,7 @@ Partial Public Class demoAntiCollision
     End Sub
 
     Private Sub chkFlowMode_CheckedChanged(sender As Object, e As EventArgs) Handles tsmFlowMode.CheckedChanged, chkFlowMode.CheckedChanged
-
+        If sender Is tsmFlowMode Then chkFlowMode.Checked = tsmFlowMode.Checked Else tsmFlowMode.Checked = chkFlowMode.Checked
     End Sub
 
     Private Sub tsmBeepOnCompleted_Click(sender As Object, e As EventArgs) Handles tsmBeepOnCompleted.Click
@@ -244,7 +244,7 @@ Partial Public Class demoAntiCollision
 
         If chkMUX_Enable.Checked = False Then
             'CH指定モード
-            AsiRw.SelectAntenna(AlnoNex.Asi.ASI4API.AntennaCh.AntennaCh1)
+            AsiRw.SelectAntenna(AlnoNex.Asi.ASI4API.AntennaCh.Ch1)
             ' In single-channel mode, antenna 1 is always used, and the channel index is kept in
             ' step with it.
             m_SelectCH = 1
@@ -284,10 +284,10 @@ Partial Public Class demoAntiCollision
         ' chkLinitContinue are checked. In every other case the carrier-entry mode is used.
         If tsmFlowMode.Checked = True Or (chkLinit.Checked And chkLinitContinue.Checked) Then
             MainForm.rbtnCmdSDMRFControlContinue.Checked = True
-            m_PowerMode = ModeFlag.Continue_SDM
+            m_PowerMode = ModeFlag.RF_CONTINUE
         Else
             MainForm.rbtnCmdSDMRFControlNormal.Checked = True
-            m_PowerMode = ModeFlag.CarrireEntry_SD
+            m_PowerMode = ModeFlag.NORMAL_POWER
         End If
         AsiRw.SetMode(m_Mode, m_PowerMode, 0, 65535, 0, 0, False)
 

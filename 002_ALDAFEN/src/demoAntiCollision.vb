@@ -53,6 +53,12 @@ Partial Public Class demoAntiCollision
 
   Dim AsiRw As AlnoNex.Asi.ASI4API
 
+  Private m_SelectedCount As Integer
+  Private m_InventoryMode As Boolean
+  Private m_Mode As AlnoNex.Asi.ASI4API.ModeType
+  Private m_PowerMode As AlnoNex.Asi.ASI4API.ModeFlag
+  Private m_TrigUID As Long
+
 #End Region
 
 #Region "Properties"
@@ -67,6 +73,10 @@ Partial Public Class demoAntiCollision
   Private Stat As StatVals
 
   Private zgPane As GraphPane
+  Private zgAvgTime As LineItem
+  Private zgErrTime As ErrorBarItem
+  Private zgGetCount As LineItem
+  Private SelectBox As BoxObj
 
 #Region "Anti-Chattling TagList listup"
 
@@ -324,6 +334,27 @@ Partial Public Class demoAntiCollision
     ' from the emptied lists.
     Me.zgPane.XAxis.Scale.Max = 20
     Me.zgTimeChart.AxisChange()
+  End Sub
+
+  ''' <summary>
+  ''' Plots TimeOfUIDs per UID count: the average time (points), the min-max range (error bars)
+  ''' and, on Y2, the number of passes (a bar one X unit wide).
+  ''' </summary>
+  Private Sub Update_DetectTimeChart()
+    Me.avgTimeList.Clear()
+    Me.errTimeList.Clear()
+    Me.getCountList.Clear()
+    Dim maxUids As Integer = 0
+    For Each ts As TimeStat In Me.TimeOfUIDs.OrderBy(Function(t) t.UIDs)
+      Me.avgTimeList.Add(ts.UIDs, ts.AvgTime)
+      Me.errTimeList.Add(ts.UIDs, ts.MaxTime, ts.MinTime)
+      Me.getCountList.Add(ts.UIDs - 0.5, ts.Count)
+      Me.getCountList.Add(ts.UIDs + 0.5, 0)
+      maxUids = Math.Max(maxUids, ts.UIDs)
+    Next
+    Me.zgPane.XAxis.Scale.Max = Math.Max(20, maxUids + 1)
+    Me.zgTimeChart.AxisChange()
+    Me.zgTimeChart.Refresh()
   End Sub
 
 #End Region

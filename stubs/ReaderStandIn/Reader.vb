@@ -22,7 +22,6 @@ Public Class Reader
     Private m_ModeData As Byte() = New Byte(6) {}
     Private m_ReportAdr As Byte
     Private m_TagMode As Byte
-    Private m_RfOn As Boolean = True
     Private m_CurrentUid As Long
     Private m_Interval As Integer = 100
     Private m_PollInterval As Integer
@@ -85,6 +84,13 @@ Public Class Reader
     Private Sub SetControl(adr As Byte, s As Byte, d As Byte())
         Select Case s
             Case &H0
+                ' Leaving continuous inventory, the tags of the last round are reported before
+                ' the ACK, so a host that waits for this reply sees them.
+                If m_Mode = &H50 AndAlso d(1) <> &H50 Then
+                    For Each l As Tag15693 In InField()
+                        m_Link.Send(m_ReportAdr, &H64, l.UidBytes())
+                    Next
+                End If
                 m_Mode = d(1)
                 m_ModeData = d.Clone()
                 m_ModeData(3) = CByte(d(3) And &H7F)
@@ -94,11 +100,12 @@ Public Class Reader
                 m_CurrentUid = BitConverter.ToInt64(d, 1)
                 Reply(adr)
             Case &H9E
-                m_RfOn = d(1) <> 0
+                ' The carrier goes off: the labels lose power and forget their quiet state. The
+                ' next command to the tags turns it on again.
+                If d(1) = 0 Then Tags.OfType(Of Tag15693)().ToList().ForEach(Sub(l) l.Quiet = False)
                 Reply(adr, &H9E, d(1))
             Case &H9F
                 m_Mode = 0
-                m_RfOn = True
                 Reply(adr, &H9F)
             Case Else
                 Refuse(adr, ERR_CMD)
@@ -166,10 +173,9 @@ Public Class Reader
         End Select
     End Function
 
-    ''' <summary>The ISO15693 labels that answer now: RF on, in front of the selected antenna.</summary>
+    ''' <summary>The ISO15693 labels that answer now: those in front of the selected antenna.</summary>
     Private Function InField() As List(Of Tag15693)
         Dim r As New List(Of Tag15693)
-        If Not m_RfOn Then Return r
         For Each t As Tag In Tags
             Dim l As Tag15693 = TryCast(t, Tag15693)
             If l IsNot Nothing AndAlso (l.Antenna = 0 OrElse l.Antenna = m_Antenna) Then r.Add(l)

@@ -19,13 +19,13 @@ Public Class Iso15693ScreenTests
     <Fact>
     Public Sub Iso15693DetectsAutoReadsWritesAndReads()
         P.Connect()
-        ALDAFEN.MainForm.AsiRw.SelectAntenna(ASI4API.AntennaCh.Ch1)
+        ALDAFEN.MainForm.AsiRw.SelectAntenna(ASI4API.AntennaCh.Ch3)
         Dim demo = P.OpenDemo(Of ALDAFEN.demoISO15693)("mnuDemoISO15693")
 
         ' continuous detection with auto-read
         P.UI(Sub() demo.btn15693Inventory.PerformClick())
-        Assert.True(P.WaitFor(Function() demo.lb15693List.Items.Contains("15693 :E004010000000011")))
-        Assert.True(P.WaitFor(Function() demo.flp15693DataHex.Controls(0).Text = "1112131415161718191A1B1C1D1E1F20"))
+        Assert.True(P.WaitFor(Function() demo.lb15693List.Items.Contains("15693 :E004010000000033")))
+        Assert.True(P.WaitFor(Function() demo.flp15693DataHex.Controls(0).Text = "333435363738393A3B3C3D3E3F404142"))
         P.UI(Sub() demo.btn15693Inventory.PerformClick())
         Assert.Equal("検出開始", P.UI(Function() demo.btn15693Inventory.Text))
 

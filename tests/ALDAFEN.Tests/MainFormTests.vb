@@ -96,7 +96,7 @@ Public Class MainFormTests
             P.Form.BeginInvoke(New Action(Sub() P.Form.mnuDemo.DropDownItems(name).PerformClick()))
             Assert.True(P.WaitFor(Function() Windows.Forms.Application.OpenForms.Count > 1), name & " did not open")
             Dim shown As Windows.Forms.Form = P.UI(Function() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().First(Function(f) f IsNot P.Form))
-            Assert.True(P.UI(Function() shown.Visible AndAlso shown.Modal), name)
+            Assert.True(P.UI(Function() shown.Visible AndAlso shown.Owner Is P.Form AndAlso Not P.Form.mnuDemo.Enabled), name)
             P.UI(Sub() shown.Close())
             Assert.True(P.WaitFor(Function() Windows.Forms.Application.OpenForms.Count = 1), name & " did not close")
         Next

@@ -95,6 +95,35 @@ Public Class ProgramFixture
         If Not WaitFor(Function() Application.OpenForms.Count = 1) Then Throw New TimeoutException("the screen did not close")
     End Sub
 
+    ''' <summary>A private member of a screen (a control or a field) by its name.</summary>
+    Public Function Find(Of T)(screen As Form, name As String) As T
+        Const flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim p As Reflection.PropertyInfo = screen.GetType().GetProperty(name, flags)
+        If p IsNot Nothing Then Return CType(p.GetValue(screen, Nothing), T)
+        Return CType(screen.GetType().GetField(name, flags).GetValue(screen), T)
+    End Function
+
+    ''' <summary>Waits for a file dialog, types the file name into it and accepts it.</summary>
+    Public Sub AnswerFileDialog(path As String)
+        Dim isDialog As Func(Of Form, Boolean) = Function(f) f.GetType().FullName.EndsWith("CommonDialog+DialogForm")
+        If Not WaitFor(Function() Application.OpenForms.Cast(Of Form)().Any(isDialog)) Then Throw New TimeoutException("no file dialog: " & String.Join(",", UI(Function() Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().FullName & "/" & f.Text).ToArray())))
+        UI(Sub()
+               Dim dialog As Form = Application.OpenForms.Cast(Of Form)().First(isDialog)
+               Dim all As New List(Of Control)
+               Dim walk As Action(Of Control) = Sub(c)
+                                                    all.Add(c)
+                                                    For Each child As Control In c.Controls
+                                                        walk(child)
+                                                    Next
+                                                End Sub
+               walk(dialog)
+               Dim name As ComboBox = all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.Contains("(*."))
+               name.Text = path
+               Dim ok As Button = all.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open")
+               ok.PerformClick()
+           End Sub)
+    End Sub
+
     ''' <summary>Waits for a message box, closes it and returns its text.</summary>
     Public Function TakeMessage(Optional seconds As Integer = 10) As String
         Dim isBox As Func(Of Form, Boolean) = Function(f) f.GetType().Name = "MessageBoxForm"
