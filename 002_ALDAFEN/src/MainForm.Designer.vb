@@ -29,6 +29,7 @@ Partial Class MainForm
         Me.mnuFlowMode = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoAntiCollision2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoAntiCollision = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo15693ReadWriteTest = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoInventoryRead = New System.Windows.Forms.ToolStripMenuItem()
@@ -98,7 +99,7 @@ Partial Class MainForm
         '
         'mnuDemo
         '
-        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision})
+        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision, Me.mnuDemoAntiCollision2})
         Me.mnuDemo.Name = "mnuDemo"
         Me.mnuDemo.Text = "デモ(&D)"
         '
@@ -146,6 +147,11 @@ Partial Class MainForm
         '
         Me.mnuDemoAntiCollision.Name = "mnuDemoAntiCollision"
         Me.mnuDemoAntiCollision.Text = "アンチコリジョン"
+        '
+        'mnuDemoAntiCollision2
+        '
+        Me.mnuDemoAntiCollision2.Name = "mnuDemoAntiCollision2"
+        Me.mnuDemoAntiCollision2.Text = "アンチコリジョン (16ch・即時通知)"
         '
         'grpConnect
         '
@@ -423,6 +429,7 @@ Partial Class MainForm
     Friend WithEvents mnuFlowMode As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoAntiCollision2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoAntiCollision As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo15693ReadWriteTest As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoInventoryRead As System.Windows.Forms.ToolStripMenuItem

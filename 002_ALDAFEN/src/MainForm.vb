@@ -18,6 +18,9 @@ Public Class MainForm
 
     Private Const LOG_MAX_LINES As Integer = 1000
 
+    ''' <summary>The demo screen that is open, Nothing when none.</summary>
+    Private m_Demo As Form
+
     ''' <summary>Log lines from the receive thread, shown by tmrLog on the window's thread.</summary>
     Private ReadOnly m_LogQueue As New System.Collections.Concurrent.ConcurrentQueue(Of String)
 
@@ -114,6 +117,11 @@ Public Class MainForm
     ''' thread, so the line is queued for the window's thread; log type 0 logs nothing.
     ''' </summary>
     Public Sub PacketHandler(type As ASI4API.PacketType, baPacket As Byte(), byPacketSize As Integer, status As Integer, pTime As DateTime)
+        ' demoAntiCollision2's immediate notification: the tag reports (0x64) go to its WG_AddUid.
+        Dim ac2 As demoAntiCollision2 = TryCast(m_Demo, demoAntiCollision2)
+        If ac2 IsNot Nothing AndAlso type = ASI4API.PacketType.RX_PACKET AndAlso byPacketSize > 4 AndAlso baPacket(2) = &H64 Then
+            ac2.BeginInvoke(New Action(Of Byte())(AddressOf ac2.WG_AddUid), baPacket)
+        End If
         If cmbLogType.SelectedIndex = 0 Then Return
 
         Dim line As String = pTime.ToString("HH:mm:ss.fff") & IIf(type = ASI4API.PacketType.TX_PACKET, " TX ", " RX ") &
@@ -153,9 +161,11 @@ Public Class MainForm
     ''' </summary>
     Private Sub ShowDemo(ByVal demo As Form)
         mnuDemo.Enabled = False
+        m_Demo = demo
         AddHandler demo.FormClosed, Sub(sender, e)
                                         ' Some screens leave the packet callback empty when they close.
                                         AsiRw.OnIOPacket = AddressOf PacketHandler
+                                        m_Demo = Nothing
                                         mnuDemo.Enabled = True
                                     End Sub
         demo.Show(Me)
@@ -195,6 +205,10 @@ Public Class MainForm
 
     Private Sub mnuDemoAntiCollision_Click(sender As Object, e As EventArgs) Handles mnuDemoAntiCollision.Click
         ShowDemo(New demoAntiCollision())
+    End Sub
+
+    Private Sub mnuDemoAntiCollision2_Click(sender As Object, e As EventArgs) Handles mnuDemoAntiCollision2.Click
+        ShowDemo(New demoAntiCollision2())
     End Sub
 #End Region
 

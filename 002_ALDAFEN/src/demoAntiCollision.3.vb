@@ -304,7 +304,7 @@ Partial Public Class demoAntiCollision
                 nRowCount = .RowCount
                 For r = 0 To nRowCount - 1
                     With .Rows(r)
-                        For c = 0 To nColCount - 1
+                        For c = 0 To Math.Min(nColCount, gridUID.ColumnCount) - 1
                             .Cells(c).Style.BackColor = Color.Gray
                             .Cells(c).Style.SelectionBackColor = Color.Gray
                         Next

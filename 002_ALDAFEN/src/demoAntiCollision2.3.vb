@@ -197,7 +197,7 @@ Partial Public Class demoAntiCollision2
             If m_InventoryMode Then
                 AsiRw.OnIOPacket = New ASI4API.IOPacketHandler(AddressOf PacketHandler)
                 Stat.BgwStartTime = Now
-                m_Mode = ASI4API.ModeType.GTO
+                m_Mode = ASI4API.ModeType.INVENTORY
                 Stat.LastStatus = AsiRw.SetMode(m_Mode, m_PowerMode, 0, &HFFFFUS, 0, 0, False)
                 ' Polls for up to 31 × 5 ms, about 155 ms, for PacketHandler to report a trigger
                 ' tag.
@@ -209,9 +209,9 @@ Partial Public Class demoAntiCollision2
                     End If
                 Next nLoop
 
-                m_Mode = ASI4API.ModeType.READY
+                m_Mode = ASI4API.ModeType.COMMAND
                 Stat.LastStatus = AsiRw.SetMode(m_Mode, m_PowerMode, 0, &HFFFFUS, 0, 0, False)
-                ' The handler is only attached while in GTO mode, so PacketHandler only sees
+                ' The handler is only attached while in INVENTORY mode, so PacketHandler only sees
                 ' packets from this window.
                 AsiRw.OnIOPacket = Nothing
             End If
@@ -666,7 +666,7 @@ Partial Public Class demoAntiCollision2
                 ' Without ClearFlg only colors are reset. Values and tags are kept.
                 For irow = 0 To nRowCount - 1
                     row = .Rows(irow)
-                    For icol = 0 To nColCount - 1
+                    For icol = 0 To Math.Min(nColCount, .ColumnCount) - 1
                         row.Cells(icol).Style.BackColor = Color.Gray
                         row.Cells(icol).Style.SelectionBackColor = Color.Gray
                     Next icol

@@ -26,7 +26,7 @@ Partial Public Class demoAntiCollision2
             End If
             'バッファクリア
             UpdateHoldUids()
-            StatisticsUpdate(EventKind.Updated)
+            StatisticsUpdate(1)
         Catch ex As Exception
         End Try
         ' This call sits outside the Try so the next read cycle is queued even when the beep or
@@ -126,7 +126,7 @@ Partial Public Class demoAntiCollision2
     ''' </summary>
     Private m_chkCH() As CheckBox = New CheckBox(16) {}
     Private m_optCH() As RadioButton = New RadioButton(16) {}
-    Private m_lblCNT() As Label = New Label(16) {}
+    Private m_lblCNT() As System.Windows.Forms.Label = New System.Windows.Forms.Label(16) {}
     Private m_UidRejectFlg As Integer = 0
     Private m_bDemoAntiCollisionStart As Boolean = False
     Private m_bInventory2WG As Boolean = False
@@ -281,10 +281,10 @@ Partial Public Class demoAntiCollision2
 
         If tsmFlowMode.Checked Then
             MainForm.rbtnCmdSDMRFControlContinue.Checked = True
-            m_PowerMode = ModeFlag.Continue
+            m_PowerMode = ModeFlag.RF_CONTINUE
         Else
             MainForm.rbtnCmdSDMRFControlNormal.Checked = True
-            m_PowerMode = ModeFlag.Normal
+            m_PowerMode = ModeFlag.NORMAL_POWER
         End If
 
         AsiRw.SetMode(m_Mode, m_PowerMode, 0, &HFFFF, 0, 0, False)

@@ -44,7 +44,6 @@ Partial Public Class demoAntiCollision2
 
     Const HOLD_UID_TIME As Long = 5  '5秒ホールド
 
-    Private ProcessRestart As Boolean   'TryStartProcess(True)にて秒更新時間測定再初期化するために用いる／TrueならBW開始時に秒更新開始から時間を測定
 
     'RWドライバー参照用オブジェクト
     Dim AsiRw As ASI4API
@@ -58,9 +57,6 @@ Partial Public Class demoAntiCollision2
     Dim zgAvgTime As ZedGraph.LineItem  'AsiOPパネル上に書かれる線（Average）
     Dim zgErrTime As ZedGraph.ErrorBarItem  'AsiOPパネル上に書かれるエラーバー
     Dim zgGetCount As ZedGraph.LineItem 'AsiOPパネル上に書かれるカウント線
-    Dim errTimeList As ZedGraph.PointPairList  'errTimeList点リスト（Y,X=time,y:WithoutMaxMin X:MaxMin）
-    Dim sumTimeList As ZedGraph.PointPairList  'sumTimeList点リスト（Y,X=time,Sum）
-    Dim getCountList As ZedGraph.PointPairList   'getCountList点リスト（Y,X=time,count）
     Dim SelectBox As ZedGraph.BoxObj    '選択範囲ボックスリスト
     Dim LevelMaxText As ZedGraph.TextObj   '全体Max値表示テキスト
     Dim LevelPeakText As ZedGraph.TextObj    'ZedGraphPeakのText項目

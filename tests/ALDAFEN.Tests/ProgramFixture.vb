@@ -64,12 +64,12 @@ Public Class ProgramFixture
         Return False
     End Function
 
-    ''' <summary>Connects MainForm to the stand-in over TCP, as a user does.</summary>
-    Public Sub Connect()
+    ''' <summary>Connects MainForm to the stand-in (or another one on port) over TCP, as a user does.</summary>
+    Public Sub Connect(Optional port As Integer = 0)
         UI(Sub()
                Form.rbtnTCP.Checked = True
                Form.txtIPAddress.Text = "127.0.0.1"
-               Form.numPort.Value = StandIn.Port
+               Form.numPort.Value = If(port = 0, StandIn.Port, port)
                Form.btnOpen.PerformClick()
            End Sub)
     End Sub
@@ -93,6 +93,11 @@ Public Class ProgramFixture
     Public Sub CloseDemo(demo As Form)
         UI(Sub() demo.Close())
         If Not WaitFor(Function() Application.OpenForms.Count = 1) Then Throw New TimeoutException("the screen did not close")
+    End Sub
+
+    ''' <summary>Clicks a control the screen keeps hidden (its Click handler runs as for a visible one).</summary>
+    Public Shared Sub RaiseClick(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>A private member of a screen (a control or a field) by its name.</summary>

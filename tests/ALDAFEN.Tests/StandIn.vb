@@ -15,6 +15,11 @@ Public Class StandIn
         Me.New(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tags.txt"))
     End Sub
 
+    ''' <summary>A stand-in with another tags file of the test directory.</summary>
+    Public Shared Function WithTags(fileName As String) As StandIn
+        Return New StandIn(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, fileName))
+    End Function
+
     Protected Sub New(tagFile As String)
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
