@@ -478,6 +478,8 @@ Exit_Function:
         HXP200 = 12
         HXS100 = 13
         HXS200 = 14
+        ' a reader on a multiplexer base with the AMI2010 4-channel antenna switch
+        ASI_MpxBase_Ami2010 = 15
     End Enum
 
     Public Enum AsiModuleCode As UShort

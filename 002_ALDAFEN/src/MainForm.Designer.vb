@@ -29,6 +29,8 @@ Partial Class MainForm
         Me.mnuFlowMode = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoMPX2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoMPX = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoAntiCollision2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoAntiCollision = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo15693ReadWriteTest = New System.Windows.Forms.ToolStripMenuItem()
@@ -99,7 +101,7 @@ Partial Class MainForm
         '
         'mnuDemo
         '
-        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision, Me.mnuDemoAntiCollision2})
+        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision, Me.mnuDemoAntiCollision2, Me.mnuDemoMPX, Me.mnuDemoMPX2})
         Me.mnuDemo.Name = "mnuDemo"
         Me.mnuDemo.Text = "デモ(&D)"
         '
@@ -152,6 +154,16 @@ Partial Class MainForm
         '
         Me.mnuDemoAntiCollision2.Name = "mnuDemoAntiCollision2"
         Me.mnuDemoAntiCollision2.Text = "アンチコリジョン (16ch・即時通知)"
+        '
+        'mnuDemoMPX
+        '
+        Me.mnuDemoMPX.Name = "mnuDemoMPX"
+        Me.mnuDemoMPX.Text = "スピードマルチプレクサ"
+        '
+        'mnuDemoMPX2
+        '
+        Me.mnuDemoMPX2.Name = "mnuDemoMPX2"
+        Me.mnuDemoMPX2.Text = "マルチプレクサ インベントリ"
         '
         'grpConnect
         '
@@ -429,6 +441,8 @@ Partial Class MainForm
     Friend WithEvents mnuFlowMode As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoMPX2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoMPX As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoAntiCollision2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoAntiCollision As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo15693ReadWriteTest As System.Windows.Forms.ToolStripMenuItem

@@ -210,6 +210,14 @@ Public Class MainForm
     Private Sub mnuDemoAntiCollision2_Click(sender As Object, e As EventArgs) Handles mnuDemoAntiCollision2.Click
         ShowDemo(New demoAntiCollision2())
     End Sub
+
+    Private Sub mnuDemoMPX_Click(sender As Object, e As EventArgs) Handles mnuDemoMPX.Click
+        ShowDemo(New demoMPX())
+    End Sub
+
+    Private Sub mnuDemoMPX2_Click(sender As Object, e As EventArgs) Handles mnuDemoMPX2.Click
+        ShowDemo(New demoMPX2())
+    End Sub
 #End Region
 
 #Region "Helpers for the screens"

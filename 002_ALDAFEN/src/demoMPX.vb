@@ -462,11 +462,11 @@ Public Class demoMPX
 
         If optMUX_AMI2010_T4.Checked Then
             Dim data As Byte = 0
-            AsiRw.IOControl(ASI4API.IOMode.MODE_READ, data)
+            AsiRw.IOControl(ASI4API.IOMode.GetIOValue, data)
             ' This is a read-modify-write, so bits 2 and 3 (&HC) are set and the other bits keep
             ' the value just read.
             data = data Or &HC
-            AsiRw.IOControl(ASI4API.IOMode.MODE_WRITE, data)
+            AsiRw.IOControl(ASI4API.IOMode.SetIOValue, data)
         End If
 
         btnStart.Enabled = False
@@ -480,7 +480,7 @@ Public Class demoMPX
         MainForm.rbtnCmdSDMRFControlNormal.Checked = True
 
         ' RF出力を行うFlagをセット            
-        Flag = Flag And ASI4API.ModeFlag.CMD_RF
+        Flag = Flag And ASI4API.ModeFlag.RF_CONTINUE
         ' The And above keeps only the CMD_RF bit of the current flags and clears every other
         ' flag.
         AsiRw.SetMode(Mode, Flag)
@@ -534,7 +534,7 @@ Public Class demoMPX
         ' Only ModelIbc500 offers the AMI2010 type, and all other models offer 4ch or 16ch.
         ' Setting Checked fires CheckedChanged, which reapplies the channel limits.
         Select Case AsiRw.Model
-            Case ASI4API.AsiModel.ModelIbc500
+            Case ASI4API.AsiModel.ASI_MpxBase_Ami2010
                 optMUX_AMI2010_T4.Enabled = True
                 optMUX_AMI2010_T4.Checked = True
             Case Else

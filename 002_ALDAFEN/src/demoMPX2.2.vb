@@ -49,7 +49,6 @@ Partial Public Class demoMPX2
     Friend WithEvents gridCH03 As System.Windows.Forms.DataGridView
     Friend WithEvents gridCH02 As System.Windows.Forms.DataGridView
 
-    Dim TagList As TagItemList
     '
     Private Const m_HoldUidRows As Integer = 10        '保留するUIDの数 -1
     '
@@ -61,6 +60,15 @@ Partial Public Class demoMPX2
     Private Stat As StatVals
 
     Private zgPane As GraphPane
+    Private zgAvgTime As LineItem
+    Private zgErrTime As ErrorBarItem
+    Private zgGetCount As LineItem
+    Private SelectBox As BoxObj
+    Private m_SelectedCount As Integer
+    Private m_InventoryMode As Boolean
+    Private m_Mode As AlnoNex.Asi.ASI4API.ModeType
+    Private m_PowerMode As AlnoNex.Asi.ASI4API.ModeFlag
+    Private m_TrigUID As Long
 
     Private Sub UpdateListingUids()
         ' Update takes the latest UIDs together with the end time of the last inventory.
@@ -255,8 +263,8 @@ Partial Public Class demoMPX2
                 optMUX_T4.Checked = True
         End Select
 
-        ' IOL2100拡張
-        If AsiRw.DeviceType = ConnectionDevice.ASI_Iol2100Base Then
+        ' IOL2100拡張 (a TCP link goes through the network unit, the IOL2100 base)
+        If AsiRw.DeviceType = ConnectionDevice.TCP Then
             optMUX_IOL2100_T4.Enabled = True
         End If
 
@@ -366,6 +374,27 @@ Partial Public Class demoMPX2
         ' scale for the empty lists.
         zgPane.XAxis.Scale.Max = 20
         zgTimeChart.AxisChange()
+    End Sub
+
+    ''' <summary>
+    ''' Plots TimeOfUIDs per UID count: the average time (points), the min-max range (error bars)
+    ''' and, on Y2, the number of passes (a bar one X unit wide).
+    ''' </summary>
+    Private Sub Update_DetectTimeChart()
+        avgTimeList.Clear()
+        errTimeList.Clear()
+        getCountList.Clear()
+        Dim maxUids As Integer = 0
+        For Each ts As TimeStat In TimeOfUIDs.OrderBy(Function(t) t.UIDs)
+            avgTimeList.Add(ts.UIDs, ts.AvgTime)
+            errTimeList.Add(ts.UIDs, ts.MaxTime, ts.MinTime)
+            getCountList.Add(ts.UIDs - 0.5, ts.Count)
+            getCountList.Add(ts.UIDs + 0.5, 0)
+            maxUids = Math.Max(maxUids, ts.UIDs)
+        Next
+        zgPane.XAxis.Scale.Max = Math.Max(20, maxUids + 1)
+        zgTimeChart.AxisChange()
+        zgTimeChart.Refresh()
     End Sub
 
 End Class

@@ -242,7 +242,7 @@ Partial Public Class demoMPX2
         Me.zgTimeChart.AxisChange()
     End Sub
 
-    Private Sub lvTimeOfUids_SelectionChanged(sender As Object, e As EventArgs)
+    Private Sub lvTimeOfUids_SelectionChanged(sender As Object, e As EventArgs) Handles lvTimeOfUids.SelectionChanged
         Dim objStat As TimeStat
         Dim oItem = CType(lvTimeOfUids.SelectedItem, OLVListItem)
 

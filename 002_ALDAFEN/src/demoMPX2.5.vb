@@ -10,7 +10,7 @@ Imports BrightIdeasSoftware
 Partial Public Class demoMPX2
     Inherits System.Windows.Forms.Form
 
-    Public ReadOnly Property TagList As TagItemList = New TagItemList
+    Private ReadOnly Property TagList As TagItemList = New TagItemList
 
     Dim lvgGeneral As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("基本統計情報")
     Dim lvgLastUpdate As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("最終更新情報")
@@ -50,7 +50,7 @@ Partial Public Class demoMPX2
     ''' </summary>
     Dim m_chkCH() As CheckBox = New CheckBox(16) {}
     Dim m_optCH() As RadioButton = New RadioButton(16) {}
-    Dim m_lblCNT() As Label = New Label(16) {}
+    Dim m_lblCNT() As System.Windows.Forms.Label = New System.Windows.Forms.Label(16) {}
     Dim m_BlockMemory(256, 256) As Byte
     Dim m_BlockStatus(256) As Byte
     Dim m_UidRejectFlg As Integer = 0
@@ -120,7 +120,7 @@ Partial Public Class demoMPX2
         ClearHoldUids(True, -1, -1)
     End Sub
 
-    Private Sub optMUX_AMI2010_T4_Click(sender As Object, e As EventArgs) Handles optMUX_AMI2010_T4.Click
+    Private Sub optMUX_AMI2010_T4_Click(sender As Object, e As EventArgs) Handles optMUX_AMI2010_T4.Click, optMUX_IOL2100_T4.Click
         ctrlMUX()
         ClearHoldUids(True, -1, -1)
     End Sub
@@ -199,7 +199,7 @@ Partial Public Class demoMPX2
 
     End Sub
     Private Sub chkFlowMode_CheckedChanged(sender As Object, e As EventArgs) Handles chkFlowMode.CheckedChanged, tsmFlowMode.CheckedChanged
-
+        If sender Is tsmFlowMode Then chkFlowMode.Checked = tsmFlowMode.Checked Else tsmFlowMode.Checked = chkFlowMode.Checked
     End Sub
     Private Sub tsmBeepOnCompleted_Click(sender As Object, e As EventArgs) Handles tsmBeepOnCompleted.Click
 
@@ -266,9 +266,9 @@ Partial Public Class demoMPX2
             ' Read-modify-write: the port is read first so that OR 12 only adds bits 2 and 3
             ' (binary 1100) and every other output bit keeps its state.
             Dim h As Byte = 0
-            AsiRw.IOControl(IOMode.READ, h, 0)
+            AsiRw.IOControl(IOMode.GetIOValue, h, 0)
             h = h Or CByte(12)
-            AsiRw.IOControl(IOMode.SET, h, 0)
+            AsiRw.IOControl(IOMode.SetIOValue, h, 0)
         End If
 
         '''''' Enable process buttons
@@ -301,10 +301,10 @@ Partial Public Class demoMPX2
         AsiRw.GetMode(m_Mode, m_PowerMode, 0)
         If tsmFlowMode.Checked = True Then
             MainForm.rbtnCmdSDMRFControlContinue.Checked = True
-            m_PowerMode = ModeFlag.SLM_MODE
+            m_PowerMode = ModeFlag.RF_CONTINUE
         Else
             MainForm.rbtnCmdSDMRFControlNormal.Checked = True
-            m_PowerMode = ModeFlag.RW_MODE
+            m_PowerMode = ModeFlag.NORMAL_POWER
         End If
         AsiRw.SetMode(m_Mode, m_PowerMode, 0, 65535, 0, 0, False)
 

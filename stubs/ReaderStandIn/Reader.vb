@@ -75,6 +75,14 @@ Public Class Reader
                     m_ReportAdr = adr
                     Reply(adr)
                 Case &H75 : IOControl(adr, s, d)
+                Case &H91
+                    If s = &H21 Then
+                        ' the external channel switch (IOL2100): the channel is the antenna
+                        m_Antenna = d(2)
+                        Reply(adr)
+                    Else
+                        Refuse(adr, ERR_CMD)
+                    End If
                 Case &H78 : Iso15693(adr, s, d)
                 Case Else : Refuse(adr, ERR_CMD)
             End Select

@@ -1,0 +1,78 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>demoMPX2 and demoMPX, opened from MainForm's menu, against the stand-in (program.txt).</summary>
+<Collection("Program")>
+Public Class MultiplexerTests
+
+    Private ReadOnly P As ProgramFixture
+
+    Public Sub New(fixture As ProgramFixture)
+        P = fixture
+    End Sub
+
+    Private Sub TickChannels(demo As Form, ParamArray channels As Integer())
+        P.UI(Sub()
+                 For ch As Integer = 1 To 4
+                     CType(demo.Controls.Find("chkCH" & ch, True)(0), CheckBox).Checked = channels.Contains(ch)
+                 Next
+             End Sub)
+    End Sub
+
+    Private Function HeldUids(demo As ALDAFEN.demoMPX2, column As Integer) As String()
+        Return P.UI(Function() demo.gridUID.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(column).Value).
+                                   Where(Function(v) v IsNot Nothing).Select(Function(v) v.ToString()).Distinct().ToArray())
+    End Function
+
+    <Fact>
+    Public Sub Mpx2PassShowsEachTagOnItsChannelAndTheHoldListLoadsBack()
+        P.Connect()
+        Dim demo = P.OpenDemo(Of ALDAFEN.demoMPX2)("mnuDemoMPX2")
+        P.UI(Sub()
+                 demo.chkMUX_Enable.Checked = True
+                 demo.optMUX_T4.Checked = True
+                 ProgramFixture.RaiseClick(demo.optMUX_T4)
+             End Sub)
+        TickChannels(demo, 1, 2, 3)
+        P.UI(Sub() demo.btnStartAntiCollision.PerformClick())
+        Dim met As Boolean = P.WaitFor(Function() Enumerable.Range(0, 3).All(Function(c) demo.gridUID.Rows.Cast(Of DataGridViewRow)().Any(Function(r) r.Cells(c).Value IsNot Nothing)))
+        P.UI(Sub() demo.btnStopAntiCollision.PerformClick())
+        Assert.True(P.WaitFor(Function() demo.btnStartAntiCollision.Enabled))
+        Assert.True(met)
+        Assert.Equal({"E0040100000000A1"}, HeldUids(demo, 0))
+        Assert.Equal({"E004010000000022"}, HeldUids(demo, 1))
+        Assert.Equal({"E004010000000033"}, HeldUids(demo, 2))
+
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "mpx2-" & P.StandIn.Port & ".lst")
+        P.UI(Sub() demo.tcMain.SelectedTab = demo.tpHoldUIDs)
+        P.ClickLater(Sub() demo.btnSaveUID.PerformClick())
+        P.AnswerFileDialog(file)
+        Assert.True(P.WaitFor(Function() IO.File.Exists(file) AndAlso IO.File.ReadAllText(file).Contains("E004010000000033")))
+        P.UI(Sub() demo.btnClearUID.PerformClick())
+        Assert.Empty(HeldUids(demo, 2))
+        P.ClickLater(Sub() demo.btnLoadUID.PerformClick())
+        P.AnswerFileDialog(file)
+        Assert.True(P.WaitFor(Function() demo.optKeepUID.Checked))
+        Assert.Equal({"E004010000000022"}, HeldUids(demo, 1))
+        Assert.Equal({"E004010000000033"}, HeldUids(demo, 2))
+        IO.File.Delete(file)
+        P.CloseDemo(demo)
+        P.Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub MpxRunListsTheTagPerAntenna()
+        P.Connect()
+        Dim demo = P.OpenDemo(Of ALDAFEN.demoMPX)("mnuDemoMPX")
+        TickChannels(demo, 1, 2, 3)
+        P.UI(Sub() demo.btnStart.PerformClick())
+        Dim uids As Func(Of String()) = Function() demo.gridCH.Rows.Cast(Of DataGridViewRow)().Take(3).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+        Dim met As Boolean = P.WaitFor(Function() uids().SequenceEqual({"E0040100000000A1", "E004010000000022", "E004010000000033"}))
+        P.UI(Sub() demo.btnStop.PerformClick())
+        Assert.True(met, String.Join(",", P.UI(uids)))
+        Assert.Equal("3", P.UI(Function() demo.txtUidNum.Text))
+        P.CloseDemo(demo)
+        P.Disconnect()
+    End Sub
+
+End Class
