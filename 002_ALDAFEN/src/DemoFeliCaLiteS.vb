@@ -170,13 +170,13 @@ Public Class DemoFeliCaLiteS
 
             ' The RF field is switched on before polling and switched back off when no card
             ' answers.
-            mASI.SetMode(ModeType.TypeF, ModeFlag.Repeat, 0, &HFFFF, 0, 0, False)
+            mASI.SetMode(ModeType.COMMAND, ModeFlag.RF_CONTINUE, 0, &HFFFF, 0, 0, False)
             mASI.SetRFPower(True, 0)
             If Not Polling(mIDm, mPMm, &HFFFF) Then
                 lblPollMsg.Text = "カードを検出できませんでした。"
                 SetAsiEnabled(False)
                 btnGetStatus.Enabled = False
-                mASI.SetMode(ModeType.TypeF, ModeFlag.Off, 0, &HFFFF, 0, 0, False)
+                mASI.SetMode(ModeType.COMMAND, ModeFlag.NORMAL_POWER, 0, &HFFFF, 0, 0, False)
                 mASI.SetRFPower(False, 0)
                 Return
             End If
@@ -250,7 +250,7 @@ Public Class DemoFeliCaLiteS
 
         Try
             Me.Cursor = Cursors.WaitCursor
-            mASI.SetMode(ModeType.TypeF, ModeFlag.Off, 0, &HFFFF, 0, 0, False)
+            mASI.SetMode(ModeType.COMMAND, ModeFlag.NORMAL_POWER, 0, &HFFFF, 0, 0, False)
             mASI.SetRFPower(False, 0)
 
         Catch ex As Exception
@@ -467,7 +467,7 @@ Public Class DemoFeliCaLiteS
                 bary.AddRange(BitConverter.GetBytes(sWA))
                 bary.AddRange(BitConverter.GetBytes(sWM))
                 bary.Add(&H0)
-                bary.AddRange(New Byte(3) {})
+                bary.AddRange(New Byte(2) {})
 
                 If Not WriteWithoutEncryption(CByte(BlockAddress.MC), bary.ToArray()) Then
                     MessageBox.Show("メモリコンフィグレーションブロックに書き込めませんでした。", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -1019,7 +1019,7 @@ Public Class DemoFeliCaLiteS
         lst.AddRange(blockdata)
         lst.AddRange(modData)
         lst.AddRange(mWCNT)
-        lst.AddRange(New Byte(5) {})
+        lst.AddRange(New Byte(4) {})
         ' The target block and MAC_A go in one write command, target first, matching the order of
         ' the data in lst.
         Dim tgt = New Integer() {block, CByte(BlockAddress.MAC_A)}

@@ -218,6 +218,10 @@ Public Class MainForm
     Private Sub mnuDemoMPX2_Click(sender As Object, e As EventArgs) Handles mnuDemoMPX2.Click
         ShowDemo(New demoMPX2())
     End Sub
+
+    Private Sub mnuDemoFeliCaLiteS_Click(sender As Object, e As EventArgs) Handles mnuDemoFeliCaLiteS.Click
+        ShowDemo(New DemoFeliCaLiteS(AsiRw))
+    End Sub
 #End Region
 
 #Region "Helpers for the screens"

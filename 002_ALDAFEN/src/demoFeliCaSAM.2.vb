@@ -7,7 +7,7 @@ Partial Public Class demoFeliCaSAM
     ''' Takes the reader from MainForm and starts with empty card information, so no card data is
     ''' carried over from an earlier session.
     ''' </summary>
-    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AsiRw = MainForm.AsiRw
         FeliCaInfo = New FeliCaInformation
     End Sub

@@ -1,7 +1,7 @@
 ' Part of the reader stand-in: the reader's state and its answer to each command.
 Imports System.Threading
 
-Public Class Reader
+Partial Public Class Reader
     Private Const ACK As Byte = &H30
     Private Const NAK As Byte = &H31
     ' NAK error codes, as the library's GetStatusMessage names them
@@ -12,6 +12,9 @@ Public Class Reader
     Private Const ERR_BLOCKS As Byte = 76
     Private Const ERR_NO_UID As Byte = 77
     Private Const ERR_UID_NUM As Byte = 79
+    Private Const ERR_AUTH As Byte = 81
+    Private Const ERR_KEY_NOT_FOUND As Byte = 162
+    Private Const ERR_KEY_EXIST As Byte = 163
 
     Public ReadOnly Tags As List(Of Tag)
     Private ReadOnly m_File As TagFile
@@ -84,6 +87,9 @@ Public Class Reader
                         Refuse(adr, ERR_CMD)
                     End If
                 Case &H78 : Iso15693(adr, s, d)
+                Case &H73 : FeliCaCommand(adr, d)
+                Case &H81 : MultiCommand(adr, s, d)
+                Case &H82 : SamCommand(adr, s, d)
                 Case Else : Refuse(adr, ERR_CMD)
             End Select
         End SyncLock
@@ -341,7 +347,7 @@ Public Class Reader
         End Try
     End Sub
 
-    Private Shared Function Concat(ParamArray parts As Byte()()) As Byte()
+    Friend Shared Function Concat(ParamArray parts As Byte()()) As Byte()
         Return parts.SelectMany(Function(x) x).ToArray()
     End Function
 End Class

@@ -2,6 +2,8 @@
 ' One entry a line: a kind, then key=value fields; '#' starts a comment.
 '   reader  module=4001 version=318 date=240101 mux=4 sig=C0
 '   15693   uid=E004010000000001 ant=1 blocks=28 size=4 afi=00 dsfid=00 data=0011223344...
+'   felica  idm=0102030405060708 pmm=0120220427674EFF sc=0003 ant=1 blocks=16 data=...
+'   lites   idm=0112040506070809 ck=00112233445566778899AABBCCDDEEFF ckv=0001 ant=1 data=...
 Imports System.IO
 
 Public Class TagFile
@@ -27,6 +29,10 @@ Public Class TagFile
                     Next
                 Case "15693"
                     file.Tags.Add(New Tag15693(fields))
+                Case "felica"
+                    file.Tags.Add(New TagFeliCa(fields))
+                Case "lites"
+                    file.Tags.Add(New TagLiteS(fields))
                 Case Else
                     Throw New InvalidDataException("unknown tag kind: " & parts(0))
             End Select
@@ -96,4 +102,56 @@ Public Class Tag15693
     Public Function UidBytes() As Byte()
         Return BitConverter.GetBytes(Uid)
     End Function
+End Class
+
+''' <summary>A FeliCa card: IDm, PMm, system code and 16-byte blocks (read and written without encryption).</summary>
+Public Class TagFeliCa
+    Inherits Tag
+
+    Public IDm As Byte()
+    Public PMm As Byte()
+    Public SystemCode As Integer
+    Public Blocks As New Dictionary(Of Integer, Byte())
+
+    Public Sub New(fields As Dictionary(Of String, String), Optional defaultPmm As String = "0120220427674EFF", Optional defaultSc As String = "0003", Optional blockCount As Integer = 16)
+        MyBase.New(fields)
+        IDm = TagFile.HexBytes(Field(fields, "idm", "0102030405060708"))
+        PMm = TagFile.HexBytes(Field(fields, "pmm", defaultPmm))
+        SystemCode = Convert.ToInt32(Field(fields, "sc", defaultSc), 16)
+        Dim init As Byte() = TagFile.HexBytes(Field(fields, "data", ""))
+        For b As Integer = 0 To CInt(Field(fields, "blocks", CStr(blockCount))) - 1
+            Dim block(15) As Byte
+            If b * 16 < init.Length Then Array.Copy(init, b * 16, block, 0, Math.Min(16, init.Length - b * 16))
+            Blocks(b) = block
+        Next
+    End Sub
+End Class
+
+''' <summary>
+''' A FeliCa Lite-S card: S_PAD0-13 (the data), REG, and the system blocks RC, ID, CKV, CK, MC, WCNT,
+''' MAC_A, STATE with card key CK (ck=, ckv=, mc= in the tags file).
+''' </summary>
+Public Class TagLiteS
+    Inherits TagFeliCa
+
+    Public CK As Byte()
+    Public RC As Byte() = New Byte(15) {}
+    Public SK As Byte() = New Byte(15) {}
+    Public WCNT As Integer
+    Public Authenticated As Boolean
+
+    Public Sub New(fields As Dictionary(Of String, String))
+        MyBase.New(fields, "00F1000000014300", "88B4", 15)
+        CK = TagFile.HexBytes(Field(fields, "ck", "00112233445566778899AABBCCDDEEFF"))
+        Dim ckv(15) As Byte
+        TagFile.HexBytes(Field(fields, "ckv", "0000")).CopyTo(ckv, 0)
+        Blocks(&H86) = ckv
+        Dim mc(15) As Byte
+        TagFile.HexBytes(Field(fields, "mc", "FFFFFF00000000000000000000000000")).CopyTo(mc, 0)
+        Blocks(&H88) = mc
+        Dim id(15) As Byte
+        IDm.CopyTo(id, 0)
+        Blocks(&H82) = id
+        Blocks(&H92) = New Byte(15) {}
+    End Sub
 End Class

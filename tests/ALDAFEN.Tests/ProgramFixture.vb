@@ -100,6 +100,11 @@ Public Class ProgramFixture
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Calls a private method of a screen (an event handler with its arguments).</summary>
+    Public Shared Sub CallPrivate(screen As Object, name As String, ParamArray args As Object())
+        screen.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, args)
+    End Sub
+
     ''' <summary>A private member of a screen (a control or a field) by its name.</summary>
     Public Function Find(Of T)(screen As Form, name As String) As T
         Const flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
