@@ -158,10 +158,10 @@ Partial Public Class ASI4API
             ' passes its computed size here.
             recvLen = RecvPacket(timeOut, nOptLength)
             If recvLen < 0 Then Exit Do
-            ' Replies whose response code is &H64, &H66, &H67 or &H68 are skipped and reading
+            ' Reports (response code &H64, &H66, &H67, &H68 and the door unit's CUSTOM1) are skipped and reading
             ' continues. Each pass gets the full timeOut, so the total wait can be longer than
             ' timeOut.
-            If m_RecvBuff(2) <> &H64 And m_RecvBuff(2) <> &H66 And m_RecvBuff(2) <> &H67 And m_RecvBuff(2) <> &H68 Then
+            If m_RecvBuff(2) <> &H64 And m_RecvBuff(2) <> &H66 And m_RecvBuff(2) <> &H67 And m_RecvBuff(2) <> &H68 And m_RecvBuff(2) <> CUSTOM1 Then
                 readBuffer = m_RecvBuff
                 Exit Do
             End If

@@ -323,7 +323,11 @@ Partial Public Class ASI4API
                         ' result.
                         ret = -4
                     End If
+                    ' The tags found are reported while polling runs, so they are received now.
+                    If ret = 0 Then StartAsyncRecieve()
                 Else
+                    ' Commands other than &H4E are sent only with the receive stopped.
+                    If m_AsyncAlive Then StopAsyncRecieve()
                     writer.Write(BytesPollingStop)
                     ret = WriteCommand(&H71, _
                                        stream.GetBuffer(), _

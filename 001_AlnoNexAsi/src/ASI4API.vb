@@ -598,17 +598,24 @@ Partial Public Class ASI4API
     End If
 
     If type = PacketType.RX_PACKET Then
-      ' The response code sits at index 2 (RESPONSE_CODE). Codes &H65 to &H67 get only the raw
+      ' The response code sits at index 2 (RESPONSE_CODE). Codes &H65 and &H67 get only the raw
       ' notification above; any code not listed here returns without a typed callback.
       Select Case baPacket(2)
-        Case &H65, &H66, &H67
+        Case &H65, &H67
           Return
         Case &H64
-          If InventoryResponse Is Nothing Then Return
           ' The unit byte at index 1 and a UID taken from index 4 (RESPONSE_DATA) go to
-          ' InventoryResponse. For packets of 8 bytes or more, GetUid reads 8 bytes from index 4,
-          ' so the packet must hold at least 12 bytes or BitConverter throws.
-          InventoryResponse.Invoke(by(1), TagType.TAG_ISO15693, GetUid(by, 4))
+          ' InventoryResponse, and to InventoryAndFeliCaPollingResponse while combined polling
+          ' reports. For packets of 8 bytes or more, GetUid reads 8 bytes from index 4, so the
+          ' packet must hold at least 12 bytes or BitConverter throws.
+          If InventoryResponse IsNot Nothing Then InventoryResponse.Invoke(by(1), TagType.TAG_ISO15693, GetUid(by, 4))
+          If InventoryAndFeliCaPollingResponse IsNot Nothing Then InventoryAndFeliCaPollingResponse.Invoke(by(1), TagType.TAG_ISO15693, GetUid(by, 4))
+        Case &H66
+          ' A FeliCa card found by combined polling: its IDm from index 4.
+          If InventoryAndFeliCaPollingResponse IsNot Nothing Then InventoryAndFeliCaPollingResponse.Invoke(by(1), TagType.TAG_FeliCa, GetUid(by, 4))
+        Case CUSTOM1
+          ' The door unit's event: the event type and the door status.
+          CallCustomResponse(by(1), by(4), by(5))
         Case &H68
           If ISO180003M3_InventoryResponse IsNot Nothing Then
             ' The 18000-3M3 handler gets the whole trimmed packet and its length, not a parsed

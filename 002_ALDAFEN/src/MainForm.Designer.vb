@@ -29,6 +29,7 @@ Partial Class MainForm
         Me.mnuFlowMode = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoDoorLock = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoFeliCaLiteS = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoMPX2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoMPX = New System.Windows.Forms.ToolStripMenuItem()
@@ -102,7 +103,7 @@ Partial Class MainForm
         '
         'mnuDemo
         '
-        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision, Me.mnuDemoAntiCollision2, Me.mnuDemoMPX, Me.mnuDemoMPX2, Me.mnuDemoFeliCaLiteS})
+        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision, Me.mnuDemoAntiCollision2, Me.mnuDemoMPX, Me.mnuDemoMPX2, Me.mnuDemoFeliCaLiteS, Me.mnuDemoDoorLock})
         Me.mnuDemo.Name = "mnuDemo"
         Me.mnuDemo.Text = "デモ(&D)"
         '
@@ -170,6 +171,11 @@ Partial Class MainForm
         '
         Me.mnuDemoFeliCaLiteS.Name = "mnuDemoFeliCaLiteS"
         Me.mnuDemoFeliCaLiteS.Text = "FeliCa Lite-S"
+        '
+        'mnuDemoDoorLock
+        '
+        Me.mnuDemoDoorLock.Name = "mnuDemoDoorLock"
+        Me.mnuDemoDoorLock.Text = "電気錠 (ASI4000NET)"
         '
         'grpConnect
         '
@@ -447,6 +453,7 @@ Partial Class MainForm
     Friend WithEvents mnuFlowMode As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoDoorLock As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoFeliCaLiteS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoMPX2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoMPX As System.Windows.Forms.ToolStripMenuItem

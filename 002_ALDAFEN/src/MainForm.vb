@@ -222,6 +222,10 @@ Public Class MainForm
     Private Sub mnuDemoFeliCaLiteS_Click(sender As Object, e As EventArgs) Handles mnuDemoFeliCaLiteS.Click
         ShowDemo(New DemoFeliCaLiteS(AsiRw))
     End Sub
+
+    Private Sub mnuDemoDoorLock_Click(sender As Object, e As EventArgs) Handles mnuDemoDoorLock.Click
+        ShowDemo(New demoDoorLock())
+    End Sub
 #End Region
 
 #Region "Helpers for the screens"

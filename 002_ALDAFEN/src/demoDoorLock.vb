@@ -1,7 +1,7 @@
 Public Class demoDoorLock
 
     ''' <summary>
-    ''' Polling interval passed to InventoryAndFeliCaPolling, also reused as the event log cap.
+    ''' The event log cap (the polling interval is the 検出間隔 field).
     ''' </summary>
     Private Const DR_POLLING_INTERVAL As Integer = 200
 
@@ -191,7 +191,7 @@ Public Class demoDoorLock
         '--------------------------------------------------
         MainForm.AsiRw.InventoryAndFeliCaPollingResponse = AddressOf DoorLock_Handler
         ' The buttons toggle only when polling started with a return of 0.
-        If MainForm.AsiRw.InventoryAndFeliCaPolling(DR_POLLING_INTERVAL, 0) = 0 Then
+        If MainForm.AsiRw.InventoryAndFeliCaPolling(CInt(num15693InventoryCycle.Value), 0) = 0 Then
             btnDLDemoStart.Enabled = False
             btnDLDemoStop.Enabled = True
         End If
@@ -213,7 +213,7 @@ Public Class demoDoorLock
         Dim AddBool As Boolean
         ' The type prefix keeps a 15693 tag and a FeliCa tag with the same number as separate
         ' rows.
-        Dim sUID As String = MainForm.IIF(Type = AlnoNex.Asi.ASI4API.TagType.Iso15693, "15693 :", "FeliCa:") + MainForm.UID2Hex(Uid)
+        Dim sUID As String = MainForm.IIF(Type = AlnoNex.Asi.ASI4API.TagType.TAG_ISO15693, "15693 :", "FeliCa:") + MainForm.UID2Hex(Uid)
         Dim sValue As String = ""
         ' FeliCa tags pass no buffer, so their User Block column stays empty.
         If Not (buf Is Nothing) Then sValue = MainForm.strByte2HexStr(buf, " ")
@@ -255,7 +255,7 @@ Public Class demoDoorLock
                 ' different UID is handled at once.
                 If Uid <> LastUID Or (Now - TimeMem).TotalMilliseconds > (CType(numUnlockInterval.Value, UInt16) * 10 + 500) Then
                     Dim tgId As String = MainForm.UID2Hex(Uid)
-                    Dim tgNm As String = MainForm.IIF(Type = AlnoNex.Asi.ASI4API.TagType.Iso15693, "ISO/IEC15693", "FeliCa")
+                    Dim tgNm As String = MainForm.IIF(Type = AlnoNex.Asi.ASI4API.TagType.TAG_ISO15693, "ISO/IEC15693", "FeliCa")
                     AddDoorEvent("■TAGが検出されました " & tgNm & ":" & tgId, System.Drawing.Color.Green)
 
                     TimeMem = Now
@@ -267,10 +267,10 @@ Public Class demoDoorLock
                     ' restarted at the end of this block.
                     MainForm.AsiRw.InventoryAndFeliCaPolling(0, 0)
 
-                    If Type = AlnoNex.Asi.ASI4API.TagType.Iso15693 Then
+                    If Type = AlnoNex.Asi.ASI4API.TagType.TAG_ISO15693 Then
                         'UIDが一致しなかった場合に備えシーケンス制御
-                        MainForm.AsiRw.SetTagMode(AlnoNex.Asi.ASI4API.TagMode.Tag15693, 0)
-                        If MainForm.AsiRw.ReadMultiBlock(0, 20, buf, Uid, AlnoNex.Asi.ASI4API.OptionFlag.None, 0) = 0 Then
+                        MainForm.AsiRw.SetTagMode(AlnoNex.Asi.ASI4API.TagMode.ISO15693, 0)
+                        If MainForm.AsiRw.ReadMultiBlock(0, 20, buf, Uid, AlnoNex.Asi.ASI4API.OptionFlag.OPTION_DISABLE, 0) = 0 Then
                             MainForm.SetHexEditValue(flp15693DataHex, buf)
                             If UIDCheck(Uid, Type, buf) = True Then
                                 AddDoorEvent("■認証OK", System.Drawing.Color.Green)
@@ -304,7 +304,7 @@ Public Class demoDoorLock
                             tbResult.Text = "NG"
                         End If
                     End If
-                    MainForm.AsiRw.InventoryAndFeliCaPolling(DR_POLLING_INTERVAL, 0)
+                    MainForm.AsiRw.InventoryAndFeliCaPolling(CInt(num15693InventoryCycle.Value), 0)
                 End If
             Finally
                 AccessLock = False

@@ -32,6 +32,7 @@ Partial Public Class Reader
     Private m_IoValue As Byte = &HC
     Private m_Antenna As Integer = 1
     Private m_UidList As New List(Of Long)
+    Private m_DoorStatus As Byte
 
     Public Sub New(file As TagFile)
         m_File = file
@@ -87,6 +88,8 @@ Partial Public Class Reader
                         Refuse(adr, ERR_CMD)
                     End If
                 Case &H78 : Iso15693(adr, s, d)
+                Case &HF0 : SetDoorLock(adr, d)
+                Case &HF1 : Reply(adr, 0, m_DoorStatus)
                 Case &H73 : FeliCaCommand(adr, d)
                 Case &H81 : MultiCommand(adr, s, d)
                 Case &H82 : SamCommand(adr, s, d)
@@ -173,6 +176,26 @@ Partial Public Class Reader
             Case Else
                 Refuse(adr, ERR_PARAM)
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' The door unit: 1 locks, 2 unlocks (locks again after the door closes), 3 opens for good, 0 is
+    ''' "authentication NG" (buzzer only). Each change is reported before the ACK as the unit's
+    ''' custom frame F1 {event, status}: 4 locked, 5 unlocked. Status bit 0 unlocked, bit 1
+    ''' solenoid on, bit 3 lock when closed.
+    ''' </summary>
+    Private Sub SetDoorLock(adr As Byte, d As Byte())
+        Dim status As Byte = m_DoorStatus
+        Select Case d(0)
+            Case 1 : status = 0
+            Case 2 : status = &HB
+            Case 3 : status = &H3
+        End Select
+        If status <> m_DoorStatus Then
+            m_DoorStatus = status
+            m_Link.Send(adr, &HF1, {If(status = 0, CByte(4), CByte(5)), status})
+        End If
+        Reply(adr)
     End Sub
 
     ''' <summary>The antenna that an output value selects, for the multiplexer the tags file names.</summary>
@@ -328,6 +351,11 @@ Partial Public Class Reader
                         For Each l As Tag15693 In InField()
                             reports.Add(Concat({&H64}, l.UidBytes()))
                         Next
+                        If m_PollInterval > 0 Then
+                            For Each c As TagFeliCa In FeliCaInField()
+                                reports.Add(Concat({&H66}, c.IDm, c.PMm))
+                            Next
+                        End If
                     ElseIf m_Mode = &H60 Then
                         Dim first As Integer = m_ModeData(4), count As Integer = m_ModeData(5)
                         For Each l As Tag15693 In InField()
