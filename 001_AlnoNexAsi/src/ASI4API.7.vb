@@ -480,6 +480,8 @@ Exit_Function:
         HXS200 = 14
         ' a reader on a multiplexer base with the AMI2010 4-channel antenna switch
         ASI_MpxBase_Ami2010 = 15
+        ' an ISO15693-only reader
+        ASI4100 = 16
     End Enum
 
     Public Enum AsiModuleCode As UShort

@@ -29,6 +29,7 @@ Partial Class MainForm
         Me.mnuFlowMode = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDemoKeyIF = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoDoorLock = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoFeliCaLiteS = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDemoMPX2 = New System.Windows.Forms.ToolStripMenuItem()
@@ -103,7 +104,7 @@ Partial Class MainForm
         '
         'mnuDemo
         '
-        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision, Me.mnuDemoAntiCollision2, Me.mnuDemoMPX, Me.mnuDemoMPX2, Me.mnuDemoFeliCaLiteS, Me.mnuDemoDoorLock})
+        Me.mnuDemo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDemoAntTuner, Me.mnuDemoIOL2100, Me.mnuDemoTypeB, Me.mnuDemoScanWay, Me.mnuDemoFeliCaSAM, Me.mnuDemoISO15693, Me.mnuDemoInventoryRead, Me.mnuDemo15693ReadWriteTest, Me.mnuDemoAntiCollision, Me.mnuDemoAntiCollision2, Me.mnuDemoMPX, Me.mnuDemoMPX2, Me.mnuDemoFeliCaLiteS, Me.mnuDemoDoorLock, Me.mnuDemoKeyIF})
         Me.mnuDemo.Name = "mnuDemo"
         Me.mnuDemo.Text = "デモ(&D)"
         '
@@ -176,6 +177,11 @@ Partial Class MainForm
         '
         Me.mnuDemoDoorLock.Name = "mnuDemoDoorLock"
         Me.mnuDemoDoorLock.Text = "電気錠 (ASI4000NET)"
+        '
+        'mnuDemoKeyIF
+        '
+        Me.mnuDemoKeyIF.Name = "mnuDemoKeyIF"
+        Me.mnuDemoKeyIF.Text = "キーボードエミュレーター"
         '
         'grpConnect
         '
@@ -453,6 +459,7 @@ Partial Class MainForm
     Friend WithEvents mnuFlowMode As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDemoKeyIF As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoDoorLock As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoFeliCaLiteS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDemoMPX2 As System.Windows.Forms.ToolStripMenuItem

@@ -226,6 +226,10 @@ Public Class MainForm
     Private Sub mnuDemoDoorLock_Click(sender As Object, e As EventArgs) Handles mnuDemoDoorLock.Click
         ShowDemo(New demoDoorLock())
     End Sub
+
+    Private Sub mnuDemoKeyIF_Click(sender As Object, e As EventArgs) Handles mnuDemoKeyIF.Click
+        ShowDemo(New demoKeyIF())
+    End Sub
 #End Region
 
 #Region "Helpers for the screens"

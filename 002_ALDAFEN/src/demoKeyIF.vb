@@ -82,7 +82,7 @@ Public Class demoKeyIF
             NotifyIcon1.BalloonTipTitle = "ALDAFEN - RFIDキーボードエミュレーター"
             NotifyIcon1.BalloonTipText = "読み取りを開始します"
             NotifyIcon1.ShowBalloonTip(100)
-            AsiRw.SetMode(ASI4API.ModeType.SET_MODE_NORMAL, ASI4API.ModeFlag.NONE, 0, &HFFFF, 0, 0, False)
+            AsiRw.SetMode(ASI4API.ModeType.COMMAND, ASI4API.ModeFlag.NORMAL_POWER, 0, &HFFFF, 0, 0, False)
             If opt15693.Checked = True Then
                 ' For readers whose model text starts with ASI4300, the 15693 tag mode is not set
                 ' here.
@@ -132,13 +132,13 @@ Public Class demoKeyIF
         grp15693.Enabled = Not (ProcessEnabled)
         numWait.Enabled = Not (ProcessEnabled)
 
-        ' Which tag options a reader supports depends on its model. The ASI4501 to ASI4504 models
-        ' are the only ones that allow TypeA.
+        ' Which tag options a reader supports depends on its model. The HXP100/200 and HXS100/200 models
+        ' (module types 4001-4004) are the only ones that allow TypeA.
         If AsiRw.Model = ASI4API.AsiModel.ASI4100 Then
             optFeliCa.Enabled = False
             opt15693Felica.Enabled = False
             optTypeA.Enabled = False
-        ElseIf (AsiRw.Model = ASI4API.AsiModel.ASI4501) OrElse (AsiRw.Model = ASI4API.AsiModel.ASI4502) OrElse (AsiRw.Model = ASI4API.AsiModel.ASI4503) OrElse (AsiRw.Model = ASI4API.AsiModel.ASI4504) Then
+        ElseIf (AsiRw.Model = ASI4API.AsiModel.HXP100) OrElse (AsiRw.Model = ASI4API.AsiModel.HXP200) OrElse (AsiRw.Model = ASI4API.AsiModel.HXS100) OrElse (AsiRw.Model = ASI4API.AsiModel.HXS200) Then
             optFeliCa.Enabled = True
             opt15693Felica.Enabled = True
             optTypeA.Enabled = True
@@ -341,6 +341,9 @@ Public Class demoKeyIF
         If (ProcessEnabled = True) Then
             ' Invoke runs the output step on the form's thread, which owns the controls it reads.
             Me.Invoke(New SimpleDelegate(AddressOf Me.UpdateOnCompleted))
+        Else
+            ' stopped (or failed): the buttons and MainForm's log type come back
+            AsyncRunCommand()
         End If
 
     End Sub

@@ -314,7 +314,7 @@ Public Class demoTypeB
 
 
             txtVerifyP2Result.Text = "照合に成功しました。PIN1+PIN2照合で読み取り可能なデータを読み取ります。"
-            txtVerifyP1Result.Update()
+            txtVerifyP2Result.Update()
             Application.DoEvents()
 
             If (Read_DF1_EF02() = True) Then
@@ -426,7 +426,7 @@ Public Class demoTypeB
             ret = True
         Else
 
-            DispMethodResult("TypeB Command  Select File DF" & DF_Number.ToString(), "NG  " & "[" & Byte2HexString(wkBuff, 1, 3) & "]")
+            DispMethodResult("TypeB Command  Select File DF" & DF_Number.ToString(), "NG  " & "[" & Byte2HexString(wkBuff, 1, 2) & "]")
             ret = False
         End If
         Return (ret)
@@ -503,7 +503,7 @@ Public Class demoTypeB
                 DispMethodResult("TypeB Command  Select File EF :" & strEFID, "OK")
                 Return (True)
             Else
-                DispMethodResult("TypeB Command  Select File EF :" & strEFID, "NG  " & "[" & Byte2HexString(wkBuff, 1, 3) & "]")
+                DispMethodResult("TypeB Command  Select File EF :" & strEFID, "NG  " & "[" & Byte2HexString(wkBuff, 1, 2) & "]")
                 Return (False)
             End If
         End If
@@ -735,7 +735,7 @@ Public Class demoTypeB
         If (SelectDF(1) = False) Then
             Return (False)
         End If
-        If (SelectEF("0004") = False) Then
+        If (SelectEF("0003") = False) Then
             Return (False)
         End If
         If (ReadData(ReadBuffer, buffersize, 640) = False) Then

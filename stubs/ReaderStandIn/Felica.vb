@@ -80,14 +80,25 @@ Partial Public Class Reader
         End If
     End Sub
 
-    ''' <summary>0x81: multi-polling (01, IC set bit 0 = FeliCa) and release (02).</summary>
+    Private Function InFieldOf(Of T As Tag)() As T
+        Return Tags.OfType(Of T)().FirstOrDefault(Function(c) c.Antenna = 0 OrElse c.Antenna = m_Antenna)
+    End Function
+
+    ''' <summary>0x81: multi-polling (01; IC set bit 0 FeliCa, bit 1 Type A, bit 2 Type B) and release (02).</summary>
     Private Sub MultiCommand(adr As Byte, s As Byte, d As Byte())
         Select Case s
             Case &H1
                 Dim sc As Integer = d(3) * 256 + d(4)
                 Dim card = FeliCaInField().FirstOrDefault(Function(c) sc = &HFFFF OrElse c.SystemCode = sc)
+                Dim a As TagTypeA = InFieldOf(Of TagTypeA)()
+                Dim b As TagTypeB = InFieldOf(Of TagTypeB)()
                 If (d(2) And 1) <> 0 AndAlso card IsNot Nothing Then
                     Reply(adr, Concat({1, d(1), 1}, card.IDm, card.PMm))
+                ElseIf (d(2) And 2) <> 0 AndAlso a IsNot Nothing Then
+                    Reply(adr, Concat({1, d(1), 2}, a.Atqa, {a.Sak, CByte(a.Uid.Length)}, a.Uid))
+                ElseIf (d(2) And 4) <> 0 AndAlso b IsNot Nothing Then
+                    b.Reset()
+                    Reply(adr, Concat({1, d(1), 3}, b.Pupi.Take(12).ToArray(), {1, 0}))
                 Else
                     Refuse(adr, ERR_DETECT)
                 End If

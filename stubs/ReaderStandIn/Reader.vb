@@ -93,6 +93,7 @@ Partial Public Class Reader
                 Case &H73 : FeliCaCommand(adr, d)
                 Case &H81 : MultiCommand(adr, s, d)
                 Case &H82 : SamCommand(adr, s, d)
+                Case &H84 : TypeBCommand(adr, s, d)
                 Case Else : Refuse(adr, ERR_CMD)
             End Select
         End SyncLock
@@ -215,7 +216,7 @@ Partial Public Class Reader
         Dim r As New List(Of Tag15693)
         For Each t As Tag In Tags
             Dim l As Tag15693 = TryCast(t, Tag15693)
-            If l IsNot Nothing AndAlso (l.Antenna = 0 OrElse l.Antenna = m_Antenna) Then r.Add(l)
+            If l IsNot Nothing AndAlso (l.AntennaNow() = 0 OrElse l.AntennaNow() = m_Antenna) Then r.Add(l)
         Next
         Return r
     End Function

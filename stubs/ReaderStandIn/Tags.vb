@@ -4,6 +4,9 @@
 '   15693   uid=E004010000000001 ant=1 blocks=28 size=4 afi=00 dsfid=00 data=0011223344...
 '   felica  idm=0102030405060708 pmm=0120220427674EFF sc=0003 ant=1 blocks=16 data=...
 '   lites   idm=0112040506070809 ck=00112233445566778899AABBCCDDEEFF ckv=0001 ant=1 data=...
+'   typea   uid=04A1B2C3D4E5F6 atqa=4400 sak=00 ant=1
+'   typeb   pupi=... pin1=1234 pin2=5678 MF.2F01=<hex> DF1.0001=<hex>*880 ... (files by DF and EF id, *size zero-fills)
+'   15693   ... path=1,2 step=1500   (moves in front of the antennas in turn, step ms each)
 Imports System.IO
 
 Public Class TagFile
@@ -33,6 +36,10 @@ Public Class TagFile
                     file.Tags.Add(New TagFeliCa(fields))
                 Case "lites"
                     file.Tags.Add(New TagLiteS(fields))
+                Case "typea"
+                    file.Tags.Add(New TagTypeA(fields))
+                Case "typeb"
+                    file.Tags.Add(New TagTypeB(fields))
                 Case Else
                     Throw New InvalidDataException("unknown tag kind: " & parts(0))
             End Select
@@ -85,8 +92,20 @@ Public Class Tag15693
     Public DsfidLocked As Boolean
     Public Quiet As Boolean
 
+    Private ReadOnly m_Path As Integer()
+    Private ReadOnly m_Step As Integer
+    Private Shared ReadOnly Started As Date = Date.Now
+
+    ''' <summary>The antenna the label is in front of now (it may move along its path).</summary>
+    Public Function AntennaNow() As Integer
+        If m_Path.Length = 0 Then Return Antenna
+        Return m_Path(CInt((Date.Now - Started).TotalMilliseconds \ m_Step) Mod m_Path.Length)
+    End Function
+
     Public Sub New(fields As Dictionary(Of String, String))
         MyBase.New(fields)
+        m_Path = Field(fields, "path", "").Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(a) CInt(a)).ToArray()
+        m_Step = CInt(Field(fields, "step", "1500"))
         Uid = Convert.ToInt64(Field(fields, "uid", "E004010000000001"), 16)
         BlockCount = CInt(Field(fields, "blocks", "28"))
         BlockSize = CInt(Field(fields, "size", "4"))
@@ -153,5 +172,61 @@ Public Class TagLiteS
         IDm.CopyTo(id, 0)
         Blocks(&H82) = id
         Blocks(&H92) = New Byte(15) {}
+    End Sub
+End Class
+
+''' <summary>An ISO14443 Type A card: UID, ATQA, SAK (multi-polling only).</summary>
+Public Class TagTypeA
+    Inherits Tag
+
+    Public Uid As Byte()
+    Public Atqa As Byte()
+    Public Sak As Byte
+
+    Public Sub New(fields As Dictionary(Of String, String))
+        MyBase.New(fields)
+        Uid = TagFile.HexBytes(Field(fields, "uid", "04A1B2C3D4E5F6"))
+        Atqa = TagFile.HexBytes(Field(fields, "atqa", "4400"))
+        Sak = Convert.ToByte(Field(fields, "sak", "00"), 16)
+    End Sub
+End Class
+
+''' <summary>
+''' An ISO14443 Type B card with an ISO7816 file system: DFs by AID (DF1 A0 00 00 02 31 01, DF2 ...31 02,
+''' DF3 ...48 03), EFs by id, PIN1/PIN2 behind MF EF 0001/0002 with a retry count. DF1 needs PIN1,
+''' DF1 EF 0002/0006 and DF2 need PIN2.
+''' </summary>
+Public Class TagTypeB
+    Inherits Tag
+
+    Public Pupi As Byte()
+    Public Pins As New Dictionary(Of String, String)
+    Public Tries As New Dictionary(Of String, Integer)
+    Public Files As New Dictionary(Of String, Byte())(StringComparer.OrdinalIgnoreCase)
+    Public CurrentDF As String = "MF"
+    Public CurrentEF As String
+    Public Verified As New HashSet(Of String)
+
+    Public Sub New(fields As Dictionary(Of String, String))
+        MyBase.New(fields)
+        Pupi = TagFile.HexBytes(Field(fields, "pupi", "0102030405060708090A0B0C"))
+        Pins("0001") = Field(fields, "pin1", "1234")
+        Pins("0002") = Field(fields, "pin2", "5678")
+        For Each kv In fields
+            ' hex[*size]: the file's bytes, zero-filled to size
+            Dim parts As String() = kv.Value.Split("*"c)
+            If kv.Key.Contains(".") Then Files(kv.Key) = TagFile.HexBytes(parts(0)).Concat(New Byte(Math.Max(0, If(parts.Length > 1, CInt(parts(1)), 0) - parts(0).Length \ 2) - 1) {}).ToArray()
+        Next
+        Reset()
+    End Sub
+
+    ''' <summary>A new session: MF selected, no PIN verified.</summary>
+    Public Sub Reset()
+        CurrentDF = "MF"
+        CurrentEF = Nothing
+        Verified.Clear()
+        For Each k As String In Pins.Keys
+            If Not Tries.ContainsKey(k) Then Tries(k) = 3
+        Next
     End Sub
 End Class

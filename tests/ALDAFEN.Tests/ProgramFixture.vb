@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.Threading
 Imports System.Windows.Forms
 Imports Xunit
@@ -22,6 +23,18 @@ Public Class ProgramFixture
             MyBase.New(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "program.txt"))
         End Sub
     End Class
+
+    ''' <summary>A window manager on the X display, so that windows get the keyboard focus.</summary>
+    Private ReadOnly m_WindowManager As Process = StartWindowManager()
+
+    Private Shared Function StartWindowManager() As Process
+        Try
+            Dim info As New ProcessStartInfo("twm") With {.UseShellExecute = False, .RedirectStandardError = True}
+            Return Process.Start(info)
+        Catch ex As System.ComponentModel.Win32Exception
+            Return Nothing
+        End Try
+    End Function
 
     Public Sub New()
         ' The program's settings, as the shipped ALDAFEN.ini has them: unit search on this machine.
@@ -92,7 +105,7 @@ Public Class ProgramFixture
 
     Public Sub CloseDemo(demo As Form)
         UI(Sub() demo.Close())
-        If Not WaitFor(Function() Application.OpenForms.Count = 1) Then Throw New TimeoutException("the screen did not close")
+        If Not WaitFor(Function() Application.OpenForms.Count = 1) Then Throw New TimeoutException("the screen did not close: " & String.Join(", ", UI(Function() Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & "/" & f.Text & "/" & If(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f), "")).ToArray())))
     End Sub
 
     ''' <summary>Clicks a control the screen keeps hidden (its Click handler runs as for a visible one).</summary>
@@ -153,6 +166,7 @@ Public Class ProgramFixture
         Catch
         End Try
         StandIn.Dispose()
+        If m_WindowManager IsNot Nothing Then m_WindowManager.Kill()
         If Not m_IniExisted Then IO.File.Delete(m_IniFile)
     End Sub
 End Class
