@@ -846,8 +846,8 @@ Partial Public Class ASI4API
                             True, _
                             0)
         If ret = 0 Then
-            ' The reply must carry 2 in byte 3 and &H9E in byte 4, otherwise -4 is returned.
-            If result(4) <> &H9ES OrElse result(3) <> &H2S Then
+            ' The reply must carry 2 in byte 3 and &HE2 (the echo) in byte 4, otherwise -4 is returned.
+            If result(4) <> &HE2S OrElse result(3) <> &H2S Then
                 ret = -4
             End If
         End If

@@ -419,7 +419,7 @@ Partial Public Class ASI4API
         Select Case SubCmd
           Case &H0 : strMsg = "78(00):Path Through Command"
           Case &H1 : strMsg = "78(01):Inventory"
-          Case &H2 : strMsg = "78(01):StayQuiet"
+          Case &H2 : strMsg = "78(02):StayQuiet"
           Case &HF0 : strMsg = "78(F0):Inventory2"
           Case &HF1 : strMsg = "78(F1):Inventory2Async"
           Case &H20 : strMsg = "78(20):ReadSingleBlock"

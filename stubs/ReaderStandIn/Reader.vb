@@ -33,6 +33,11 @@ Partial Public Class Reader
     Private m_Antenna As Integer = 1
     Private m_UidList As New List(Of Long)
     Private m_DoorStatus As Byte
+    Private m_RfType As Byte
+    Private m_BaudRate As String = "38400"
+    Private m_Gain As Byte
+    Private ReadOnly m_Memory(&HFFFF) As Byte
+    Private ReadOnly m_ProtocolParams As New Dictionary(Of Integer, Byte)
 
     Public Sub New(file As TagFile)
         m_File = file
@@ -68,6 +73,12 @@ Partial Public Class Reader
                 Case &H4F : GetControl(adr, s, d)
                 Case &H4D : Reply(adr, 0, CByte(Convert.ToInt32(m_File.Setting("sig", "C0"), 16)))
                 Case &H42 : Reply(adr)
+                Case &H7B
+                    m_BaudRate = Text.Encoding.ASCII.GetString(d)
+                    Reply(adr)
+                Case &HA0
+                    If s = 5 Then m_Gain = d(1)
+                    Reply(adr)
                 Case &H6F
                     m_Interval = d(0) * 256 + d(1)
                     Reply(adr)
@@ -125,6 +136,28 @@ Partial Public Class Reader
             Case &H9F
                 m_Mode = 0
                 Reply(adr, &H9F)
+            Case &HA0
+                m_RfType = d(1)
+                Reply(adr, &HA0, d(1))
+            Case &HE0, &HE4
+                ' save the parameters (kept while running)
+                Reply(adr, s)
+            Case &HE1
+                If d(1) <> 0 Then
+                    Array.Clear(m_Memory, 0, m_Memory.Length)
+                    m_ProtocolParams.Clear()
+                End If
+                Reply(adr, s)
+            Case &HE2
+                If d(1) = &H80 AndAlso d.Length = 5 Then
+                    m_ProtocolParams(d(2) * 256 + d(3)) = d(4)
+                Else
+                    Array.Copy(d, 4, m_Memory, d(1) + d(2) * 256, d(3))
+                End If
+                Reply(adr, s, 0)
+            Case &HE3
+                m_ProtocolParams(d(1) * 256 + d(2)) = d(3)
+                Reply(adr, s)
             Case Else
                 Refuse(adr, ERR_CMD)
         End Select
@@ -154,6 +187,14 @@ Partial Public Class Reader
             Case &H92
                 Dim m As Integer = Convert.ToInt32(m_File.Setting("module", "4001"), 16)
                 Reply(adr, &H92, CByte(m >> 8), CByte(m And &HFF))
+            Case &HA0
+                Reply(adr, &HA0, m_RfType)
+            Case &HE2
+                Reply(adr, Concat({s}, m_Memory.Skip(d(1) + d(2) * 256).Take(d(3)).ToArray()))
+            Case &HE3
+                Dim v As Byte = 0
+                m_ProtocolParams.TryGetValue(d(1) * 256 + d(2), v)
+                Reply(adr, s, d(1), d(2), v)
             Case Else
                 Refuse(adr, ERR_CMD)
         End Select
@@ -231,6 +272,21 @@ Partial Public Class Reader
                     Refuse(adr, ERR_DETECT)
                 Else
                     Reply(adr, Concat({1, found.Dsfid}, found.UidBytes()))
+                End If
+                Return
+            Case &H0
+                ' raw ISO15693 frame: sof(2) option, flags, command, [UID when addressed], parameters
+                Dim f As Byte() = d.Skip(4).ToArray()
+                Dim target As Tag15693 = If((f(0) And &H20) <> 0, InField().FirstOrDefault(Function(l) l.Uid = BitConverter.ToInt64(f, 2)), InField().FirstOrDefault())
+                Dim at As Integer = If((f(0) And &H20) <> 0, 10, 2)
+                If target Is Nothing Then
+                    Refuse(adr, ERR_DETECT)
+                ElseIf f(1) = &H1 Then
+                    Reply(adr, Concat({0, 0, target.Dsfid}, target.UidBytes()))
+                ElseIf f(1) = &H20 AndAlso f(at) < target.BlockCount Then
+                    Reply(adr, Concat({0, 0}, target.Memory.Skip(f(at) * target.BlockSize).Take(target.BlockSize).ToArray()))
+                Else
+                    Reply(adr, 0, 1, &HF)
                 End If
                 Return
             Case &HF0, &HF1

@@ -44,6 +44,8 @@ Public Class ReaderTests
             Dim asi As New ASI4API()
             Assert.Equal(AsiModel.HXP100, asi.Open(tty, 38400))
             Assert.Equal(ConnectionDevice.SERIAL, asi.DeviceType)
+            asi.ControlDTR(False)
+            asi.ControlDTR(True)
             Dim uid As Long
             Assert.Equal(0, asi.Inventory(uid))
             asi.Close()
