@@ -96,7 +96,7 @@ Partial Public Class Reader
                         m_Antenna = d(2)
                         Reply(adr)
                     Else
-                        Refuse(adr, ERR_CMD)
+                        Iso7816Command(adr, s, d)
                     End If
                 Case &H78 : Iso15693(adr, s, d)
                 Case &HF0 : SetDoorLock(adr, d)
@@ -105,6 +105,8 @@ Partial Public Class Reader
                 Case &H81 : MultiCommand(adr, s, d)
                 Case &H82 : SamCommand(adr, s, d)
                 Case &H84 : TypeBCommand(adr, s, d)
+                Case &H83 : TypeACommand(adr, s, d)
+                Case &H85 : SriCommand(adr, s, d)
                 Case Else : Refuse(adr, ERR_CMD)
             End Select
         End SyncLock

@@ -4,7 +4,9 @@
 '   15693   uid=E004010000000001 ant=1 blocks=28 size=4 afi=00 dsfid=00 data=0011223344...
 '   felica  idm=0102030405060708 pmm=0120220427674EFF sc=0003 ant=1 blocks=16 data=...
 '   lites   idm=0112040506070809 ck=00112233445566778899AABBCCDDEEFF ckv=0001 ant=1 data=...
-'   typea   uid=04A1B2C3D4E5F6 atqa=4400 sak=00 ant=1
+'   typea   uid=04A1B2C3D4E5F6 atqa=4400 sak=00 keya=FFFFFFFFFFFF keyb=... ant=1 data=<16-byte blocks>
+'   sri     uid=D002... ant=1 data=<4-byte blocks>
+'   iso7816 atr=3B... apdu.00A4040000=9000 ...   (the contact slot: ATR and the answer to each APDU)
 '   typeb   pupi=... pin1=1234 pin2=5678 MF.2F01=<hex> DF1.0001=<hex>*880 ... (files by DF and EF id, *size zero-fills)
 '   15693   ... path=1,2 step=1500   (moves in front of the antennas in turn, step ms each)
 Imports System.IO
@@ -40,6 +42,10 @@ Public Class TagFile
                     file.Tags.Add(New TagTypeA(fields))
                 Case "typeb"
                     file.Tags.Add(New TagTypeB(fields))
+                Case "sri"
+                    file.Tags.Add(New TagSri(fields))
+                Case "iso7816"
+                    file.Tags.Add(New TagIso7816(fields))
                 Case Else
                     Throw New InvalidDataException("unknown tag kind: " & parts(0))
             End Select
@@ -182,12 +188,18 @@ Public Class TagTypeA
     Public Uid As Byte()
     Public Atqa As Byte()
     Public Sak As Byte
+    Public KeyA, KeyB As Byte()
+    Public Memory(64 * 16 - 1) As Byte
+    Public AuthSector As Integer = -1
 
     Public Sub New(fields As Dictionary(Of String, String))
         MyBase.New(fields)
         Uid = TagFile.HexBytes(Field(fields, "uid", "04A1B2C3D4E5F6"))
         Atqa = TagFile.HexBytes(Field(fields, "atqa", "4400"))
         Sak = Convert.ToByte(Field(fields, "sak", "00"), 16)
+        KeyA = TagFile.HexBytes(Field(fields, "keya", "FFFFFFFFFFFF"))
+        KeyB = TagFile.HexBytes(Field(fields, "keyb", "FFFFFFFFFFFF"))
+        TagFile.HexBytes(Field(fields, "data", "")).CopyTo(Memory, 0)
     End Sub
 End Class
 
@@ -206,12 +218,16 @@ Public Class TagTypeB
     Public CurrentDF As String = "MF"
     Public CurrentEF As String
     Public Verified As New HashSet(Of String)
+    ' block memory for the Type B read and write commands, and their timing parameters
+    Public Memory(1023) As Byte
+    Public Params As Byte() = {0, 0, 0, 0}
 
     Public Sub New(fields As Dictionary(Of String, String))
         MyBase.New(fields)
         Pupi = TagFile.HexBytes(Field(fields, "pupi", "0102030405060708090A0B0C"))
         Pins("0001") = Field(fields, "pin1", "1234")
         Pins("0002") = Field(fields, "pin2", "5678")
+        TagFile.HexBytes(Field(fields, "mem", "")).CopyTo(Memory, 0)
         For Each kv In fields
             ' hex[*size]: the file's bytes, zero-filled to size
             Dim parts As String() = kv.Value.Split("*"c)
@@ -227,6 +243,36 @@ Public Class TagTypeB
         Verified.Clear()
         For Each k As String In Pins.Keys
             If Not Tries.ContainsKey(k) Then Tries(k) = 3
+        Next
+    End Sub
+End Class
+
+''' <summary>An ST SRI card: 64-bit UID and 4-byte blocks.</summary>
+Public Class TagSri
+    Inherits Tag
+
+    Public Uid As Long
+    Public Memory(127) As Byte
+
+    Public Sub New(fields As Dictionary(Of String, String))
+        MyBase.New(fields)
+        Uid = Convert.ToInt64(Field(fields, "uid", "D002000000000001"), 16)
+        TagFile.HexBytes(Field(fields, "data", "")).CopyTo(Memory, 0)
+    End Sub
+End Class
+
+''' <summary>The card in the ISO7816 contact slot: its ATR and the answer to each APDU (apdu.HEX=HEX).</summary>
+Public Class TagIso7816
+    Inherits Tag
+
+    Public Atr As Byte()
+    Public Answers As New Dictionary(Of String, Byte())(StringComparer.OrdinalIgnoreCase)
+
+    Public Sub New(fields As Dictionary(Of String, String))
+        MyBase.New(fields)
+        Atr = TagFile.HexBytes(Field(fields, "atr", "3B00"))
+        For Each kv In fields.Where(Function(f) f.Key.StartsWith("apdu.", StringComparison.OrdinalIgnoreCase))
+            Answers(kv.Key.Substring(5)) = TagFile.HexBytes(kv.Value)
         Next
     End Sub
 End Class

@@ -7,14 +7,115 @@ Partial Public Class Reader
 
     Private Sub TypeBCommand(adr As Byte, s As Byte, d As Byte())
         Dim card As TagTypeB = InFieldOf(Of TagTypeB)()
-        If s <> 0 OrElse card Is Nothing Then
-            Refuse(adr, If(s <> 0, ERR_CMD, ERR_DETECT))
+        If card Is Nothing Then
+            Refuse(adr, ERR_DETECT)
             Return
         End If
+        Select Case s
+            Case &H20
+                Reply(adr, Concat({s, d(4)}, card.Memory.Skip((d(2) * 256 + d(3)) * 4).Take(d(4)).ToArray()))
+                Return
+            Case &H21
+                Array.Copy(d, 4, card.Memory, (d(1) * 256 + d(2)) * 4, d(3))
+                Reply(adr, s)
+                Return
+            Case &HEE
+                card.Params = d.Skip(1).Take(4).ToArray()
+                Reply(adr, s)
+                Return
+            Case &HEF
+                Reply(adr, Concat({s}, card.Params))
+                Return
+            Case Is <> 0
+                Refuse(adr, ERR_CMD)
+                Return
+        End Select
         Dim pcb As Byte = d(4)
         Dim command As Byte() = d.Skip(5).ToArray()
         Dim r As Byte() = Apdu(card, command)
         Reply(adr, Concat({0, pcb}, r))
+    End Sub
+
+    ''' <summary>Type A (83): raw READ (30), read, write, write 4 bytes, and key A/B authentication of a sector.</summary>
+    Private Sub TypeACommand(adr As Byte, s As Byte, d As Byte())
+        Dim card As TagTypeA = InFieldOf(Of TagTypeA)()
+        If card Is Nothing Then
+            Refuse(adr, ERR_DETECT)
+            Return
+        End If
+        Dim block As Integer = If(s = &H20, d(2), d(1))
+        Select Case s
+            Case &H0
+                If d(4) <> &H30 Then
+                    Refuse(adr, ERR_CMD)
+                Else
+                    Reply(adr, Concat({s}, card.Memory.Skip(d(5) * 16).Take(16).ToArray()))
+                End If
+            Case &H23
+                Dim key As Byte() = d.Skip(3).Take(6).ToArray()
+                If key.SequenceEqual(If(d(1) = &H60, card.KeyA, card.KeyB)) Then
+                    card.AuthSector = d(2) \ 4
+                    Reply(adr, s)
+                Else
+                    card.AuthSector = -1
+                    Refuse(adr, ERR_AUTH)
+                End If
+            Case &H20, &H21, &H22
+                If block \ 4 <> card.AuthSector Then
+                    Refuse(adr, ERR_AUTH)
+                ElseIf s = &H20 Then
+                    Reply(adr, Concat({s, 16}, card.Memory.Skip(block * 16).Take(16).ToArray()))
+                Else
+                    Array.Copy(d, 2, card.Memory, block * 16, If(s = &H21, 16, 4))
+                    Reply(adr, s)
+                End If
+            Case Else
+                Refuse(adr, ERR_CMD)
+        End Select
+    End Sub
+
+    ''' <summary>ST SRI (85): polling, read a 4-byte block, write one (answered with the block read back).</summary>
+    Private Sub SriCommand(adr As Byte, s As Byte, d As Byte())
+        Dim card As TagSri = InFieldOf(Of TagSri)()
+        If card Is Nothing Then
+            Refuse(adr, ERR_DETECT)
+            Return
+        End If
+        Select Case s
+            Case &H1
+                Reply(adr, Concat({s, 0}, BitConverter.GetBytes(card.Uid)))
+            Case &H20
+                Reply(adr, Concat({s}, card.Memory.Skip(d(2) * 4).Take(4).ToArray()))
+            Case &H21
+                Array.Copy(d, 2, card.Memory, d(1) * 4, 4)
+                Reply(adr, Concat({s}, card.Memory.Skip(d(1) * 4).Take(4).ToArray()))
+            Case Else
+                Refuse(adr, ERR_CMD)
+        End Select
+    End Sub
+
+    ''' <summary>ISO7816 slot (91): APDU (00), activate with the ATR (01), deactivate (02); data as length (2, BE) and bytes.</summary>
+    Private Sub Iso7816Command(adr As Byte, s As Byte, d As Byte())
+        Dim card As TagIso7816 = Tags.OfType(Of TagIso7816)().FirstOrDefault()
+        If card Is Nothing Then
+            Refuse(adr, ERR_DETECT)
+            Return
+        End If
+        Dim r As Byte()
+        Select Case s
+            Case &H0
+                Dim apdu As String = BitConverter.ToString(d, 5, d(3) * 256 + d(4)).Replace("-", "")
+                r = If(card.Answers.ContainsKey(apdu), card.Answers(apdu), New Byte() {&H6D, 0})
+            Case &H1
+                r = card.Atr
+            Case &H2
+                Reply(adr, s)
+                Return
+            Case Else
+                Refuse(adr, ERR_CMD)
+                Return
+        End Select
+        Reply(adr, Concat({s, CByte(r.Length >> 8), CByte(r.Length And &HFF)}, r))
     End Sub
 
     ''' <summary>SELECT (MF, EF by id, DF by name), VERIFY (with or without the PIN), READ BINARY.</summary>
