@@ -107,6 +107,7 @@ Partial Public Class Reader
                 Case &H84 : TypeBCommand(adr, s, d)
                 Case &H83 : TypeACommand(adr, s, d)
                 Case &H85 : SriCommand(adr, s, d)
+                Case &H86 : M3Command(adr, s, d)
                 Case Else : Refuse(adr, ERR_CMD)
             End Select
         End SyncLock

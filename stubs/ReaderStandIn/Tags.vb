@@ -7,6 +7,7 @@
 '   typea   uid=04A1B2C3D4E5F6 atqa=4400 sak=00 keya=FFFFFFFFFFFF keyb=... ant=1 data=<16-byte blocks>
 '   sri     uid=D002... ant=1 data=<4-byte blocks>
 '   iso7816 atr=3B... apdu.00A4040000=9000 ...   (the contact slot: ATR and the answer to each APDU)
+'   m3      epc=3000... tid=E280... handle=0001 user=... kill=00000000 access=00000000 ant=1
 '   typeb   pupi=... pin1=1234 pin2=5678 MF.2F01=<hex> DF1.0001=<hex>*880 ... (files by DF and EF id, *size zero-fills)
 '   15693   ... path=1,2 step=1500   (moves in front of the antennas in turn, step ms each)
 Imports System.IO
@@ -46,6 +47,8 @@ Public Class TagFile
                     file.Tags.Add(New TagSri(fields))
                 Case "iso7816"
                     file.Tags.Add(New TagIso7816(fields))
+                Case "m3"
+                    file.Tags.Add(New TagM3(fields))
                 Case Else
                     Throw New InvalidDataException("unknown tag kind: " & parts(0))
             End Select
@@ -275,4 +278,41 @@ Public Class TagIso7816
             Answers(kv.Key.Substring(5)) = TagFile.HexBytes(kv.Value)
         Next
     End Sub
+End Class
+
+''' <summary>An ISO18000-3 Mode 3 tag: memory banks 0 (kill and access passwords), 1 (EPC), 2 (TID), 3 (user), a handle.</summary>
+Public Class TagM3
+    Inherits Tag
+
+    Public Banks As Byte()() = New Byte(3)() {}
+    Public Handle As Byte()
+    Public Locked As Boolean
+    Public Killed As Boolean
+
+    Public Sub New(fields As Dictionary(Of String, String))
+        MyBase.New(fields)
+        Banks(0) = TagFile.HexBytes(Field(fields, "kill", "00000000") & Field(fields, "access", "00000000"))
+        Banks(1) = TagFile.HexBytes(Field(fields, "epc", "300000000000000000000001"))
+        Banks(2) = TagFile.HexBytes(Field(fields, "tid", "E28011000000000000000001"))
+        Banks(3) = TagFile.HexBytes(Field(fields, "user", "0000000000000000"))
+        Handle = TagFile.HexBytes(Field(fields, "handle", "0001"))
+    End Sub
+
+    ''' <summary>The tag's name as an id type puts it on the wire: EPC with its length (1, and 0), TID (2), handle (4).</summary>
+    Public Function Id(idType As Byte) As Byte()
+        If idType = 2 Then Return Banks(2).Take(12).ToArray()
+        If idType = 4 Then Return Handle
+        Return Reader.Concat({CByte(Banks(1).Length)}, Banks(1))
+    End Function
+
+    ''' <summary>The kill (offset 0) or access (offset 4) password.</summary>
+    Public Function Password(offset As Integer) As Byte()
+        Return Banks(0).Skip(offset).Take(4).ToArray()
+    End Function
+
+    ''' <summary>Words of a bank, or Nothing past its end.</summary>
+    Public Function Read(bank As Integer, address As Integer, words As Integer) As Byte()
+        If bank > 3 OrElse (address + words) * 2 > Banks(bank).Length Then Return Nothing
+        Return Banks(bank).Skip(address * 2).Take(words * 2).ToArray()
+    End Function
 End Class
