@@ -410,9 +410,12 @@ Partial Public Class ASI4API
                         ' response arriving at this point is reported as -4.
                         ret = -4
                     End If
+                    ' The cards found are reported while polling runs, so they are received now.
+                    If ret = 0 Then StartAsyncRecieve()
                 Else
                     ' Stopping always sends a zero count byte and waits synchronously. Its reply
                     ' must carry 0 in byte 3.
+                    If m_AsyncAlive Then StopAsyncRecieve()
                     writer.Write(CByte(&H0S))
                     writer.Write(BytesPollingStop)
                     ret = WriteCommand(&H72, _

@@ -162,6 +162,8 @@ LBL_RETURN:
             nRes = -4
             GoTo LBL_RETURN
         End If
+        ' The cards found are reported while polling runs, so they are received now.
+        StartAsyncRecieve()
 LBL_RETURN:
         Return nRes
     End Function
@@ -173,6 +175,7 @@ LBL_RETURN:
         Dim nRes As Integer
         Dim nTXIdx As Integer = 0
 
+        If m_AsyncAlive Then StopAsyncRecieve()
         aryTx(nTXIdx) = &H1                                ' # Number of TARGET
         nTXIdx += 1
         aryTx(nTXIdx) = &H0                                ' Tnum ˆ—”’l(0x02:S‚Ä‚Ì’Ê M‘ŠÖ‘ŠŽè ‚É‘Î‚·‚é’x‰„’Êmˆ—”’l)

@@ -611,8 +611,11 @@ Partial Public Class ASI4API
           If InventoryResponse IsNot Nothing Then InventoryResponse.Invoke(by(1), TagType.TAG_ISO15693, GetUid(by, 4))
           If InventoryAndFeliCaPollingResponse IsNot Nothing Then InventoryAndFeliCaPollingResponse.Invoke(by(1), TagType.TAG_ISO15693, GetUid(by, 4))
         Case &H66
-          ' A FeliCa card found by combined polling: its IDm from index 4.
+          ' A FeliCa card found by combined polling or FeliCaPolling: its IDm from index 4.
           If InventoryAndFeliCaPollingResponse IsNot Nothing Then InventoryAndFeliCaPollingResponse.Invoke(by(1), TagType.TAG_FeliCa, GetUid(by, 4))
+          If FeliCaPollingResponse IsNot Nothing Then FeliCaPollingResponse.Invoke(by(1), TagType.TAG_FeliCa, GetUid(by, 4))
+          ' A card found by continuous multi-polling: data as the Multi_Polling reply (01, option, system ID, card data).
+          If MultiPollingResponse IsNot Nothing Then MultiPollingResponse.Invoke(by(1), by(6), by.Skip(7).Take(by(3) - 3).ToArray())
         Case CUSTOM1
           ' The door unit's event: the event type and the door status.
           CallCustomResponse(by(1), by(4), by(5))

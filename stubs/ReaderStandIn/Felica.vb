@@ -84,23 +84,38 @@ Partial Public Class Reader
         Return Tags.OfType(Of T)().FirstOrDefault(Function(c) c.Antenna = 0 OrElse c.Antenna = m_Antenna)
     End Function
 
-    ''' <summary>0x81: multi-polling (01; IC set bit 0 FeliCa, bit 1 Type A, bit 2 Type B) and release (02).</summary>
+    ''' <summary>0x81: multi-polling (01; IC set bit 0 FeliCa, bit 1 Type A, bit 2 Type B; option 2 polls on, reporting
+    ''' each card found as a 66 frame, 0 stops), release (02), LPCD level, thresholds, start, stop (10-14), pass-through (F0).</summary>
     Private Sub MultiCommand(adr As Byte, s As Byte, d As Byte())
         Select Case s
             Case &H1
-                Dim sc As Integer = d(3) * 256 + d(4)
-                Dim card = FeliCaInField().FirstOrDefault(Function(c) sc = &HFFFF OrElse c.SystemCode = sc)
-                Dim a As TagTypeA = InFieldOf(Of TagTypeA)()
-                Dim b As TagTypeB = InFieldOf(Of TagTypeB)()
-                If (d(2) And 1) <> 0 AndAlso card IsNot Nothing Then
-                    Reply(adr, Concat({1, d(1), 1}, card.IDm, card.PMm))
-                ElseIf (d(2) And 2) <> 0 AndAlso a IsNot Nothing Then
-                    Reply(adr, Concat({1, d(1), 2}, a.Atqa, {a.Sak, CByte(a.Uid.Length)}, a.Uid))
-                ElseIf (d(2) And 4) <> 0 AndAlso b IsNot Nothing Then
-                    b.Reset()
-                    Reply(adr, Concat({1, d(1), 3}, b.Pupi.Take(12).ToArray(), {1, 0}))
-                Else
+                Dim r As Byte() = PollCard(d)
+                If d(1) <> 1 Then
+                    m_MultiPoll = If(d(1) = 2, d, Nothing)
+                    m_ReportAdr = adr
+                    Reply(adr, s)
+                ElseIf r Is Nothing Then
                     Refuse(adr, ERR_DETECT)
+                Else
+                    Reply(adr, r)
+                End If
+            Case &H10
+                ' the analog level falls while a card stands in the field
+                Dim level As Byte = If(PollCard({1, 1, 7, &HFF, &HFF}) Is Nothing, CByte(&H80), CByte(&H50))
+                Reply(adr, s, level, level)
+            Case &H11
+                Reply(adr, Concat({s}, m_LpcdThresholds))
+            Case &H12
+                m_LpcdThresholds = d.Skip(2).Take(4).ToArray()
+                Reply(adr, s)
+            Case &H13, &H14
+                Reply(adr, s)
+            Case &HF0
+                ' the front end's ECHO (55) answers 55; other commands are not known to it
+                If d(4) = &H55 Then
+                    Reply(adr, s, 0, 1, &H55)
+                Else
+                    Reply(adr, s, &H82, 0)
                 End If
             Case &H2
                 m_Session = Nothing
@@ -109,6 +124,26 @@ Partial Public Class Reader
                 Refuse(adr, ERR_CMD)
         End Select
     End Sub
+
+    Private m_MultiPoll As Byte()
+    Private m_LpcdThresholds As Byte() = {&H60, &HA0, &H60, &HA0}
+
+    ''' <summary>The multi-polling answer for the first card of the IC set in the field: 01, option, system ID, card data.</summary>
+    Private Function PollCard(d As Byte()) As Byte()
+        Dim sc As Integer = d(3) * 256 + d(4)
+        Dim card = FeliCaInField().FirstOrDefault(Function(c) sc = &HFFFF OrElse c.SystemCode = sc)
+        Dim a As TagTypeA = InFieldOf(Of TagTypeA)()
+        Dim b As TagTypeB = InFieldOf(Of TagTypeB)()
+        If (d(2) And 1) <> 0 AndAlso card IsNot Nothing Then
+            Return Concat({1, d(1), 1}, card.IDm, card.PMm)
+        ElseIf (d(2) And 2) <> 0 AndAlso a IsNot Nothing Then
+            Return Concat({1, d(1), 2}, a.Atqa, {a.Sak, CByte(a.Uid.Length)}, a.Uid)
+        ElseIf (d(2) And 4) <> 0 AndAlso b IsNot Nothing Then
+            b.Reset()
+            Return Concat({1, d(1), 3}, b.Pupi.Take(12).ToArray(), {1, 0})
+        End If
+        Return Nothing
+    End Function
 
 #Region "Card memory"
     Private Shared ReadOnly Failed As Byte() = {&HFF, &HA8}

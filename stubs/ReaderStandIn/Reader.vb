@@ -28,6 +28,7 @@ Partial Public Class Reader
     Private m_CurrentUid As Long
     Private m_Interval As Integer = 100
     Private m_PollInterval As Integer
+    Private m_FeliCaPoll As Integer
     Private m_IoDir As Byte
     Private m_IoValue As Byte = &HC
     Private m_Antenna As Integer = 1
@@ -87,6 +88,10 @@ Partial Public Class Reader
                     Reply(adr, s)
                 Case &H71
                     m_PollInterval = d(0) * 256 + d(1)
+                    m_ReportAdr = adr
+                    Reply(adr)
+                Case &H72
+                    m_FeliCaPoll = d(0) * 256 + d(1)
                     m_ReportAdr = adr
                     Reply(adr)
                 Case &H75 : IOControl(adr, s, d)
@@ -416,6 +421,15 @@ Partial Public Class Reader
                                 reports.Add(Concat({&H66}, c.IDm, c.PMm))
                             Next
                         End If
+                    ElseIf m_FeliCaPoll > 0 Then
+                        wait = Math.Max(m_FeliCaPoll, 20)
+                        For Each c As TagFeliCa In FeliCaInField()
+                            reports.Add(Concat({&H66}, c.IDm, c.PMm))
+                        Next
+                    ElseIf m_MultiPoll IsNot Nothing Then
+                        wait = Math.Max(m_MultiPoll(5) * 256 + m_MultiPoll(6), 20)
+                        Dim r As Byte() = PollCard(m_MultiPoll)
+                        If r IsNot Nothing Then reports.Add(Concat({&H66}, r))
                     ElseIf m_Mode = &H60 Then
                         Dim first As Integer = m_ModeData(4), count As Integer = m_ModeData(5)
                         For Each l As Tag15693 In InField()
