@@ -916,7 +916,7 @@ LBL_RETURN:
         End Using
 
         If (nRes = 0) Then
-            rxInfoLen = aryRx(4)
+            rxInfoLen = aryRx(5)
             Buffer.BlockCopy(aryRx, 6, rxInfo, 0, rxInfoLen)
         End If
 
@@ -958,8 +958,8 @@ LBL_RETURN:
 
         If (nRes = 0) Then
             Buffer.BlockCopy(aryRx, 5, stsFlag, 0, 2)
-            rxInfoLen = aryRx(5)
-            Buffer.BlockCopy(aryRx, 7, rxInfo, 0, rxInfoLen)
+            rxInfoLen = aryRx(7)
+            Buffer.BlockCopy(aryRx, 8, rxInfo, 0, rxInfoLen)
         End If
 
         Return nRes
@@ -1007,9 +1007,9 @@ LBL_RETURN:
 
         If (nRes = 0) Then
             Buffer.BlockCopy(aryRx, 5, stsFlag, 0, 2)
-            fmtVer = aryRx(5)
-            rxInfoLen = aryRx(6)
-            Buffer.BlockCopy(aryRx, 8, rxInfo, 0, If(rxInfoLen <= 227, rxInfoLen, 227))
+            fmtVer = aryRx(7)
+            rxInfoLen = aryRx(8)
+            Buffer.BlockCopy(aryRx, 9, rxInfo, 0, If(rxInfoLen <= 227, rxInfoLen, 227))
         End If
 
         Return nRes

@@ -48,7 +48,16 @@ Partial Public Class Reader
 
     ''' <summary>0x73: d = retry(2), the FeliCa LEN byte, the FeliCa command; the reply is the card's frame with its LEN byte.</summary>
     Private Sub FeliCaCommand(adr As Byte, d As Byte())
-        Dim f As Byte() = d.Skip(3).ToArray()
+        Dim r As Byte() = CardAnswer(d.Skip(3).ToArray())
+        If r Is Nothing Then
+            Refuse(adr, ERR_DETECT)
+        Else
+            Reply(adr, Concat({CByte(r.Length + 1)}, r))
+        End If
+    End Sub
+
+    ''' <summary>The card's answer (without its LEN byte) to a FeliCa command: polling, read and write without encryption.</summary>
+    Private Function CardAnswer(f As Byte()) As Byte()
         Dim r As Byte() = Nothing
         Select Case f(0)
             Case &H0
@@ -73,11 +82,90 @@ Partial Public Class Reader
                     End If
                 End If
         End Select
-        If r Is Nothing Then
+        Return r
+    End Function
+
+    ''' <summary>0x74: the mobile FeliCa commands Push (B0; its data checked against the checksum) and Activate2 (A4),
+    ''' answered with the next code, the IDm and 00.</summary>
+    Private Sub MobileCommand(adr As Byte, d As Byte())
+        Dim card = CardAt(d, 4)
+        If card Is Nothing Then
             Refuse(adr, ERR_DETECT)
-        Else
-            Reply(adr, Concat({CByte(r.Length + 1)}, r))
+            Return
         End If
+        If d(3) = &HB0 Then
+            Dim data As Byte() = d.Skip(13).Take(d(12) - 2).ToArray()
+            Dim sum As Integer = -data.Sum(Function(b) CInt(b))
+            If d(13 + data.Length) <> ((sum >> 8) And &HFF) OrElse d(14 + data.Length) <> (sum And &HFF) Then
+                Refuse(adr, ERR_PARAM)
+                Return
+            End If
+        ElseIf d(3) <> &HA4 Then
+            Refuse(adr, ERR_CMD)
+            Return
+        End If
+        Reply(adr, Concat({CByte(d(3) + 1)}, card.IDm, {0}))
+    End Sub
+
+    ''' <summary>0x82 20/21, read and write without encryption, in either layout: IDm, first block (2, high first), count,
+    ''' service (answered with the length and data, or refused), or option, timeout, IDm, services, block list (answered
+    ''' with the status flags).</summary>
+    Private Sub FeliCaBlocks(adr As Byte, s As Byte, d As Byte())
+        Dim old As Boolean = CardAt(d, 1) IsNot Nothing
+        Dim card = If(old, CardAt(d, 1), CardAt(d, 4))
+        If card Is Nothing Then
+            Refuse(adr, ERR_DETECT)
+            Return
+        End If
+        Dim p As Integer = 14
+        Dim blocks As List(Of Integer)
+        If old Then
+            blocks = Enumerable.Range(d(9) * 256 + d(10), d(11)).ToList()
+        Else
+            p = 14 + d(12) * 2
+            blocks = BlockList(d, p, d(p - 1))
+        End If
+        Dim data As Byte() = Nothing
+        Dim st As Byte() = If(s = &H20, ReadCard(card, blocks, data), WriteCard(card, blocks, d.Skip(p).ToArray(), False))
+        If old AndAlso st(0) <> 0 Then
+            Refuse(adr, ERR_EXEC)
+        ElseIf old Then
+            Reply(adr, If(s = &H20, Concat({s, CByte(data.Length)}, data), {s}))
+        Else
+            Reply(adr, Concat({s}, st, If(s = &H20 AndAlso st(0) = 0, Concat({CByte(blocks.Count)}, data), New Byte() {})))
+        End If
+    End Sub
+
+    ''' <summary>0x82 24-26, 2C, 61, 62: search service code, product information, system status, change parameter,
+    ''' the mobile block information and container issuer, from the card's fields.</summary>
+    Private Sub FeliCaInfo(adr As Byte, s As Byte, d As Byte())
+        Dim card = CardAt(d, If(s = &H2C, 5, 4))
+        If card Is Nothing Then
+            Refuse(adr, ERR_DETECT)
+            Return
+        End If
+        Select Case s
+            Case &H24
+                Dim index As Integer = d(12) + d(13) * 256
+                Dim code As Integer = If(index < card.Services.Length, card.Services(index), &HFFFF)
+                Reply(adr, s, 2, CByte(code And &HFF), CByte(code >> 8))
+            Case &H25
+                Reply(adr, Concat({s, 0, 0, CByte(card.Product.Length)}, card.Product))
+            Case &H26
+                Reply(adr, Concat({s, 0, 0, 1, CByte(card.Status.Length)}, card.Status))
+            Case &H61
+                ' assigned and free blocks of each node (FFFF for a node the card does not have)
+                Dim r As New List(Of Byte) From {s, 0, 0, d(12)}
+                For i As Integer = 0 To d(12) - 1
+                    Dim known As Boolean = card.Services.Contains(d(13 + i * 2) + d(14 + i * 2) * 256)
+                    r.AddRange(If(known, New Byte() {CByte(card.Blocks.Count And &HFF), CByte(card.Blocks.Count >> 8), 0, 0}, New Byte() {&HFF, &HFF, &HFF, &HFF}))
+                Next
+                Reply(adr, r.ToArray())
+            Case &H62
+                Reply(adr, Concat({s}, card.Container))
+            Case Else
+                Reply(adr, s)
+        End Select
     End Sub
 
     Private Function InFieldOf(Of T As Tag)() As T
@@ -357,8 +445,30 @@ Partial Public Class Reader
                 Else
                     Reply(adr, Concat({s}, WriteCard(m_Session, blocks, d.Skip(p).ToArray(), True)))
                 End If
-            Case &HB1 To &HB8
+            Case &HB1 To &HB8, &HBA, &HBB
                 RegisterKey(adr, s, d)
+            Case &H0
+                ' two layouts: 00 timeout(2) len cmd (answered with the length and the card's answer) or
+                ' 00 option timeout(2) cmd (the answer alone)
+                Dim sized As Boolean = d(3) = d.Length - 4
+                Dim r As Byte() = CardAnswer(d.Skip(4).ToArray())
+                If r Is Nothing Then
+                    Refuse(adr, ERR_DETECT)
+                Else
+                    Reply(adr, If(sized, Concat({s, CByte(r.Length)}, r), Concat({s}, r)))
+                End If
+            Case &H20, &H21
+                FeliCaBlocks(adr, s, d)
+            Case &H24, &H25, &H26, &H2C, &H61, &H62
+                FeliCaInfo(adr, s, d)
+            Case &H27
+                ' a new random IDm for the card of the session
+                If m_Session Is Nothing OrElse d(4) <> m_IDt(0) OrElse d(5) <> m_IDt(1) Then
+                    Refuse(adr, ERR_AUTH)
+                    Return
+                End If
+                m_Random.NextBytes(m_Session.IDm)
+                Reply(adr, Concat({s, 0, 0}, m_Session.IDm))
             Case &HB9
                 Dim list = m_SamKeys.Where(Function(x) x.Storage = d(2) AndAlso x.KeyType = d(3)).ToList()
                 Dim index As Integer = d(5) + d(6) * 256
@@ -404,6 +514,11 @@ Partial Public Class Reader
             Case &HB3, &HB4
                 k.Code = d(4) + d(5) * 256 : k.Version = d(6) + d(7) * 256
                 keyAt = 8 : keySize = If(k.KeyType = 6, 16, 24)
+            Case &HBA, &HBB
+                ' the RW-SAM's own utility keys: 16 bytes for type 0A, else 32, then the version
+                keySize = If(k.KeyType = &HA, 16, 32)
+                keyAt = 4
+                k.Version = If(s = &HBA, d(4 + keySize) + d(5 + keySize) * 256, d(4) + d(5) * 256)
             Case Else
                 k.KeyType = If(s <= &HB6, CByte(5), CByte(&H85))
                 k.SystemCode = d(4) * 256 + d(5) : k.Code = d(6) + d(7) * 256
@@ -411,7 +526,7 @@ Partial Public Class Reader
         End Select
         Dim same As SamKey = m_SamKeys.FirstOrDefault(Function(x) x.Storage = k.Storage AndAlso x.KeyType = k.KeyType AndAlso
                                                             x.SystemCode = k.SystemCode AndAlso x.Code = k.Code AndAlso x.Version = k.Version)
-        If s Mod 2 = 0 Then
+        If If(s >= &HBA, s = &HBB, s Mod 2 = 0) Then
             ' delete
             If same Is Nothing Then
                 Refuse(adr, ERR_KEY_NOT_FOUND)

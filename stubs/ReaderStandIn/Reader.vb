@@ -107,6 +107,7 @@ Partial Public Class Reader
                 Case &HF0 : SetDoorLock(adr, d)
                 Case &HF1 : Reply(adr, 0, m_DoorStatus)
                 Case &H73 : FeliCaCommand(adr, d)
+                Case &H74 : MobileCommand(adr, d)
                 Case &H81 : MultiCommand(adr, s, d)
                 Case &H82 : SamCommand(adr, s, d)
                 Case &H84 : TypeBCommand(adr, s, d)

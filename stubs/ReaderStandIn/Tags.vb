@@ -2,7 +2,8 @@
 ' One entry a line: a kind, then key=value fields; '#' starts a comment.
 '   reader  module=4001 version=318 date=240101 mux=4 sig=C0
 '   15693   uid=E004010000000001 ant=1 blocks=28 size=4 afi=00 dsfid=00 data=0011223344...
-'   felica  idm=0102030405060708 pmm=0120220427674EFF sc=0003 ant=1 blocks=16 data=...
+'   felica  idm=0102030405060708 pmm=0120220427674EFF sc=0003 ant=1 blocks=16 data=... services=0009,000B
+'           product=<hex> status=<hex> container=<16 bytes hex>
 '   lites   idm=0112040506070809 ck=00112233445566778899AABBCCDDEEFF ckv=0001 ant=1 data=...
 '   typea   uid=04A1B2C3D4E5F6 atqa=4400 sak=00 keya=FFFFFFFFFFFF keyb=... ant=1 data=<16-byte blocks>
 '   sri     uid=D002... ant=1 data=<4-byte blocks>
@@ -140,12 +141,19 @@ Public Class TagFeliCa
     Public PMm As Byte()
     Public SystemCode As Integer
     Public Blocks As New Dictionary(Of Integer, Byte())
+    ' service codes (in order, for the search), product information, system status, container issuer information
+    Public Services As Integer()
+    Public Product, Status, Container As Byte()
 
     Public Sub New(fields As Dictionary(Of String, String), Optional defaultPmm As String = "0120220427674EFF", Optional defaultSc As String = "0003", Optional blockCount As Integer = 16)
         MyBase.New(fields)
         IDm = TagFile.HexBytes(Field(fields, "idm", "0102030405060708"))
         PMm = TagFile.HexBytes(Field(fields, "pmm", defaultPmm))
         SystemCode = Convert.ToInt32(Field(fields, "sc", defaultSc), 16)
+        Services = Field(fields, "services", "0009").Split(","c).Select(Function(c) Convert.ToInt32(c, 16)).ToArray()
+        Product = TagFile.HexBytes(Field(fields, "product", ""))
+        Status = TagFile.HexBytes(Field(fields, "status", ""))
+        Container = TagFile.HexBytes(Field(fields, "container", "00000000000000000000000000000000"))
         Dim init As Byte() = TagFile.HexBytes(Field(fields, "data", ""))
         For b As Integer = 0 To CInt(Field(fields, "blocks", CStr(blockCount))) - 1
             Dim block(15) As Byte
