@@ -177,19 +177,22 @@ Partial Public Class Reader
     Private Sub MultiCommand(adr As Byte, s As Byte, d As Byte())
         Select Case s
             Case &H1
-                Dim r As Byte() = PollCard(d)
                 If d(1) <> 1 Then
                     m_MultiPoll = If(d(1) = 2, d, Nothing)
                     m_ReportAdr = adr
                     Reply(adr, s)
-                ElseIf r Is Nothing Then
+                    Return
+                End If
+                Dim r As Byte() = PollCard(d)
+                If r Is Nothing Then
                     Refuse(adr, ERR_DETECT)
                 Else
                     Reply(adr, r)
                 End If
             Case &H10
                 ' the analog level falls while a card stands in the field
-                Dim level As Byte = If(PollCard({1, 1, 7, &HFF, &HFF}) Is Nothing, CByte(&H80), CByte(&H50))
+                Dim present As Boolean = FeliCaInField().Any() OrElse InFieldOf(Of TagTypeA)() IsNot Nothing OrElse InFieldOf(Of TagTypeB)() IsNot Nothing
+                Dim level As Byte = If(present, CByte(&H50), CByte(&H80))
                 Reply(adr, s, level, level)
             Case &H11
                 Reply(adr, Concat({s}, m_LpcdThresholds))

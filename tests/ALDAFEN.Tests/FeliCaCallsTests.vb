@@ -13,9 +13,9 @@ Public Class FeliCaCallsTests
         m_StandIn = standIn
     End Sub
 
+    ''' <summary>A connection to the stand-in with antenna 4, where the cards lie, selected.</summary>
     Private Function Open() As ASI4API
-        Dim asi As New ASI4API()
-        Assert.Equal(AsiModel.HXP100, asi.Connect("127.0.0.1", m_StandIn.Port))
+        Dim asi As ASI4API = m_StandIn.Open()
         asi.SelectAntenna(AntennaCh.Ch4)
         Return asi
     End Function
@@ -27,7 +27,7 @@ Public Class FeliCaCallsTests
             ' raw polling: the older layout gives the answer, the newer its length and the answer
             Dim answer As Byte() = Nothing
             Assert.Equal(0, asi.FeliCa_Command(100, {0, &HFF, &HFF, 0, 0}, 5, answer))
-            Assert.Equal(CardCallsTests.Concat(New Byte() {1}, IDm), answer.Take(9).ToArray())
+            Assert.Equal(LibraryCallsTests.Concat(New Byte() {1}, IDm), answer.Take(9).ToArray())
             Dim resp(31) As Byte
             Dim respLen As Byte
             Assert.Equal(0, asi.FeliCa_Command(100, 5, {0, &HFF, &HFF, 0, 0}, respLen, resp))
@@ -76,9 +76,9 @@ Public Class FeliCaCallsTests
             Dim idmValue As Long = BitConverter.ToInt64(IDm, 0)
             Assert.Equal(0, asi.MobileFeliCaPush(idmValue, {1, 2, 3}, 3))
             Assert.Equal(0, asi.MobileFeliCaActive2(idmValue))
-            Assert.Equal(0, asi.MobileFeliCaCommand(10, &HA4, CardCallsTests.Concat(IDm, {0}), 9, answer))
-            Assert.Equal(CardCallsTests.Concat(New Byte() {&HA5}, IDm, {0}), answer)
-            Assert.Equal(CInt(AsiStatus.STS_RCV_NAK), asi.MobileFeliCaCommand(10, &HB0, CardCallsTests.Concat(IDm, {4, 1, 2, 0, 0}), 13, answer))
+            Assert.Equal(0, asi.MobileFeliCaCommand(10, &HA4, LibraryCallsTests.Concat(IDm, {0}), 9, answer))
+            Assert.Equal(LibraryCallsTests.Concat(New Byte() {&HA5}, IDm, {0}), answer)
+            Assert.Equal(CInt(AsiStatus.STS_RCV_NAK), asi.MobileFeliCaCommand(10, &HB0, LibraryCallsTests.Concat(IDm, {4, 1, 2, 0, 0}), 13, answer))
 
             ' after mutual authentication the card takes a new random IDm
             Dim idi(7), pmi(7), idt(1), newIdm(7) As Byte
@@ -88,7 +88,6 @@ Public Class FeliCaCallsTests
             Assert.Equal(newIdm, answer.Skip(1).Take(8).ToArray())
             Assert.Equal(CInt(AsiStatus.STS_RCV_NAK), asi.FeliCa_UpdateRandomId(0, 100, {CByte(idt(0) Xor 1), idt(1)}, status, newIdm))
         Finally
-            asi.SelectAntenna(AntennaCh.Ch1)
             asi.Close()
         End Try
     End Sub
@@ -104,7 +103,6 @@ Public Class FeliCaCallsTests
             Assert.Equal(0, asi.FeliCa_DelRwsamUtilKey(0, &HA, &H102))
             Assert.Equal(CInt(AsiStatus.STS_RCV_NAK), asi.FeliCa_DelRwsamUtilKey(0, &HA, &H102))
         Finally
-            asi.SelectAntenna(AntennaCh.Ch1)
             asi.Close()
         End Try
     End Sub

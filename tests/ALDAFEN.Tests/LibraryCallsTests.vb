@@ -13,15 +13,9 @@ Public Class LibraryCallsTests
         m_StandIn = standIn
     End Sub
 
-    Private Function Open() As ASI4API
-        Dim asi As New ASI4API()
-        Assert.Equal(AsiModel.HXP100, asi.Connect("127.0.0.1", m_StandIn.Port))
-        Return asi
-    End Function
-
     <Fact>
     Public Sub Iso15693SystemInfoLocksQuietAndRawCommands()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         asi.SelectAntenna(AntennaCh.Ch4)
         Try
             Dim info As New SystemInfo
@@ -65,13 +59,13 @@ Public Class LibraryCallsTests
         End Try
     End Sub
 
-    Private Shared Function Concat(ParamArray parts As Byte()()) As Byte()
+    Friend Shared Function Concat(ParamArray parts As Byte()()) As Byte()
         Return parts.SelectMany(Function(p) p).ToArray()
     End Function
 
     <Fact>
     Public Sub ReaderHardwareCalls()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         Assert.Equal(0, asi.SoundBuzzer(1))
         Assert.Equal(AsiStatus.STS_OK, asi.LEDControl(1, 10, 8, {&HAA, &H55}, 5, 2))
         Assert.Equal(0, asi.SetBaudRate(38400))
@@ -90,7 +84,7 @@ Public Class LibraryCallsTests
 
     <Fact>
     Public Sub ReaderParametersAreKept()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         Assert.Equal(0, asi.SetRWParam(&H10US, {1, 2, 3}, 3))
         Dim memory(2) As Byte
         Assert.Equal(0, asi.GetRWParam(&H10US, memory, 3))

@@ -14,15 +14,9 @@ Public Class ReaderTests
         m_StandIn = standIn
     End Sub
 
-    Private Function Open() As ASI4API
-        Dim asi As New ASI4API()
-        Assert.Equal(AsiModel.HXP100, asi.Connect("127.0.0.1", m_StandIn.Port))
-        Return asi
-    End Function
-
     <Fact>
     Public Sub ConnectOverTcpGivesModelAndVersion()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         Dim version As String = "", versionDate As String = ""
         Assert.Equal(0, asi.GetVersion(version, versionDate))
         Assert.Equal("3.18", version)
@@ -57,7 +51,7 @@ Public Class ReaderTests
 
     <Fact>
     Public Sub InventoryFindsTheTagsInFrontOfTheSelectedAntenna()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         asi.SelectAntenna(AntennaCh.Ch1)
         Dim uid As Long
         Assert.Equal(0, asi.Inventory(uid))
@@ -79,7 +73,7 @@ Public Class ReaderTests
 
     <Fact>
     Public Sub WrittenBlocksReadBack()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         Assert.Equal(0, asi.WriteSingleBlock(5, New Byte() {&HA1, &HA2, &HA3, &HA4}, 4, Uid2))
         Dim data() As Byte = Nothing
         Assert.Equal(0, asi.ReadSingleBlock(5, data, Uid2))
@@ -94,7 +88,7 @@ Public Class ReaderTests
 
     <Fact>
     Public Sub ContinuousInventoryReportsReachInventoryResponse()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         Dim seen As New Concurrent.ConcurrentBag(Of Long)
         asi.InventoryResponse = Sub(unit As Byte, type As TagType, uid As Long)
                                     If type = TagType.TAG_ISO15693 Then seen.Add(uid)
@@ -114,7 +108,7 @@ Public Class ReaderTests
 
     <Fact>
     Public Sub NakBecomesTheLibraryErrorCode()
-        Dim asi As ASI4API = Open()
+        Dim asi As ASI4API = m_StandIn.Open()
         Dim data() As Byte = Nothing
         ' block 40 lies past the tag's 28 blocks
         Assert.Equal(CInt(AsiStatus.STS_RCV_NAK), asi.ReadSingleBlock(40, data, Uid1))

@@ -41,6 +41,13 @@ Public Class StandIn
         If Not ready.Wait(20000) Then Throw New TimeoutException("reader stand-in did not start")
     End Sub
 
+    ''' <summary>A library connection to the stand-in over TCP.</summary>
+    Public Function Open() As AlnoNex.Asi.ASI4API
+        Dim asi As New AlnoNex.Asi.ASI4API()
+        Xunit.Assert.Equal(AlnoNex.Asi.ASI4API.AsiModel.HXP100, asi.Connect("127.0.0.1", Port))
+        Return asi
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             m_Process.Kill()
