@@ -30,7 +30,10 @@ Public Class ProgramFixture
     Private Shared Function StartWindowManager() As Process
         Try
             Dim info As New ProcessStartInfo("twm") With {.UseShellExecute = False, .RedirectStandardError = True}
-            Return Process.Start(info)
+            Dim wm As Process = Process.Start(info)
+            ' twm's font warnings are drained: a full pipe would stop it, and every window it manages with it.
+            wm.BeginErrorReadLine()
+            Return wm
         Catch ex As System.ComponentModel.Win32Exception
             Return Nothing
         End Try
