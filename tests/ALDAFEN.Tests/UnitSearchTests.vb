@@ -28,6 +28,8 @@ Public Class UnitSearchTests
                  search.btnSelect.PerformClick()
              End Sub)
         Assert.True(P.WaitFor(Function() Not Application.OpenForms.OfType(Of ALDAFEN.frmUnitSearch)().Any()))
+        ' the dialog leaves OpenForms before ShowDialog returns and MainForm takes its address
+        P.WaitFor(Function() P.Form.txtIPAddress.Text <> "")
         Assert.Equal("127.0.0.1", P.UI(Function() P.Form.txtIPAddress.Text))
         Assert.True(P.UI(Function() P.Form.rbtnTCP.Checked))
 
