@@ -68,6 +68,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub ConnectOverSerialThroughSocat()
         Dim tty As String = IO.Path.Combine(IO.Path.GetTempPath(), "ttyMain" & P.StandIn.Port)
+        IO.File.Delete(tty) ' a link an earlier killed socat left would point at another pty
         Dim socat As Process = Process.Start("socat", "pty,link=" & tty & ",raw,echo=0 tcp:127.0.0.1:" & P.StandIn.Port)
         Try
             Dim until As Date = Date.Now.AddSeconds(10)

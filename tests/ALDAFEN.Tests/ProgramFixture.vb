@@ -29,7 +29,12 @@ Public Class ProgramFixture
 
     Private Shared Function StartWindowManager() As Process
         Try
-            Dim info As New ProcessStartInfo("twm") With {.UseShellExecute = False, .RedirectStandardError = True}
+            ' Without RandomPlacement twm grabs the X server until a click places a new window; a
+            ' window it sees before its owner is set would stop every X client then. DecorateTransients:
+            ' a screen gets the same frame, and the focus, whether twm sees its owner first or not.
+            Dim rc As String = IO.Path.GetTempFileName()
+            IO.File.WriteAllText(rc, "RandomPlacement" & vbLf & "DecorateTransients" & vbLf)
+            Dim info As New ProcessStartInfo("twm", "-f """ & rc & """") With {.UseShellExecute = False, .RedirectStandardError = True}
             Dim wm As Process = Process.Start(info)
             ' twm's font warnings are drained: a full pipe would stop it, and every window it manages with it.
             wm.BeginErrorReadLine()

@@ -29,6 +29,7 @@ Public Class ReaderTests
     <Fact>
     Public Sub ConnectOverSerialThroughSocatPseudoTerminal()
         Dim tty As String = IO.Path.Combine(IO.Path.GetTempPath(), "ttyASI" & m_StandIn.Port)
+        IO.File.Delete(tty) ' a link an earlier killed socat left would point at another pty
         Dim socat As Process = Process.Start("socat", "pty,link=" & tty & ",raw,echo=0 tcp:127.0.0.1:" & m_StandIn.Port)
         Try
             Dim until As Date = Date.Now.AddSeconds(10)

@@ -53,11 +53,17 @@ Public Class SingleScreenTests
                  demo.numWait.Value = 1234
                  demo.btnStart.PerformClick()
              End Sub)
-        ' the user puts the cursor in the box the tags are typed into
-        P.UI(Sub()
-                 demo.Activate()
-                 demo.txtTest.Focus()
-             End Sub)
+        ' the user puts the cursor in the box the tags are typed into: twm gives the focus to the window
+        ' the pointer enters, so it comes in from the main window until the screen is the active one
+        P.WaitFor(Function()
+                      If Form.ActiveForm IsNot demo Then
+                          Cursor.Position = P.Form.PointToScreen(New Drawing.Point(2, 2))
+                          Cursor.Position = demo.txtTest.PointToScreen(New Drawing.Point(5, 5))
+                      End If
+                      demo.Activate()
+                      demo.txtTest.Focus()
+                      Return Form.ActiveForm Is demo
+                  End Function)
         Dim typed As Boolean = P.WaitFor(Function() demo.txtTest.Text.Contains("E004010000000033"))
         P.UI(Sub() demo.btnStop.PerformClick())
         Assert.True(typed, P.UI(Function() demo.txtTest.Text))
