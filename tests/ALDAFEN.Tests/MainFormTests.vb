@@ -68,13 +68,8 @@ Public Class MainFormTests
     <Fact>
     Public Sub ConnectOverSerialThroughSocat()
         Dim tty As String = IO.Path.Combine(IO.Path.GetTempPath(), "ttyMain" & P.StandIn.Port)
-        IO.File.Delete(tty) ' a link an earlier killed socat left would point at another pty
-        Dim socat As Process = Process.Start("socat", "pty,link=" & tty & ",raw,echo=0 tcp:127.0.0.1:" & P.StandIn.Port)
+        Dim socat As Process = P.StandIn.StartPty(tty)
         Try
-            Dim until As Date = Date.Now.AddSeconds(10)
-            While Not IO.File.Exists(tty) AndAlso Date.Now < until
-                Threading.Thread.Sleep(50)
-            End While
             P.UI(Sub()
                      P.Form.rbtnSerial.Checked = True
                      P.Form.cmbComPort.Text = tty

@@ -32,7 +32,7 @@ Public Class ProgramFixture
             ' Without RandomPlacement twm grabs the X server until a click places a new window; a
             ' window it sees before its owner is set would stop every X client then. DecorateTransients:
             ' a screen gets the same frame, and the focus, whether twm sees its owner first or not.
-            Dim rc As String = IO.Path.GetTempFileName()
+            Dim rc As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "twmrc")
             IO.File.WriteAllText(rc, "RandomPlacement" & vbLf & "DecorateTransients" & vbLf)
             Dim info As New ProcessStartInfo("twm", "-f """ & rc & """") With {.UseShellExecute = False, .RedirectStandardError = True}
             Dim wm As Process = Process.Start(info)

@@ -29,13 +29,8 @@ Public Class ReaderTests
     <Fact>
     Public Sub ConnectOverSerialThroughSocatPseudoTerminal()
         Dim tty As String = IO.Path.Combine(IO.Path.GetTempPath(), "ttyASI" & m_StandIn.Port)
-        IO.File.Delete(tty) ' a link an earlier killed socat left would point at another pty
-        Dim socat As Process = Process.Start("socat", "pty,link=" & tty & ",raw,echo=0 tcp:127.0.0.1:" & m_StandIn.Port)
+        Dim socat As Process = m_StandIn.StartPty(tty)
         Try
-            Dim until As Date = Date.Now.AddSeconds(10)
-            While Not IO.File.Exists(tty) AndAlso Date.Now < until
-                Threading.Thread.Sleep(50)
-            End While
             Dim asi As New ASI4API()
             Assert.Equal(AsiModel.HXP100, asi.Open(tty, 38400))
             Assert.Equal(ConnectionDevice.SERIAL, asi.DeviceType)

@@ -48,6 +48,17 @@ Public Class StandIn
         Return asi
     End Function
 
+    ''' <summary>Puts a socat pseudo-terminal at tty in front of the stand-in's port (as the README shows) and returns socat once the link stands.</summary>
+    Public Function StartPty(tty As String) As Process
+        File.Delete(tty) ' a link an earlier killed socat left would point at another pty
+        Dim socat As Process = Process.Start("socat", "pty,link=" & tty & ",raw,echo=0 tcp:127.0.0.1:" & Port)
+        Dim until As Date = Date.Now.AddSeconds(10)
+        While Not File.Exists(tty) AndAlso Date.Now < until
+            Threading.Thread.Sleep(50)
+        End While
+        Return socat
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             m_Process.Kill()
