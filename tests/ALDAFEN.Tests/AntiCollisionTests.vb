@@ -5,11 +5,11 @@ Imports Xunit
 <Collection("Program")>
 Public Class AntiCollisionTests
 
-    Private ReadOnly P As ProgramFixture
+    Inherits ProgramTest
     Private Shared ReadOnly Antenna1 As String() = {"E0040100000000A1", "E0040100000000A2", "E0040100000000A3"}
 
     Public Sub New(fixture As ProgramFixture)
-        P = fixture
+        MyBase.New(fixture)
     End Sub
 
     Private Function Open() As ALDAFEN.demoAntiCollision

@@ -6,11 +6,11 @@ Imports Xunit
 <Collection("Program")>
 Public Class FeliCaTests
 
-    Private ReadOnly P As ProgramFixture
+    Inherits ProgramTest
     Private Const LiteSKey As String = "0F1E2D3C4B5A69788796A5B4C3D2E1F0"
 
     Public Sub New(fixture As ProgramFixture)
-        P = fixture
+        MyBase.New(fixture)
     End Sub
 
     <Fact>

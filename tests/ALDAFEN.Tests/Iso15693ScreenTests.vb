@@ -6,10 +6,10 @@ Imports Xunit
 <Collection("Program")>
 Public Class Iso15693ScreenTests
 
-    Private ReadOnly P As ProgramFixture
+    Inherits ProgramTest
 
     Public Sub New(fixture As ProgramFixture)
-        P = fixture
+        MyBase.New(fixture)
     End Sub
 
     Private Function Rows(demo As ALDAFEN.demoISO15693) As String()

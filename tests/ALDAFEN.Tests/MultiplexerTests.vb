@@ -5,10 +5,10 @@ Imports Xunit
 <Collection("Program")>
 Public Class MultiplexerTests
 
-    Private ReadOnly P As ProgramFixture
+    Inherits ProgramTest
 
     Public Sub New(fixture As ProgramFixture)
-        P = fixture
+        MyBase.New(fixture)
     End Sub
 
     Private Sub TickChannels(demo As Form, ParamArray channels As Integer())

@@ -6,10 +6,10 @@ Imports Xunit
 <Collection("Program")>
 Public Class NetworkUnitTests
 
-    Private ReadOnly P As ProgramFixture
+    Inherits ProgramTest
 
     Public Sub New(fixture As ProgramFixture)
-        P = fixture
+        MyBase.New(fixture)
     End Sub
 
     Private Function Events(demo As ALDAFEN.demoDoorLock) As String()

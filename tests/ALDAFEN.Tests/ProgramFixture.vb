@@ -32,8 +32,10 @@ Public Class ProgramFixture
             ' Without RandomPlacement twm grabs the X server until a click places a new window; a
             ' window it sees before its owner is set would stop every X client then. DecorateTransients:
             ' a screen gets the same frame, and the focus, whether twm sees its owner first or not.
+            ' Its fonts are "fixed", which every X server has (twm exits when its default "variable" is missing).
             Dim rc As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "twmrc")
-            IO.File.WriteAllText(rc, "RandomPlacement" & vbLf & "DecorateTransients" & vbLf)
+            IO.File.WriteAllText(rc, "RandomPlacement" & vbLf & "DecorateTransients" & vbLf &
+                                 String.Concat({"Title", "Resize", "Menu", "Icon", "IconManager"}.Select(Function(f) f & "Font ""fixed""" & vbLf)))
             Dim info As New ProcessStartInfo("twm", "-f """ & rc & """") With {.UseShellExecute = False, .RedirectStandardError = True}
             Dim wm As Process = Process.Start(info)
             ' twm's font warnings are drained: a full pipe would stop it, and every window it manages with it.
@@ -176,6 +178,30 @@ Public Class ProgramFixture
         StandIn.Dispose()
         If m_WindowManager IsNot Nothing Then m_WindowManager.Kill()
         If Not m_IniExisted Then IO.File.Delete(m_IniFile)
+    End Sub
+End Class
+
+''' <summary>
+''' A test of the running program. After each test, passed or failed, the screens and messages it left
+''' open are closed and the reader link is closed, so that one failure stays one failure.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Protected ReadOnly P As ProgramFixture
+
+    Protected Sub New(fixture As ProgramFixture)
+        P = fixture
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        P.WaitFor(Function()
+                      Dim left As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot P.Form)
+                      If left Is Nothing Then Return True
+                      left.Close()
+                      Return False
+                  End Function)
+        P.UI(Sub() If P.Form.btnClose.Enabled Then P.Form.btnClose.PerformClick())
     End Sub
 End Class
 

@@ -6,10 +6,10 @@ Imports Xunit
 <Collection("Program")>
 Public Class SingleScreenTests
 
-    Private ReadOnly P As ProgramFixture
+    Inherits ProgramTest
 
     Public Sub New(fixture As ProgramFixture)
-        P = fixture
+        MyBase.New(fixture)
     End Sub
 
     <Fact>

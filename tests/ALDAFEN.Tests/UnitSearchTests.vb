@@ -4,10 +4,10 @@ Imports Xunit
 <Collection("Program")>
 Public Class UnitSearchTests
 
-    Private ReadOnly P As ProgramFixture
+    Inherits ProgramTest
 
     Public Sub New(fixture As ProgramFixture)
-        P = fixture
+        MyBase.New(fixture)
     End Sub
 
     <Fact>
