@@ -653,7 +653,7 @@ Partial Class demoAntiCollision
         Me.gridUID.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.Color.Black
         Me.gridUID.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.Gray
         Me.gridUID.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
-        Me.gridUID.RowTemplate.Height = 14
+        Me.gridUID.RowTemplate.Height = 16
         Me.gridUID.RowTemplate.ReadOnly = True
         Me.gridUID.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.gridUID.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
@@ -993,7 +993,7 @@ Partial Class demoAntiCollision
         Me.gridMemoryBlock.ReadOnly = True
         Me.gridMemoryBlock.RowHeadersWidth = 32
         Me.gridMemoryBlock.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
-        Me.gridMemoryBlock.RowTemplate.Height = 14
+        Me.gridMemoryBlock.RowTemplate.Height = 16
         Me.gridMemoryBlock.RowTemplate.ReadOnly = True
         Me.gridMemoryBlock.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.gridMemoryBlock.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect

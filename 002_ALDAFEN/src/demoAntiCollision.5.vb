@@ -421,7 +421,7 @@ Partial Public Class demoAntiCollision
                 .Rows.Clear()
                 .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
                 .ColumnHeadersHeight = 20
-                .RowTemplate.Height = 14
+                .RowTemplate.Height = 18
                 .Columns(0).Visible = False
                 .Columns(8).Visible = False
                 ' The OK and NG columns are shown only in keep mode with unknown detection on.

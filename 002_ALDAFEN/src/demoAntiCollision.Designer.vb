@@ -889,7 +889,7 @@ Partial Class demoAntiCollision
         Me.numWait3.Name = "numWait3"
         Me.numWait3.Size = New System.Drawing.Size(60, 19)
         Me.numWait3.TabIndex = 113
-        Me.numWait3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait3.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'chkInventory
         '
@@ -972,7 +972,7 @@ Partial Class demoAntiCollision
         Me.numWait2.Name = "numWait2"
         Me.numWait2.Size = New System.Drawing.Size(60, 19)
         Me.numWait2.TabIndex = 105
-        Me.numWait2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait2.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label11
         '
@@ -991,7 +991,7 @@ Partial Class demoAntiCollision
         Me.numWait.Name = "numWait"
         Me.numWait.Size = New System.Drawing.Size(60, 19)
         Me.numWait.TabIndex = 103
-        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label10
         '

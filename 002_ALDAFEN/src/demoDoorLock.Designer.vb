@@ -555,7 +555,7 @@ Partial Class demoDoorLock
         Me.numUnlockInterval.Name = "numUnlockInterval"
         Me.numUnlockInterval.Size = New System.Drawing.Size(54, 19)
         Me.numUnlockInterval.TabIndex = 0
-        Me.numUnlockInterval.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numUnlockInterval.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numUnlockInterval.Value = New Decimal(New Integer() {500, 0, 0, 0})
         '
         'num15693InventoryCycle
@@ -567,7 +567,7 @@ Partial Class demoDoorLock
         Me.num15693InventoryCycle.Name = "num15693InventoryCycle"
         Me.num15693InventoryCycle.Size = New System.Drawing.Size(54, 19)
         Me.num15693InventoryCycle.TabIndex = 0
-        Me.num15693InventoryCycle.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.num15693InventoryCycle.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.num15693InventoryCycle.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'ContextMenuStrip1
@@ -688,7 +688,7 @@ Partial Class demoDoorLock
         Me.numDoorlockWait.Name = "numDoorlockWait"
         Me.numDoorlockWait.Size = New System.Drawing.Size(75, 19)
         Me.numDoorlockWait.TabIndex = 1
-        Me.numDoorlockWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numDoorlockWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numDoorlockWait.Value = New Decimal(New Integer() {3000, 0, 0, 0})
         '
         'btnSetDoorLock3
