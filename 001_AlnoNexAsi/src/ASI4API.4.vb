@@ -48,6 +48,9 @@ Partial Public Class ASI4API
                 GoTo TAG_EXIT
             End If
 
+            ' The rest of a frame that has begun gets the full wait, also when the caller waits only
+            ' briefly for its start (the receive thread).
+            dwTimeOut = Math.Max(dwTimeOut, DEFAULT_TIMEOUT)
             nRxLen = 1
             nReadBytes = Common_Read(m_RecvBuff, nRxLen, 3, dwTimeOut)
             If nReadBytes <> 3 Then

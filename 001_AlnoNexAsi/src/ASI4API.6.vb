@@ -1365,7 +1365,7 @@ Partial Public Class ASI4API
 
             ' Spins until AsyncRun clears m_AsyncAlive after its loop ends. Called from the
             ' receive thread itself, this never returns. Called from elsewhere, the wait lasts
-            ' about as long as the RecvPacket call in progress, which is given DEFAULT_TIMEOUT.
+            ' about as long as the RecvPacket call in progress: 10 ms, or the frame it is reading.
             Do
                 Thread.Sleep(1)
             Loop While (m_AsyncAlive)
@@ -1398,12 +1398,13 @@ Partial Public Class ASI4API
 
         ' The body runs at least once even when m_AsyncEnabled is already False. The flag is only
         ' checked after each RecvPacket returns, so a stop request takes effect at the end of the
-        ' current receive.
+        ' current receive. The wait for the start of the next frame is short (10 ms), so that a
+        ' stop does not wait for the next report; a frame that has begun is read whole.
         Do
 
             Try
 
-                RecvPacket(DEFAULT_TIMEOUT, 0)
+                RecvPacket(10, 0)
                 Threading.Thread.Sleep(0)
 
                 Exit Try

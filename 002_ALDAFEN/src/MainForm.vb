@@ -23,6 +23,8 @@ Public Class MainForm
 
     ''' <summary>Log lines from the receive thread, shown by tmrLog on the window's thread.</summary>
     Private ReadOnly m_LogQueue As New System.Collections.Concurrent.ConcurrentQueue(Of String)
+    ''' <summary>Name of the last command sent, which the next reply answers.</summary>
+    Private m_LastCommandName As String = ""
 
 #Region "Form"
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -126,8 +128,12 @@ Public Class MainForm
 
         Dim line As String = pTime.ToString("HH:mm:ss.fff") & IIf(type = ASI4API.PacketType.TX_PACKET, " TX ", " RX ") &
                              strByte2HexStr(baPacket.Take(byPacketSize).ToArray(), " ")
-        If byPacketSize > 4 Then
-            line &= "  " & ASI4API.GetCommandName(baPacket(2), baPacket(4))
+        If byPacketSize > 4 AndAlso type = ASI4API.PacketType.TX_PACKET Then
+            m_LastCommandName = ASI4API.GetCommandName(baPacket(2), baPacket(4))
+            line &= "  " & m_LastCommandName
+        ElseIf byPacketSize > 4 AndAlso (baPacket(2) = &H30 OrElse baPacket(2) = &H31) Then
+            ' A reply (ACK/NAK) is named by the command it answers; reports get no name.
+            line &= "  " & m_LastCommandName
         End If
         If status <> 0 Then
             line &= "  " & ASI4API.GetStatusMessage(status, If(byPacketSize > 4, baPacket(4), CByte(0)))

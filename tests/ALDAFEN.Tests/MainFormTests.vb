@@ -33,8 +33,9 @@ Public Class MainFormTests
         Assert.Equal("HXP100", P.UI(Function() P.Form.tstModel.Text))
         Assert.Equal("3.18", ALDAFEN.MainForm.RwVersion)
         Assert.True(ALDAFEN.MainForm.IsAsiRwReady())
-        Assert.True(P.WaitFor(Function() P.Form.lstLog.Items.Cast(Of String)().Any(Function(l) l.Contains(" TX 02 00 4F 02 90 00 03 E6 0D"))))
-        Assert.True(P.WaitFor(Function() P.Form.lstLog.Items.Cast(Of String)().Any(Function(l) l.Contains(" RX 02 00 30 0A 90 33 31 38"))))
+        Assert.True(P.WaitFor(Function() P.Form.lstLog.Items.Cast(Of String)().Any(Function(l) l.Contains(" TX 02 00 4F 02 90 00 03 E6 0D  4F(90):ROMバージョン取得"))))
+        ' the reply is named by the command it answers
+        Assert.True(P.WaitFor(Function() P.Form.lstLog.Items.Cast(Of String)().Any(Function(l) l.Contains(" RX 02 00 30 0A 90 33 31 38") AndAlso l.EndsWith("  4F(90):ROMバージョン取得"))))
         Disconnect()
         Assert.False(ALDAFEN.MainForm.IsAsiRwReady())
         Assert.Equal("", ALDAFEN.MainForm.RwVersion)

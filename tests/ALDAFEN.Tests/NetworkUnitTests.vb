@@ -48,6 +48,28 @@ Public Class NetworkUnitTests
     End Sub
 
     <Fact>
+    Public Sub DoorLockAnswersAfterATagItCannotRead()
+        Using small As StandIn = StandIn.WithTags("smalltag.txt")
+            P.Connect(small.Port)
+            Dim demo = P.OpenDemo(Of ALDAFEN.demoDoorLock)("mnuDemoDoorLock")
+            P.UI(Sub() demo.btnDLDemoStart.PerformClick())
+            Assert.True(P.WaitFor(Function() Events(demo).Count(Function(t) t.Contains("読み取りに失敗")) >= 2, 15))
+            Assert.Equal("ERR", P.UI(Function() demo.tbResult.Text))
+            ' the screen retries the tag at each detection, and between them its thread is free again
+            Dim idle As New Threading.ManualResetEventSlim
+            Dim onIdle As EventHandler = Sub(s, e) idle.Set()
+            P.UI(Sub() AddHandler Application.Idle, onIdle)
+            Dim answered As Boolean = idle.Wait(2000)
+            P.UI(Sub() RemoveHandler Application.Idle, onIdle)
+            Assert.True(answered)
+            P.UI(Sub() demo.btnDLDemoStop.PerformClick())
+            Assert.True(P.UI(Function() demo.btnDLDemoStart.Enabled))
+            P.CloseDemo(demo)
+            P.Disconnect()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Iol2100SwitchesTheExternalChannel()
         P.Connect()
         Dim demo = P.OpenDemo(Of ALDAFEN.demoIOL2100)("mnuDemoIOL2100")
