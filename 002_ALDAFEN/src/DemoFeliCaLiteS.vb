@@ -371,7 +371,7 @@ Public Class DemoFeliCaLiteS
                     Return
                 End If
             Else
-                If mCK_V_Write Then
+                If Not mCK_V_Write Then
                     MessageBox.Show("カード鍵ブロックが書き込み不可のため書き込めません。", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return
                 End If

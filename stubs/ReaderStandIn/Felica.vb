@@ -406,7 +406,9 @@ Partial Public Class Reader
                     If s = &H41 Then
                         key = d.Skip(15).Take(16).ToArray()
                     Else
-                        Dim k As SamKey = m_SamKeys.FirstOrDefault(Function(x) x.Storage = d(12) AndAlso x.KeyType = d(14) AndAlso
+                        ' the authentication's key type 1 (card key) or 2 (master key) asks for the registered
+                        ' Lite-S key (type 6) or DivMaster key (type 7)
+                        Dim k As SamKey = m_SamKeys.FirstOrDefault(Function(x) x.Storage = d(12) AndAlso x.KeyType = If(d(14) = 2, 7, 6) AndAlso
                                                                         x.Code = d(15) + d(16) * 256 AndAlso x.Version = d(17) + d(18) * 256)
                         If k Is Nothing Then
                             Refuse(adr, ERR_KEY_NOT_FOUND)

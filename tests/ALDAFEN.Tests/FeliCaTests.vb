@@ -58,6 +58,21 @@ Public Class FeliCaTests
         Dim listed = P.UI(Function() demo.listv5000SRegisteredKeyInfo.Items.Cast(Of ListViewItem)().
                               Select(Function(r) String.Join(" ", r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))).ToArray())
         Assert.Equal({"000B 0001 0002"}, listed)
+
+        ' the Lite-S card authenticates with that registered key (a card-key authentication)
+        P.UI(Sub()
+                 demo.num5000SSystemCode.Value = &H88B4
+                 ProgramFixture.RaiseClick(demo.btn5000SMultiPolling)
+                 demo.txt5000SIDt.Text = ""
+                 demo.rad5000SLiteSRegKeyStorageSelRwsam.Checked = True
+                 demo.rad5000SLiteSRegKeySelCardKey.Checked = True
+                 demo.txt5000SLiteSRegKeyId.Text = "0001"
+                 demo.txt5000SLiteSRegKeyVer.Text = "0002"
+             End Sub)
+        Assert.Equal("01 12 04 05 06 07 08 09", P.UI(Function() demo.txt5000SIDm.Text))
+        P.ClickLater(Sub() ProgramFixture.RaiseClick(demo.btn5000SLiteSAuthRegKey))
+        Assert.Null(P.TakeMessage(2))
+        Assert.Equal(5, P.UI(Function() demo.txt5000SIDt.Text.Length))
         P.CloseDemo(demo)
         P.Disconnect()
     End Sub
@@ -96,6 +111,27 @@ Public Class FeliCaTests
         Assert.Equal("A0A1A2A3A4A5A6A7A8A9AAABACADAEAF", P.UI(Function() demo.txtWriteData.Text))
         P.CloseDemo(demo)
         P.Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub LiteSWritesTheCardKeyWithMacWhenOnlyTheKeyMayBeWritten()
+        Using card As StandIn = StandIn.WithTags("litesmac.txt")
+            P.Connect(card.Port)
+            Dim demo = P.OpenDemo(Of ALDAFEN.DemoFeliCaLiteS)("mnuDemoFeliCaLiteS")
+            P.UI(Sub()
+                     demo.btnPolling.PerformClick()
+                     demo.btnGetStatus.PerformClick()
+                     demo.txtWriteCK.Text = LiteSKey
+                     demo.txtWriteCKV.Text = "0102"
+                 End Sub)
+            Assert.True(P.UI(Function() demo.btnWriteCK.Enabled))
+            P.ClickLater(Sub() demo.btnWriteCK.PerformClick())
+            Assert.Equal("カード鍵を更新しました。", P.TakeMessage())
+            P.ClickLater(Sub() demo.btnAuthentication.PerformClick())
+            Assert.Null(P.TakeMessage(2))
+            P.CloseDemo(demo)
+            P.Disconnect()
+        End Using
     End Sub
 
 End Class
