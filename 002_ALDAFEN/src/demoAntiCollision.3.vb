@@ -74,8 +74,9 @@ Partial Public Class demoAntiCollision
                 For iRow = 0 To maxRow
                     With .Rows(iRow).Cells(iCol)
                         ' Gray marks a cell not yet taken this cycle. The first one in
-                        ' column-by-column order gets the UID, and any value it held is replaced.
-                        If .Style.BackColor = Color.Gray Then
+                        ' column-by-column order that holds no registered UID (Tag "1") gets the
+                        ' UID, and any value it held is replaced.
+                        If .Style.BackColor = Color.Gray And Not .Tag.ToString = "1" Then
                             .Value = strUid
                             If Me.chkUnknown.Checked = True And Me.optKeepUID.Checked Then '非同定UID表示ONでかつ保持UID ONの場合
                                 .Style.BackColor = DITECTED_ERR_BACKCOLOR

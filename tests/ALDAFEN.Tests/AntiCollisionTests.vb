@@ -74,6 +74,26 @@ Public Class AntiCollisionTests
     End Sub
 
     <Fact>
+    Public Sub KeepModeShowsAnUnregisteredUidAsAnErrorOnEveryPass()
+        Dim demo = Open()
+        ' registered: A1, A2 (in the field), A9, A4 (not); in the field also A3, not registered
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "keep" & P.StandIn.Port & ".lst")
+        IO.File.WriteAllText(file, "MPX" & vbTab & "0" & vbCrLf & "ROW" & vbTab & "25" & vbCrLf & "COL" & vbTab & "4" & vbCrLf &
+                             String.Concat({"A1", "A2", "A9", "A4"}.Select(Function(u) "0" & vbTab & "E0040100000000" & u & vbCrLf)))
+        P.UI(Sub() demo.tcMain.SelectedTab = demo.tpHoldUIDs)
+        P.ClickLater(Sub() demo.btnLoadUID.PerformClick())
+        P.AnswerFileDialog(file)
+        Assert.True(P.WaitFor(Function() demo.optKeepUID.Checked))
+        P.UI(Sub() demo.chkUnknown.Checked = True)
+        RunUntil(demo, Function() Val(Statistic(demo, "検出回数")) >= 5)
+        Assert.Equal({"2", "1"}, P.UI(Function() New String() {demo.lblNrm.Text, demo.lblErr.Text}))
+        Dim column = P.UI(Function() demo.gridUID.Rows.Cast(Of DataGridViewRow)().Take(5).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+        Assert.Equal({"E0040100000000A1", "E0040100000000A2", "E0040100000000A9", "E0040100000000A4", "E0040100000000A3"}, column)
+        IO.File.Delete(file)
+        Close(demo)
+    End Sub
+
+    <Fact>
     Public Sub MemoryBlockReadShowsTheTagsData()
         Dim demo = Open()
         P.UI(Sub()
