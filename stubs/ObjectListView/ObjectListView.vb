@@ -197,7 +197,13 @@ Public Class ObjectListView
             ' the cells are drawn one by one in OnDrawSubItem
             e.DrawDefault = False
         ElseIf ItemRenderer IsNot Nothing AndAlso item IsNot Nothing Then
-            e.DrawDefault = Not ItemRenderer.RenderItem(e, e.Graphics, e.Bounds, item.RowObject)
+            ' The renderer gets the item (a tile of TileSize, as Windows lays tiles out) at the origin of
+            ' a graphics moved to it: Mono's BufferedGraphics draws into its buffer untranslated, from
+            ' the top left of its rectangle, and Mono makes a tile as high as all its columns' lines.
+            Dim bounds As New Rectangle(Point.Empty, If(Me.View = View.Tile, Me.TileSize, e.Bounds.Size))
+            e.Graphics.TranslateTransform(e.Bounds.X, e.Bounds.Y)
+            e.DrawDefault = Not ItemRenderer.RenderItem(e, e.Graphics, bounds, item.RowObject)
+            e.Graphics.ResetTransform()
         Else
             e.DrawDefault = True
         End If
