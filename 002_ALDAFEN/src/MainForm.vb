@@ -128,12 +128,10 @@ Public Class MainForm
 
         Dim line As String = pTime.ToString("HH:mm:ss.fff") & IIf(type = ASI4API.PacketType.TX_PACKET, " TX ", " RX ") &
                              strByte2HexStr(baPacket.Take(byPacketSize).ToArray(), " ")
-        If byPacketSize > 4 AndAlso type = ASI4API.PacketType.TX_PACKET Then
-            m_LastCommandName = ASI4API.GetCommandName(baPacket(2), baPacket(4))
-            line &= "  " & m_LastCommandName
-        ElseIf byPacketSize > 4 AndAlso (baPacket(2) = &H30 OrElse baPacket(2) = &H31) Then
+        If byPacketSize > 4 Then
+            If type = ASI4API.PacketType.TX_PACKET Then m_LastCommandName = ASI4API.GetCommandName(baPacket(2), baPacket(4))
             ' A reply (ACK/NAK) is named by the command it answers; reports get no name.
-            line &= "  " & m_LastCommandName
+            If type = ASI4API.PacketType.TX_PACKET OrElse baPacket(2) = &H30 OrElse baPacket(2) = &H31 Then line &= "  " & m_LastCommandName
         End If
         If status <> 0 Then
             line &= "  " & ASI4API.GetStatusMessage(status, If(byPacketSize > 4, baPacket(4), CByte(0)))
