@@ -687,7 +687,7 @@ Partial Public Class demoMPX2
         Me.numWriteBlock.Name = "numWriteBlock"
         Me.numWriteBlock.Size = New System.Drawing.Size(44, 19)
         Me.numWriteBlock.TabIndex = 123
-        Me.numWriteBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWriteBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numWriteBlock.Value = New Decimal(New Integer() {2, 0, 0, 0})
         'optWriteData
         Me.optWriteData.AutoSize = True
@@ -747,7 +747,7 @@ Partial Public Class demoMPX2
         Me.numBlock.Name = "numBlock"
         Me.numBlock.Size = New System.Drawing.Size(44, 19)
         Me.numBlock.TabIndex = 121
-        Me.numBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numBlock.Value = New Decimal(New Integer() {2, 0, 0, 0})
         'grpMemoryBlock1
         Me.grpMemoryBlock1.Controls.Add(Me.optWrite)

@@ -84,7 +84,7 @@ Partial Class demo15693ReadWriteTest
         Me.numBlockCount.Name = "numBlockCount"
         Me.numBlockCount.Size = New System.Drawing.Size(51, 19)
         Me.numBlockCount.TabIndex = 0
-        Me.numBlockCount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numBlockCount.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numBlockCount.Value = New Decimal(New Integer() {64, 0, 0, 0})
         '
         'lbl15693CycleLimit
@@ -167,7 +167,7 @@ Partial Class demo15693ReadWriteTest
         Me.numBlocks.Name = "numBlocks"
         Me.numBlocks.Size = New System.Drawing.Size(51, 19)
         Me.numBlocks.TabIndex = 0
-        Me.numBlocks.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numBlocks.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numBlocks.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Panel1

@@ -230,6 +230,8 @@ Partial Public Class demoAntiCollision
 
             '画面更新の再開
             .ResumeLayout()
+            ' Mono's DataGridView does not repaint a cell when only its colour changes
+            .Invalidate()
         End With
 
         'Update Status

@@ -836,7 +836,7 @@ Partial Class demoAntiCollision
         Me.numReadCapa.Name = "numReadCapa"
         Me.numReadCapa.Size = New System.Drawing.Size(40, 19)
         Me.numReadCapa.TabIndex = 118
-        Me.numReadCapa.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numReadCapa.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numReadCapa.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'chkLinit
@@ -1201,7 +1201,7 @@ Partial Class demoAntiCollision
         Me.numRpt.Name = "numRpt"
         Me.numRpt.Size = New System.Drawing.Size(64, 19)
         Me.numRpt.TabIndex = 115
-        Me.numRpt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numRpt.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numRpt.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'lblCNT16

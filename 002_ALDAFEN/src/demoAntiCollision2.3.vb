@@ -592,6 +592,8 @@ Partial Public Class demoAntiCollision2
                 CheckErrUids(False)
             End If
             .ResumeLayout()
+            ' Mono's DataGridView does not repaint a cell when only its colour changes
+            .Invalidate()
         End With
         If m_bInventory2WG = False Then
             SetTotalCount(Stat.HoldUidCount)

@@ -592,7 +592,7 @@ Partial Class demoAntiCollision2
         Me.numWait3.Name = "numWait3"
         Me.numWait3.Size = New System.Drawing.Size(60, 19)
         Me.numWait3.TabIndex = 113
-        Me.numWait3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait3.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numWait3.Visible = False
         '
         'chkInventory
@@ -678,7 +678,7 @@ Partial Class demoAntiCollision2
         Me.numWait2.Name = "numWait2"
         Me.numWait2.Size = New System.Drawing.Size(60, 19)
         Me.numWait2.TabIndex = 105
-        Me.numWait2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait2.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numWait2.Visible = False
         '
         'Label11
@@ -699,7 +699,7 @@ Partial Class demoAntiCollision2
         Me.numWait.Name = "numWait"
         Me.numWait.Size = New System.Drawing.Size(60, 19)
         Me.numWait.TabIndex = 103
-        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numWait.Visible = False
         '
         'Label10
@@ -911,7 +911,7 @@ Partial Class demoAntiCollision2
         Me.numRpt.Name = "numRpt"
         Me.numRpt.Size = New System.Drawing.Size(64, 19)
         Me.numRpt.TabIndex = 115
-        Me.numRpt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numRpt.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numRpt.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'lblCNT16
@@ -1932,7 +1932,7 @@ Partial Class demoAntiCollision2
         Me.gridUID.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.Color.Black
         Me.gridUID.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.Gray
         Me.gridUID.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
-        Me.gridUID.RowTemplate.Height = 14
+        Me.gridUID.RowTemplate.Height = 16
         Me.gridUID.RowTemplate.ReadOnly = True
         Me.gridUID.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.gridUID.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect

@@ -136,7 +136,7 @@ Partial Class demoInventoryRead
         Me.numCmdSDMCmd_BlockCount.Name = "numCmdSDMCmd_BlockCount"
         Me.numCmdSDMCmd_BlockCount.Size = New System.Drawing.Size(40, 19)
         Me.numCmdSDMCmd_BlockCount.TabIndex = 3
-        Me.numCmdSDMCmd_BlockCount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numCmdSDMCmd_BlockCount.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numCmdSDMCmd_BlockCount.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'numCmdSDMCmd_StartBlock
@@ -146,7 +146,7 @@ Partial Class demoInventoryRead
         Me.numCmdSDMCmd_StartBlock.Name = "numCmdSDMCmd_StartBlock"
         Me.numCmdSDMCmd_StartBlock.Size = New System.Drawing.Size(40, 19)
         Me.numCmdSDMCmd_StartBlock.TabIndex = 2
-        Me.numCmdSDMCmd_StartBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numCmdSDMCmd_StartBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label94
         '
@@ -234,7 +234,7 @@ Partial Class demoInventoryRead
         Me.numMaxDetectedCounter.Name = "numMaxDetectedCounter"
         Me.numMaxDetectedCounter.Size = New System.Drawing.Size(63, 19)
         Me.numMaxDetectedCounter.TabIndex = 16
-        Me.numMaxDetectedCounter.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numMaxDetectedCounter.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numMaxDetectedCounter.Value = New Decimal(New Integer() {9999, 0, 0, 0})
         '
         'Label1

@@ -160,7 +160,7 @@ Partial Class demoKeyIF
         Me.numWait.Name = "numWait"
         Me.numWait.Size = New System.Drawing.Size(59, 19)
         Me.numWait.TabIndex = 4
-        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numWait.Value = New Decimal(New Integer() {1000, 0, 0, 0})
         '
         'grpMode

@@ -232,7 +232,7 @@ Partial Class demoMPX
         Me.numBlock.Name = "numBlock"
         Me.numBlock.Size = New System.Drawing.Size(44, 19)
         Me.numBlock.TabIndex = 120
-        Me.numBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numBlock.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numBlock.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label7
@@ -339,7 +339,7 @@ Partial Class demoMPX
         Me.numWait.Name = "numWait"
         Me.numWait.Size = New System.Drawing.Size(96, 19)
         Me.numWait.TabIndex = 114
-        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label10
         '

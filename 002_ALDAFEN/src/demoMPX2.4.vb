@@ -240,6 +240,8 @@ Partial Public Class demoMPX2
                 EditAntChart(m_SelectCH - 1, False, UpdateCount, UpdateCount, 0)
             End If
             .ResumeLayout()
+            ' Mono's DataGridView does not repaint a cell when only its colour changes
+            .Invalidate()
 
         End With
         lblTotalCount.Text = Stat.HoldUidCount.ToString("#,##0")

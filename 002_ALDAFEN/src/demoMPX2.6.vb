@@ -583,7 +583,7 @@ Partial Public Class demoMPX2
             m_gridCH(i).Rows.Clear()
             m_gridCH(i).ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
             m_gridCH(i).ColumnHeadersHeight = 20
-            m_gridCH(i).RowTemplate.Height = 14
+            m_gridCH(i).RowTemplate.Height = 18
 
             'キーを非表示
             m_gridCH(i).Columns(0).Visible = False

@@ -855,7 +855,7 @@ Partial Class demoMPX2
         Me.numWait3.Name = "numWait3"
         Me.numWait3.Size = New System.Drawing.Size(60, 19)
         Me.numWait3.TabIndex = 113
-        Me.numWait3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait3.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'chkInventory
         '
@@ -938,7 +938,7 @@ Partial Class demoMPX2
         Me.numWait2.Name = "numWait2"
         Me.numWait2.Size = New System.Drawing.Size(60, 19)
         Me.numWait2.TabIndex = 105
-        Me.numWait2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait2.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label11
         '
@@ -957,7 +957,7 @@ Partial Class demoMPX2
         Me.numWait.Name = "numWait"
         Me.numWait.Size = New System.Drawing.Size(60, 19)
         Me.numWait.TabIndex = 103
-        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numWait.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         '
         'Label10
         '
@@ -1208,7 +1208,7 @@ Partial Class demoMPX2
         Me.numRpt.Name = "numRpt"
         Me.numRpt.Size = New System.Drawing.Size(64, 19)
         Me.numRpt.TabIndex = 115
-        Me.numRpt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.numRpt.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.numRpt.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'lblCNT16
