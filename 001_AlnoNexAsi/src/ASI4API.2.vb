@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.IO.Ports
+Imports System.Globalization
 
 
 Partial Public Class ASI4API
@@ -60,11 +61,11 @@ Partial Public Class ASI4API
 
             If recvLen > 0 Then
                 ' ASYNC callers get their own copy, so a later receive into m_RecvBuff cannot
-                ' change it. ReDim with upper bound recvLen makes the copy one byte longer than
+                ' change it. ReDim with upper bound recvLen - 1 makes the copy exactly as long as
                 ' the data. SYNC callers get m_RecvBuff itself, which the next receive overwrites.
                 If syncType = SyncType.ASYNC Then
                     '------- Create result data -------
-                    ReDim readBuffer(recvLen)
+                    ReDim readBuffer(recvLen - 1)
                     System.Buffer.BlockCopy(m_RecvBuff, 0, readBuffer, 0, recvLen)
                 Else
                     readBuffer = m_RecvBuff
@@ -300,7 +301,8 @@ Partial Public Class ASI4API
                                     ' modeVersionString comes from GetVersion in the form "3.01".
                                     ' A major version below 3 means ASI4000; for example "2.10"
                                     ' gives 2.1.
-                                    If CDbl(modeVersionString) < 3 Then
+                                    Dim versionValue As Double
+                                    If Double.TryParse(modeVersionString, NumberStyles.Float, CultureInfo.InvariantCulture, versionValue) AndAlso versionValue < 3 Then
                                         g_Model = AsiModel.ASI4000
                                     Else
                                         g_Model = AsiModel.ASI4000R2
@@ -506,8 +508,8 @@ Partial Public Class ASI4API
 
             If responsePacket(3) <> 0 Then
                 result = -4
+            Else
                 Call Me.SetFunctionMode(ASI4API.RWFunctionMode.INVENTORY)
-
             End If
 
         End If
