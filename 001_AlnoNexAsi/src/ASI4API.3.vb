@@ -202,22 +202,26 @@ Partial Public Class ASI4API
 
             systemInfo.Flag = result(0)
             systemInfo.Uid = GetUid(result, 1)
+            Dim pos As Integer = 9
             ' Each optional field is read only when its flag bit is set. Otherwise the existing
             ' value in systemInfo is kept.
             If systemInfo.Flag And &H1 Then
-                systemInfo.Dsfid = result(9)
+                systemInfo.Dsfid = result(pos)
+                pos = pos + 1
             End If
             If systemInfo.Flag And &H2 Then
-                systemInfo.Afi = result(10)
+                systemInfo.Afi = result(pos)
+                pos = pos + 1
             End If
             If systemInfo.Flag And &H4 Then
                 ' Block count and block size arrive as value minus one, and only the low 5 bits of
                 ' the size byte count. For example, &H3F and &H03 give 64 blocks of 4 bytes.
-                systemInfo.BlockCount = result(11) + 1
-                systemInfo.BlockSize = (result(12) And &H1F) + 1
+                systemInfo.BlockCount = result(pos) + 1
+                systemInfo.BlockSize = (result(pos + 1) And &H1F) + 1
+                pos = pos + 2
             End If
             If systemInfo.Flag And &H8 Then
-                systemInfo.ICInfo = result(13)
+                systemInfo.ICInfo = result(pos)
             End If
         End If
         Return ret
