@@ -787,6 +787,10 @@ Partial Public Class ASI4API
             Return nRet
         End If
 
+        If bytResp Is Nothing OrElse bytResp.Length < 9 Then
+            Return -4
+        End If
+
         RfStopTime = bytResp(5)
         Preampule = bytResp(6)
         PollingSofTimeout = CUShort((CUShort(bytResp(7)) << 8) + bytResp(8))
@@ -1079,6 +1083,9 @@ Partial Public Class ASI4API
 
         Try
 
+            If m_TCP IsNot Nothing Then
+                m_TCP.Close()
+            End If
             m_TCP = New System.Net.Sockets.TcpClient
             m_TCP.Connect(a_strAddr, a_nPort)                  'サーバーへ接続
             m_TCP.ReceiveTimeout = DEFAULT_TIMEOUT             'デフォルト1000ms,nRetCode = 10060,Timeout
@@ -1103,9 +1110,13 @@ Partial Public Class ASI4API
         Catch ex As Net.Sockets.SocketException            ' Ex.ErrorCode = 10061
             ret = -11
         Catch ex As Exception
+            ret = -1
         Finally
             ' On failure the client reference is dropped, so a later Disconnect returns 7.
             If ret < 0 Then
+                If m_TCP IsNot Nothing Then
+                    m_TCP.Close()
+                End If
                 m_TCP = Nothing
             End If
 
@@ -1343,6 +1354,7 @@ Partial Public Class ASI4API
                 m_AsyncEnabled = True
                 m_AsyncAlive = True
                 m_ThreadRW.Start()
+                StartAsyncRecieve = True
 
             End If
             Exit Try
