@@ -100,10 +100,10 @@ Partial Public Class ASI4API
 
                 ' GetBuffer returns the stream's whole backing array, which can be longer than
                 ' the packet, so stream.Position gives the length actually written. The host
-                ' waits the larger of nTimeout and RESPONSE_TIMEOUT_TYPEA. Unlike the other
-                ' tag commands, no 100 is added: with nTimeout 500 and a floor of 300,
-                ' Activate waits 500 where Read waits 600.
-                res = WriteCommand(MainCmd.ISO180003M3, stream.GetBuffer, stream.Position, ResBuff, SyncType.SYNC, Math.Max(nTimeout, Me.RESPONSE_TIMEOUT_TYPEA), unitAddress, True, 0)
+                ' waits the larger of nTimeout + 100 and RESPONSE_TIMEOUT_TYPEA, as the other
+                ' tag commands do: with nTimeout 500 and a floor of 300, Activate waits 600
+                ' like Read.
+                res = WriteCommand(MainCmd.ISO180003M3, stream.GetBuffer, stream.Position, ResBuff, SyncType.SYNC, Math.Max(nTimeout + 100, Me.RESPONSE_TIMEOUT_TYPEA), unitAddress, True, 0)
             End Using
         End Using
 
