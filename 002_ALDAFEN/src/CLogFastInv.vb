@@ -83,6 +83,7 @@ Public Class CLogFastInv
             m_swFile.WriteLine(t_sbBuff.ToString())
 
             m_Prev = t_Elapsed
+            Return True
         Catch ex As Exception
 
         End Try
