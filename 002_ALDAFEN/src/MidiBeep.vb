@@ -5,7 +5,7 @@ Imports System.Diagnostics
 Public Class MidiBeep
 
 	Private Declare Auto Function midiOutOpen Lib "winmm.dll" (ByRef hMidiOut As IntPtr, uDeviceID As Integer, dwCallback As Integer, dwInstance As Integer, dwFlags As Integer) As Integer
-	Private Declare Auto Function midiOutClose Lib "winmm.dll" (ByRef hMidiOut As IntPtr) As Boolean
+	Private Declare Auto Function midiOutClose Lib "winmm.dll" (ByVal hMidiOut As IntPtr) As Boolean
 	Private Declare Auto Function midiOutShortMsg Lib "winmm.dll" (hMidiOut As IntPtr, dwMsg As UInt32) As Integer
 
 	Private m_hMidiDevice As IntPtr
@@ -127,11 +127,13 @@ Public Class MidiBeep
 		Try
 			' start thread
 			m_Thread = New Threading.Thread(Sub() MidiPlay())
+			IsRunning = True
 			m_Thread.Start()
 
 			Return True
 		Catch ex As Exception
 			Console.WriteLine(DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss.fff") & vbTab & ex.ToString)
+			IsRunning = False
 			' False here means only that the thread could not start. Errors during playback are
 			' logged by MidiPlay and never reach the caller.
 			Return False
@@ -166,8 +168,8 @@ Public Class MidiBeep
 		m_ThreadStop = True
 
 		' wait for Thread stop
-		Do While IsRunning = True
-			' 何もしない
+		Do While Volatile.Read(m_IsRunning) = True
+			Thread.Sleep(1)
 		Loop
 	End Sub
 
