@@ -47,7 +47,10 @@ Module ModuleXport
         For Each adapter As Management.ManagementObject In adaptercol  'obtain a list of adapter names/indexes
             adapterIndexes.Add(adapter.Item("Index"))
             adapterNames.Add(adapter.Item("Name"))
+            adapter.Dispose()
         Next
+        adaptercol.Dispose()
+        networkAdapterClass.Dispose()
 
         Dim networkConfigClass As New Management.ManagementClass("Win32_NetworkAdapterConfiguration")
         adaptercol = networkConfigClass.GetInstances
@@ -70,7 +73,10 @@ Module ModuleXport
                 validadapters.Add(info)
 
             End If
+            adapter.Dispose()
         Next
+        adaptercol.Dispose()
+        networkConfigClass.Dispose()
 
         If validadapters.Count = 0 Then
             ' Returns Nothing rather than an empty array when no adapter qualifies, so callers
