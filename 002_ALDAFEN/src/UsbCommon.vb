@@ -111,7 +111,7 @@ Module UsbCommon
 
     'Used to retrieve a handle to a device
 
-    <DllImport("kernel32.dll", CharSet:=CharSet.Auto, SetLastError:=True)> Friend Function CreateFile(ByVal lpFileName As String, ByVal dwDesiredAccess As UInt32, ByVal dwShareMode As UInt32, ByRef lpSecurityAttributes As IntPtr, ByVal dwCreationDisposition As UInt32, ByVal dwFlagsAndAttributes As UInt32, ByVal hTemplateFile As Integer) As SafeFileHandle
+    <DllImport("kernel32.dll", CharSet:=CharSet.Auto, SetLastError:=True)> Friend Function CreateFile(ByVal lpFileName As String, ByVal dwDesiredAccess As UInt32, ByVal dwShareMode As UInt32, ByVal lpSecurityAttributes As IntPtr, ByVal dwCreationDisposition As UInt32, ByVal dwFlagsAndAttributes As UInt32, ByVal hTemplateFile As Integer) As SafeFileHandle
     End Function
 
     'Used if a call to CreateFile fails
@@ -133,7 +133,8 @@ Module UsbCommon
 
     'Retrieves the error code returned by the most recent call to GetLastError
 
-    <DllImport("kernel32.dll")> Friend Function GetLastError() As UInt32
+    Friend Function GetLastError() As UInt32
+        Return CUInt(Marshal.GetLastWin32Error() And &HFFFFFFFFL)
     End Function
 
     'Formats and displays the error code returned by the most recent call GetLastError
@@ -180,7 +181,7 @@ Module UsbCommon
 
     'Retrieves a pointer to a routine that frees all resource allocated for HID_DATA structures. 
 
-    <DllImport("hid.dll", SetLastError:=True)> Friend Function HidD_FreePreparsedData(ByRef PreparsedData As IntPtr) As Boolean
+    <DllImport("hid.dll", SetLastError:=True)> Friend Function HidD_FreePreparsedData(ByVal PreparsedData As IntPtr) As Boolean
     End Function
 
     'Retrieves a pointer to a pre-parsed data block from the preparsed data buffer.
