@@ -118,9 +118,10 @@ Public Class clsDevCP2110
     'open/close
     Public Function Open() As Boolean
         Dim blnRet As Boolean = False
+        Dim objSafeFileHandleForWrite As SafeFileHandle = Nothing
+        Dim objSafeFileHandleForRead As SafeFileHandle = Nothing
 
         Try
-            Dim objSafeFileHandleForWrite, objSafeFileHandleForRead As SafeFileHandle
 
             'Open a handle to the device.
             'Write access is required to cancel I/O while a second thread is receiving data
@@ -132,6 +133,8 @@ Public Class clsDevCP2110
 
             ' On an invalid handle this returns False, and no stream, queue or thread is created.
             If objSafeFileHandleForWrite.IsInvalid OrElse objSafeFileHandleForRead.IsInvalid Then
+                objSafeFileHandleForWrite.Close()
+                objSafeFileHandleForRead.Close()
                 Exit Function
             End If
 
@@ -154,6 +157,8 @@ Public Class clsDevCP2110
 
             blnRet = True
         Catch ex As Exception
+            If objSafeFileHandleForWrite IsNot Nothing Then objSafeFileHandleForWrite.Close()
+            If objSafeFileHandleForRead IsNot Nothing Then objSafeFileHandleForRead.Close()
             m_objWriteStream = Nothing
             m_objReadStream = Nothing
             m_typHidCaps = Nothing
@@ -375,7 +380,9 @@ Public Class clsDevCP2110
             End If
 
             ' This returns False when the device is not open.
-            m_objQueue.Clear()
+            SyncLock (m_objQueue)
+                m_objQueue.Clear()
+            End SyncLock
 
             blnRet = True
         Catch ex As Exception
@@ -494,6 +501,7 @@ Public Class clsDevCP2110
             End If
         Catch ex As IOException
             'Reception suspending is disturbed with I/O cancel
+            Thread.Sleep(1)
         Catch ex As Exception
             Throw
         End Try
