@@ -25,6 +25,7 @@ Public Class demoAntTuner
             AsyncRunCommand()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -50,11 +51,22 @@ Public Class demoAntTuner
                 m_SigVal = lngValue
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
     Public Delegate Sub SimpleDelegate()
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If Me.IsDisposed OrElse Me.Disposing OrElse Not Me.IsHandleCreated Then
+            Return
+        End If
+        If e.Error IsNot Nothing Then
+            m_ProcEnabled = False
+            btnStopAntiCollision.Enabled = False
+            btnStartAntiCollision.Enabled = True
+            MsgBox(e.Error.Message)
+            Return
+        End If
         ' Invoke runs the update on the UI thread that owns txtSig.
         Me.Invoke(New SimpleDelegate(AddressOf UpdateOnCompleted))
     End Sub
