@@ -238,8 +238,8 @@ Partial Public Class demoAntiCollision
     End Sub
     '-----
     Private Function TimeSpanFormat(tmspan As TimeSpan) As String
-        ' Days are dropped. 25 hours shows as 01:00:00.
-        Return tmspan.Hours.ToString("00") & ":" & tmspan.Minutes.ToString("00") & ":" & tmspan.Seconds.ToString("00")
+        ' Days are folded into the hours. 25 hours shows as 25:00:00.
+        Return (tmspan.Days * 24 + tmspan.Hours).ToString("00") & ":" & tmspan.Minutes.ToString("00") & ":" & tmspan.Seconds.ToString("00")
     End Function
     '-----
     Private Sub StatisticsUpdate(Incliments As Integer)
