@@ -446,7 +446,8 @@ Partial Public Class demoAntiCollision
                     writer.Write(ch.Text & vbTab)
                 Next
                 writer.WriteLine("")
-                For Each lvi As ListViewItem In lvTagList.Items
+                For i As Integer = 0 To lvTagList.Items.Count - 1
+                    Dim lvi As ListViewItem = lvTagList.Items(i)
                     For Each lvsi As ListViewItem.ListViewSubItem In lvi.SubItems
                         writer.Write(lvsi.Text & vbTab)
                     Next
@@ -525,6 +526,7 @@ Partial Public Class demoAntiCollision
 
         'ホールドエリアのUIDをファイルに保存
         Dim strSAVEFILE As String = ""
+        Dim FileNo As Integer = 0
         Try
             SaveFileDialog2.FileName = ""
             SaveFileDialog2.Title = "保存するファイルのファイル名を入力して下さい"
@@ -547,7 +549,7 @@ Partial Public Class demoAntiCollision
             End If
 
             ' 新しいファイルを開く
-            Dim FileNo As Integer = FreeFile()
+            FileNo = FreeFile()
             ' The file is locked against other readers and writers until FileClose.
             FileOpen(FileNo, strSAVEFILE, OpenMode.Output, OpenAccess.Write, OpenShare.LockReadWrite, -1)
             'データを書き込む
@@ -600,7 +602,10 @@ Partial Public Class demoAntiCollision
             'ファイルを閉じる
             FileClose(FileNo)
         Catch ex As Exception
-
+            If FileNo <> 0 Then
+                FileClose(FileNo)
+            End If
+            MsgBox("ファイルの保存に失敗しました。" + vbCr + ex.Message, vbExclamation)
         End Try
     End Sub
 
