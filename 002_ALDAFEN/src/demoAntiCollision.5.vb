@@ -132,6 +132,7 @@ Partial Public Class demoAntiCollision
             txtCaption = LineInput(FN).Split(Chr(&H9))
             'フォーマットチェック
             If txtCaption.Length < 2 OrElse txtCaption(0) <> "MPX" OrElse (txtCaption(1) <> "0" And txtCaption(1) <> "4" And txtCaption(1) <> "16") Then
+                bFileErr = True
             Else
                 If txtCaption(1) = "0" Then
                     chkMUX_Enable.Checked = False
@@ -231,6 +232,8 @@ Partial Public Class demoAntiCollision
             End With
             FileClose(FN)
         Catch ex As Exception
+            gridUID.ResumeLayout()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             If FN <> -1 Then
                 FileClose(FN)
             End If
@@ -286,9 +289,9 @@ Partial Public Class demoAntiCollision
     Private Sub ClearErrUids(ByVal bCtlSuspend As Boolean)
         Dim Col As Integer
         Dim Row As Integer
-        ' Marks are only handled in keep mode with unknown detection on and a column selected.
-        ' CheckErrUids uses the same guard.
-        If gridUID.SelectedColumns.Count < 1 OrElse chkUnknown.Checked = False OrElse optKeepUID.Checked = False Then
+        ' Marks are only handled in keep mode with unknown detection on, and with a column
+        ' selected or just deselected (m_SelectedColumn still set), so deselection clears them.
+        If (gridUID.SelectedColumns.Count < 1 And m_SelectedColumn = -1) OrElse chkUnknown.Checked = False OrElse optKeepUID.Checked = False Then
             Exit Sub
         End If
 
@@ -486,7 +489,9 @@ Partial Public Class demoAntiCollision
                 ' One miss gives 144, five give 80, and nine or more give 16. The colour itself
                 ' stays pure blue.
                 Dim colorval As Byte = CByte(Math.Max(16, 160 - 16 * icount))
-                g.FillPath(New System.Drawing.SolidBrush(Color.FromArgb(colorval, 0, 0, 255)), path)
+                Using brushFill As New System.Drawing.SolidBrush(Color.FromArgb(colorval, 0, 0, 255))
+                    g.FillPath(brushFill, path)
+                End Using
             End If
 
             If e.Item.Selected Then
@@ -496,7 +501,8 @@ Partial Public Class demoAntiCollision
             End If
 
             ' Make sure the text isn't larger than the space we've been given
-            g.Clip = New Region(itemBounds)
+            Dim clipRegion As New Region(itemBounds)
+            g.Clip = clipRegion
 
             ' Draw the label text
             Dim textRect As RectangleF = itemBounds
@@ -513,12 +519,19 @@ Partial Public Class demoAntiCollision
             ' ＣＨテキスト長さを調整
             Dim textSize As SizeF = g.MeasureString(strText, TileFont, CInt(textRect.Width), fmt)
             ' 文字列描画
-            g.DrawString(strText, TileFont, New SolidBrush(FontColor), textRect, fmt)
+            Using brushText As New SolidBrush(FontColor)
+                g.DrawString(strText, TileFont, brushText, textRect, fmt)
+            End Using
             textRect.Y += textSize.Height + 1.0F
             ' 描画
             bg.Render()
             ' 解放
             bg.Dispose()
+            clipRegion.Dispose()
+            fmt.Dispose()
+            path.Dispose()
+            brushBack.Dispose()
+            p.Dispose()
             Return True
         End Function
 
