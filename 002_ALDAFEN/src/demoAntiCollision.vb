@@ -150,9 +150,9 @@ Partial Public Class demoAntiCollision
     Me.tsmUIDListStyle_Details.Tag = View.Details
     Me.tsmUIDListStyle_Tile.Tag = View.Tile
 
-    ' The text form of the version is compared with "3.17"; newer readers get the taller upper
+    ' The numeric value of the version is compared with 3.17; newer readers get the taller upper
     ' pane of scSub.
-    If CStr(Val(MainForm.RwVersion)) > "3.17" Then
+    If Val(MainForm.RwVersion) > 3.17 Then
       Me.scSub.SplitterDistance = 210
     Else
       Me.scSub.SplitterDistance = 168
