@@ -481,6 +481,7 @@ Partial Public Class demoAntiCollision2
             End With
             FileClose(fno)
         Catch ex As Exception
+            MsgBox("ファイルの保存に失敗しました" & vbCr & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -493,6 +494,7 @@ Partial Public Class demoAntiCollision2
         Dim condSqz As Boolean = False
         Dim iRowCnt As Integer = -1
         Dim iColCnt As Integer = -1
+        Dim layoutSuspended As Boolean = False
         Try
             OpenFileDialog2.FileName = ""
             OpenFileDialog2.Title = "UID保存ファイルを選択して下さい"
@@ -511,8 +513,8 @@ Partial Public Class demoAntiCollision2
             If tabs.Length < 2 OrElse tabs(0) <> "MPX" OrElse tabs(1) <> "0" And tabs(1) <> "4" And tabs(1) <> "16" Then
                 condSqz = True
             Else
-                ' Setting Checked in code raises CheckedChanged but not Click, so optMUX_T4_Click
-                ' and ctrlMUX do not run from here.
+                ' Setting Checked in code raises CheckedChanged but not Click, so ctrlMUX is
+                ' called directly here.
                 If tabs(1) = "0" Then
                     chkMUX_Enable.Checked = False
                 Else
@@ -522,6 +524,7 @@ Partial Public Class demoAntiCollision2
                     Else
                         optMUX_T16.Checked = True
                     End If
+                    ctrlMUX()
                 End If
                 tabs = LineInput(fno).Split(vbTab)
                 If tabs.Length < 2 OrElse tabs(0) <> "ROW" OrElse Not IsNumeric(tabs(1)) Then
@@ -548,6 +551,7 @@ Partial Public Class demoAntiCollision2
 
             With gridUID
                 .SuspendLayout()
+                layoutSuspended = True
                 While EOF(fno) = False And condSqz = False
                     tabs = LineInput(fno).Split(vbTab)
                     If tabs.Length >= 2 AndAlso IsNumeric(tabs(0)) Then
@@ -600,13 +604,16 @@ Partial Public Class demoAntiCollision2
                     End If
                 End While
                 .ResumeLayout()
+                layoutSuspended = False
                 ' The loaded list is held. This also enables chkUnknown through its handler.
                 optKeepUID.Checked = True
             End With
             FileClose(fno)
         Catch ex As Exception
+            If layoutSuspended Then gridUID.ResumeLayout()
             ' fno stays -1 until FreeFile is called, which marks that no file number was taken.
             If fno <> -1 Then FileClose(fno)
+            MsgBox("ファイルの読み込みに失敗しました" & vbCr & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
