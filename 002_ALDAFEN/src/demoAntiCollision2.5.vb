@@ -102,6 +102,7 @@ Partial Public Class demoAntiCollision2
                 ' 16, down to a floor of 16. For example, 3 gives 112, and 9 or more gives 16.
                 nv = 160 - (16 * nLostCount)
                 nv = Math.Max(16, nv)
+                fillBrush.Dispose()
                 fillBrush = New SolidBrush(Color.FromArgb(nv, 0, 0, 255))
                 g.FillPath(fillBrush, path)
             End If
@@ -113,7 +114,8 @@ Partial Public Class demoAntiCollision2
             End If
 
             ' All of our owner drawing done, so now draw the text over the top of the buffered graphics
-            g.Clip = New System.Drawing.Region(itemBounds)
+            Dim clipRegion As New System.Drawing.Region(itemBounds)
+            g.Clip = clipRegion
             Dim textBounds As RectangleF = itemBounds
             textBounds.Inflate(-1, -1)
             textBounds.X += 1
@@ -124,13 +126,20 @@ Partial Public Class demoAntiCollision2
             format.LineAlignment = StringAlignment.Near
             Dim nameText As String = e.Item.Text
             Dim nameSize As SizeF = g.MeasureString(nameText, TagTileRenderer.TileFont, CInt(textBounds.Width), format)
-            g.DrawString(nameText, TagTileRenderer.TileFont, New SolidBrush(TagTileRenderer.FontColor), _
+            Dim textBrush As New SolidBrush(TagTileRenderer.FontColor)
+            g.DrawString(nameText, TagTileRenderer.TileFont, textBrush, _
                 textBounds, format)
             textBounds.Y += nameSize.Height + 1
 
             ' Finally render the buffered graphics
             buffered.Render()
             buffered.Dispose()
+            textBrush.Dispose()
+            format.Dispose()
+            clipRegion.Dispose()
+            path.Dispose()
+            fillBrush.Dispose()
+            pen.Dispose()
 
             Return True
         End Function
@@ -234,15 +243,26 @@ Partial Public Class demoAntiCollision2
         grdUidList.CurrentCell = grdUidList.Item(0, newadded)
     End Sub
 
+    Private m_TotalCountFont As Font
+
     Private Sub SetTotalCount(ByVal a_Count As Integer)
         ' The font shrinks as digits are added so the number still fits: 120 pt below 1000, 90 pt
         ' below 10000, otherwise 64 pt. With this format, 12345 shows as "12,345".
+        Dim fontSize As Single
         If a_Count < 1000 Then
-            lblTotalCount.Font = New Font("MS UI Gothic", 120)
+            fontSize = 120
         ElseIf a_Count < 10000 Then
-            lblTotalCount.Font = New Font("MS UI Gothic", 90)
+            fontSize = 90
         Else
-            lblTotalCount.Font = New Font("MS UI Gothic", 64)
+            fontSize = 64
+        End If
+        If m_TotalCountFont Is Nothing OrElse m_TotalCountFont.Size <> fontSize Then
+            Dim oldFont As Font = m_TotalCountFont
+            m_TotalCountFont = New Font("MS UI Gothic", fontSize)
+            lblTotalCount.Font = m_TotalCountFont
+            If oldFont IsNot Nothing Then
+                oldFont.Dispose()
+            End If
         End If
         lblTotalCount.Text = a_Count.ToString("###,##0")
     End Sub
