@@ -36,7 +36,7 @@ Partial Public Class demoFeliCaSAM
         ' order. j counts every byte added and is passed as the block-list length. For example,
         ' "8000" adds 0x80, 0x00 and raises j by 2. An odd last character is dropped because the
         ' inner loop stops at Length - 2.
-        For i As Integer = 0 To Convert.ToInt32(num5000SDesAreaNum.Value) - 1
+        For i As Integer = 0 To Convert.ToInt32(num5000SRwWithEncBlockElemCnt.Value) - 1
             'サービスリストを取得
             For istrIndex As Integer = 0 To lst5000SRwWithEncBlockList.Items(i).ToString.Length - 2 Step 2
                 svcCodeList.Add(Convert.ToByte(lst5000SRwWithEncBlockList.Items(i).ToString.Substring(istrIndex, 2), 16))
@@ -58,7 +58,7 @@ Partial Public Class demoFeliCaSAM
             ' keeps the previous rows.
             Dim dataStr As String = Nothing
             lst5000SReadWithEncBlockData.Items.Clear()
-            For i As Integer = 0 To sf
+            For i As Integer = 0 To sf - 1
                 ' Row i shows the 16 bytes starting at offset i * 16 of data.
                 Call MainForm.Byte2HexStr(dataStr, data, 16, i * 16)
                 lst5000SReadWithEncBlockData.Items.Add(dataStr)
@@ -209,7 +209,10 @@ Partial Public Class demoFeliCaSAM
             reqData.Add(Convert.ToByte(num5000SDesAreaKeyNum.Value))
             'エリア鍵
             For i As Integer = 0 To Convert.ToInt32(num5000SDesAreaKeyNum.Value) - 1
-                AddHexStrToByteList(lst5000SDesAreaKey.Items(i).ToString, 8, reqData, 0, "エリア鍵")
+                If Not AddHexStrToByteList(lst5000SDesAreaKey.Items(i).ToString, 8, reqData, 0, "エリア鍵") Then
+                    FeliCaAuthenticationDES = 68
+                    Exit Function
+                End If
             Next
 
             '(3) サービス数L
@@ -238,7 +241,10 @@ Partial Public Class demoFeliCaSAM
             reqData.Add(Convert.ToByte(num5000SDesServiceKeyNum.Value))
             'サービス鍵	
             For i As Integer = 0 To Convert.ToInt32(num5000SDesServiceKeyNum.Value) - 1
-                AddHexStrToByteList(lst5000SDesServiceKey.Items(i).ToString, 8, reqData, 0, "サービス鍵")
+                If Not AddHexStrToByteList(lst5000SDesServiceKey.Items(i).ToString, 8, reqData, 0, "サービス鍵") Then
+                    FeliCaAuthenticationDES = 68
+                    Exit Function
+                End If
             Next
         ElseIf rad5000SDesGskUsk.Checked Then
             ' kt 2 uses the same area and service code lists as the node-key mode, but sends no
@@ -365,7 +371,9 @@ Partial Public Class demoFeliCaSAM
             reqData.Add(Convert.ToByte(num5000SAesServiceKeyNum.Value))
             'サービス鍵	
             For i As Integer = 0 To Convert.ToInt32(num5000SAesServiceKeyNum.Value) - 1
-                AddHexStrToByteList(lst5000SAesServiceKey.Items(i).ToString, 16, reqData, 0, "サービス鍵")
+                If Not AddHexStrToByteList(lst5000SAesServiceKey.Items(i).ToString, 16, reqData, 0, "サービス鍵") Then
+                    Return 68
+                End If
             Next
         ElseIf rad5000SAesGk.Checked Then
             kt = 2
@@ -455,7 +463,9 @@ Partial Public Class demoFeliCaSAM
                 End If
                 reqData.Add(Convert.ToByte(num5000SDesAreaKeyNum.Value))
                 For i As Integer = 0 To Convert.ToInt32(num5000SDesAreaKeyNum.Value) - 1
-                    AddHexStrToByteList(lst5000SDesAreaKey.Items(i).ToString, 8, reqData, 0, "エリア鍵")
+                    If Not AddHexStrToByteList(lst5000SDesAreaKey.Items(i).ToString, 8, reqData, 0, "エリア鍵") Then
+                        Exit Sub
+                    End If
                 Next
 
                 If lst5000SDesServiceKey.Items.Count < num5000SDesServiceKeyNum.Value Then
@@ -464,7 +474,9 @@ Partial Public Class demoFeliCaSAM
                 End If
                 reqData.Add(Convert.ToByte(num5000SDesServiceKeyNum.Value))
                 For i As Integer = 0 To Convert.ToInt32(num5000SDesServiceKeyNum.Value) - 1
-                    AddHexStrToByteList(lst5000SDesServiceKey.Items(i).ToString, 8, reqData, 0, "サービス鍵")
+                    If Not AddHexStrToByteList(lst5000SDesServiceKey.Items(i).ToString, 8, reqData, 0, "サービス鍵") Then
+                        Exit Sub
+                    End If
                 Next
 
                 'RW-SAMコマンド発行
