@@ -235,9 +235,9 @@ Partial Public Class demoFeliCaSAM
             ' 鍵種別=129の場合(個別化コード)
 
             ' 個別化コード指定元データID下位・上位バイトを追加
-            If Not CheckHexStrInputs(txt5000SAuthRwsamAesDivSourceId.Text, 4, "個別化コード元データID") Then Return 68
-            keyList.Add(Convert.ToByte(txt5000SAuthRwsamAesDivSourceId.Text.Substring(2, 2), 16))                       ' 下位バイト
-            keyList.Add(Convert.ToByte(txt5000SAuthRwsamAesDivSourceId.Text.Substring(0, 2), 16))                       ' 上位バイト
+            If Not CheckHexStrInputs(txt5000SAuthRwsamAesDivCodeId.Text, 4, "個別化コード元データID") Then Return 68
+            keyList.Add(Convert.ToByte(txt5000SAuthRwsamAesDivCodeId.Text.Substring(2, 2), 16))                       ' 下位バイト
+            keyList.Add(Convert.ToByte(txt5000SAuthRwsamAesDivCodeId.Text.Substring(0, 2), 16))                       ' 上位バイト
 
             ' サービスコード,鍵バージョンの個数,リストを追加
             If listv5000SAuthRwsamAesNodeService.Items.Count < num5000SAuthRwsamAesNodeServiceCnt.Value Then
@@ -586,6 +586,10 @@ Partial Public Class demoFeliCaSAM
 
         ' Write data is taken from the first N entries of the data list, in the same order as the
         ' block list. Entry i is written to block i, so both lists must stay aligned by index.
+        If lst5000SWriteWithEncBlockData.Items.Count < num5000SRwWithEncBlockElemCnt.Value Then
+            MsgBox("書き込みブロックデータのアイテム数がブロック数未満です")
+            Exit Sub
+        End If
         For i As Integer = 0 To Convert.ToInt32(num5000SRwWithEncBlockElemCnt.Value) - 1
             ' Displayed write data may contain spaces between bytes. They are stripped before hex
             ' parsing. If any entry is rejected, the method exits before the write call.
