@@ -64,9 +64,9 @@ Partial Public Class demoFeliCaSAM
 
 	Private Sub btn5000SReadWithEncBlockDataCopyToWrite_Click(sender As Object, e As EventArgs) _
 			Handles btn5000SReadWithEncBlockDataCopyToWrite.Click
-		' The whole selection is refused if the result would reach 13 items, so nothing is ever
+		' The whole selection is refused if the result would exceed 13 items, so nothing is ever
 		' copied partially.
-		If ((lst5000SWriteWithEncBlockData.Items.Count + lst5000SReadWithEncBlockData.SelectedItems.Count) >= 13) Then
+		If ((lst5000SWriteWithEncBlockData.Items.Count + lst5000SReadWithEncBlockData.SelectedItems.Count) > 13) Then
 			MsgBox("Writeブロックデータリストの空きが足りません")
 			Exit Sub
 		End If
@@ -536,13 +536,13 @@ Partial Public Class demoFeliCaSAM
 					keyType = CByte(.SelectedIndex + 1)		'Index->KeyType変換(Index:4→KeyType:5)
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeSysCode.Text, 4,
 							sysCodeVal, "システムコード") = False) Then
-						txt5000SKeyRegDegenerateKeySysCode.Select()
+						txt5000SKeyRegDivCodeSysCode.Select()
 						Exit Sub
 					End If
 					sysCode = sysCodeVal
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeCodeId.Text, 4,
 							cdIdVal, "コードID") = False) Then
-						txt5000SKeyRegDegenerateKeyKeyCode.Select()
+						txt5000SKeyRegDivCodeCodeId.Select()
 						Exit Sub
 					End If
 					cdId = cdIdVal
@@ -599,13 +599,13 @@ Partial Public Class demoFeliCaSAM
 					keyType = CByte(133)			'Index->KeyType変換(Index:7→KeyType:133)
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeSysCode.Text, 4,
 							sysCodeVal, "システムコード") = False) Then
-						txt5000SKeyRegDegenerateKeySysCode.Select()
+						txt5000SKeyRegDivCodeSysCode.Select()
 						Exit Sub
 					End If
 					sysCode = sysCodeVal
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeCodeId.Text, 4,
 							cdIdVal, "コードID") = False) Then
-						txt5000SKeyRegDegenerateKeyKeyCode.Select()
+						txt5000SKeyRegDivCodeCodeId.Select()
 						Exit Sub
 					End If
 					cdId = cdIdVal
@@ -711,12 +711,12 @@ Partial Public Class demoFeliCaSAM
 
 					keyType = CByte(.SelectedIndex + 1)		'Index->KeyType変換(Index:4→KeyType:5)
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeSysCode.Text, 4, sysCodeVal, "システムコード") = False) Then
-						txt5000SKeyRegDegenerateKeySysCode.Select()
+						txt5000SKeyRegDivCodeSysCode.Select()
 						Exit Sub
 					End If
 					sysCode = sysCodeVal
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeCodeId.Text, 4, cdIdVal, "コードID") = False) Then
-						txt5000SKeyRegDegenerateKeyKeyCode.Select()
+						txt5000SKeyRegDivCodeCodeId.Select()
 						Exit Sub
 					End If
 					cdId = cdIdVal
@@ -752,12 +752,12 @@ Partial Public Class demoFeliCaSAM
 
 					keyType = CByte(133)			'Index->KeyType変換(Index:7→KeyType:133)
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeSysCode.Text, 4, sysCodeVal, "システムコード") = False) Then
-						txt5000SKeyRegDegenerateKeySysCode.Select()
+						txt5000SKeyRegDivCodeSysCode.Select()
 						Exit Sub
 					End If
 					sysCode = sysCodeVal
 					If (ConvertHexStr2Uint16(txt5000SKeyRegDivCodeCodeId.Text, 4, cdIdVal, "コードID") = False) Then
-						txt5000SKeyRegDegenerateKeyKeyCode.Select()
+						txt5000SKeyRegDivCodeCodeId.Select()
 						Exit Sub
 					End If
 					cdId = cdIdVal
