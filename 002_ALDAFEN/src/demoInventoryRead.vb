@@ -137,10 +137,6 @@ Public Class demoInventoryRead
     'パラメータ       : N/A
     ' ******************************************************************************/
     Private Sub StartInventoryRead()
-    ' The shared reader's packet callback is switched to this form here, and StopInventoryRead
-    ' hands it back to MainForm.PacketHandler, so every path that ends the reading must go through
-    ' StopInventoryRead.
-    m_Asi.OnIOPacket = New AlnoNex.Asi.ASI4API.IOPacketHandler(AddressOf PacketHandler)
     Dim byFlags As AlnoNex.Asi.ASI4API.ModeFlag = 0
         If cbCmdSDMCmd_NO_UID.Checked = True Then byFlags = byFlags Or ASI4API.ModeFlag.NO_RETURN_UID  '初期データ取得時はUIDなしを設定
         ' UIDあり(MODE_FLAG_NO_UID の ビット OFF)
@@ -164,6 +160,10 @@ Public Class demoInventoryRead
     m_Asi.StopAsyncRecieve()
     m_Asi.SetInventoryInterval(1, 0)                                            '15693ポーリング間隔を設定する
     m_Asi.SetMode_InventoryRead(byFlags, byAFI, byStartBlock, byBlockCount, 0)  'インベントリーリードを実行する
+    ' The shared reader's packet callback is switched to this form here, and StopInventoryRead
+    ' hands it back to MainForm.PacketHandler, so every path that ends the reading must go through
+    ' StopInventoryRead.
+    m_Asi.OnIOPacket = New AlnoNex.Asi.ASI4API.IOPacketHandler(AddressOf PacketHandler)
     m_Asi.StartAsyncRecieve()
     SetFormControl(MODE_FORM_CONTROL.START)     '画面状態を開始状態に変更
     End Sub
