@@ -229,7 +229,7 @@ Partial Public Class demoMPX2
             Me.SelectBox = New ZedGraph.BoxObj(-0.5, 0, 1, 1, Color.Empty, Color.FromArgb(80, 255, 255, 0))
             With Me.SelectBox
                 With .Location '座標系、寄せ方向の指定
-                    .CoordinateFrame = ZedGraph.CoordType.XChartFractionY2Scale
+                    .CoordinateFrame = ZedGraph.CoordType.XScaleYChartFraction
                     .AlignH = ZedGraph.AlignH.Left
                     .AlignV = ZedGraph.AlignV.Top
                 End With
