@@ -322,7 +322,7 @@ Partial Public Class demoMPX2
                 nRowCount = .RowCount
                 For nRow = 0 To nRowCount - 1
                     With .Rows(nRow)
-                        For nCh = 0 To nColCount - 1
+                        For nCh = 0 To Math.Min(nColCount, gridUID.ColumnCount) - 1
                             .Cells(nCh).Style.BackColor = Color.Gray
                             .Cells(nCh).Style.SelectionBackColor = Color.Gray
                         Next
@@ -339,7 +339,7 @@ Partial Public Class demoMPX2
                 If chkMUX_Enable.Checked = True Then
                     .Columns(nCh).HeaderText = "CH" + (nCh + 1).ToString
                 Else
-                    .Columns(nCh).HeaderText = (nCh * 25).ToString
+                    .Columns(nCh).HeaderText = (nCh * nRowCount).ToString
                 End If
             Next
 
@@ -661,11 +661,11 @@ Partial Public Class demoMPX2
             ' The selection mode changes before ClearHoldUids. That call keeps UIDs unless "keep
             ' none" is chosen.
             gridUID.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
-            tpAntChart.Show()
+            TabPageControl(tpAntChart, True)
         Else
             SplitContainer1.Panel1Collapsed = True
             gridUID.SelectionMode = DataGridViewSelectionMode.CellSelect
-            tpAntChart.Hide()
+            TabPageControl(tpAntChart, False)
         End If
         tcMain.Update()
         ClearHoldUids(False)
