@@ -590,6 +590,9 @@ Partial Public Class demoMPX2
             End With
             FileClose(FNum)
         Catch ex As Exception
+            If FNum <> 0 Then FileClose(FNum)
+            MsgBox("ファイルの保存に失敗しました。" & vbCr & ex.Message,
+                   MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
