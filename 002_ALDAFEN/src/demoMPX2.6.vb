@@ -105,65 +105,78 @@ Partial Public Class demoMPX2
 
             ' タイルの描画用にダブルバッファを用意する
             Dim buffered As BufferedGraphics = BufferedGraphicsManager.Current.Allocate(g, itemBounds)
-            g = buffered.Graphics
+            Try
+                g = buffered.Graphics
 
-            ' 背景色をリストの背景色で塗る
-            g.Clear(olv.BackColor)
-            ' スムーススケーリングモード : アンチエイリアシングにより高品質に描画する
-            g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+                ' 背景色をリストの背景色で塗る
+                g.Clear(olv.BackColor)
+                ' スムーススケーリングモード : アンチエイリアシングにより高品質に描画する
+                g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
-            ' タイルの枠のペンとブラシ
-            Dim p As Pen = New Pen(Color.FromArgb(51, 51, 51))
-            Dim b As New SolidBrush(Color.FromArgb(51, 51, 51))
+                ' タイルの枠のペンとブラシ
+                Dim p As Pen = New Pen(Color.FromArgb(51, 51, 51))
+                Dim b As New SolidBrush(Color.FromArgb(51, 51, 51))
 
-            ' Shrinking by one pixel keeps the outline inside the allocated buffer.
-            itemBounds.Inflate(-1, -1)
-            ' Using the full height as the corner diameter makes both ends of the tile
-            ' half-circles.
-            Dim cornerDiameter As Integer = itemBounds.Height
-            Dim path As Drawing2D.GraphicsPath = GetRoundedRect(itemBounds, cornerDiameter)
+                ' Shrinking by one pixel keeps the outline inside the allocated buffer.
+                itemBounds.Inflate(-1, -1)
+                ' Using the full height as the corner diameter makes both ends of the tile
+                ' half-circles.
+                Dim cornerDiameter As Integer = itemBounds.Height
+                Dim path As Drawing2D.GraphicsPath = GetRoundedRect(itemBounds, cornerDiameter)
 
-            ' タグの未検出数が 0 でなければ背景を青に (未検出数に応じて薄く)
-            Dim cc As Integer = CType(rowObject, TagItem).LostCount
-            If (cc = 0) Then
-                g.FillPath(Brushes.LimeGreen, path)
-            Else
-                ' Tile opacity falls by 16 per miss and stops at 16, so a frequently missed tag
-                ' stays faintly visible. For example, cc=1 gives 144, cc=5 gives 80, and cc of 9
-                ' or more gives 16.
-                Dim bb As Byte = CByte(Math.Max(16, 160 - (16 * cc)))
-                g.FillPath(New SolidBrush(Color.FromArgb(bb, 0, 0, 255)), path)
-            End If
+                ' タグの未検出数が 0 でなければ背景を青に (未検出数に応じて薄く)
+                Dim cc As Integer = CType(rowObject, TagItem).LostCount
+                If (cc = 0) Then
+                    g.FillPath(Brushes.LimeGreen, path)
+                Else
+                    ' Tile opacity falls by 16 per miss and stops at 16, so a frequently missed tag
+                    ' stays faintly visible. For example, cc=1 gives 144, cc=5 gives 80, and cc of 9
+                    ' or more gives 16.
+                    Dim bb As Byte = CByte(Math.Max(16, 160 - (16 * cc)))
+                    Using fillBrush As New SolidBrush(Color.FromArgb(bb, 0, 0, 255))
+                        g.FillPath(fillBrush, path)
+                    End Using
+                End If
 
-            ' 選択されているならフォーカスを表す枠を描画、そうでないなら普通の枠を描画
-            If e.Item.Selected Then
-                g.DrawPath(Pens.Blue, path)
-            Else
-                g.DrawPath(p, path)
-            End If
+                ' 選択されているならフォーカスを表す枠を描画、そうでないなら普通の枠を描画
+                If e.Item.Selected Then
+                    g.DrawPath(Pens.Blue, path)
+                Else
+                    g.DrawPath(p, path)
+                End If
 
-            ' タイルの描画領域
-            g.Clip = New Region(itemBounds)
-            Dim r As RectangleF
-            r = itemBounds
-            r.Inflate(-1, -1)
-            r.X += 1
-            r.Width = itemBounds.Right - r.X - 1
+                ' タイルの描画領域
+                Using clipRegion As New Region(itemBounds)
+                    g.Clip = clipRegion
+                End Using
+                Dim r As RectangleF
+                r = itemBounds
+                r.Inflate(-1, -1)
+                r.X += 1
+                r.Width = itemBounds.Right - r.X - 1
 
-            ' タグIDを描画 (中央寄せで)
-            Dim fmt As StringFormat = New StringFormat(StringFormatFlags.NoWrap)
-            fmt.Trimming = StringTrimming.EllipsisCharacter
-            fmt.Alignment = StringAlignment.Center
-            fmt.LineAlignment = StringAlignment.Near
-            Dim txt As String = e.Item.Text
-            Dim sz As SizeF = g.MeasureString(txt, TileFont, CInt(r.Width), fmt)
-            g.DrawString(txt, TileFont, New SolidBrush(FontColor), r, fmt)
+                ' タグIDを描画 (中央寄せで)
+                Dim fmt As StringFormat = New StringFormat(StringFormatFlags.NoWrap)
+                fmt.Trimming = StringTrimming.EllipsisCharacter
+                fmt.Alignment = StringAlignment.Center
+                fmt.LineAlignment = StringAlignment.Near
+                Dim txt As String = e.Item.Text
+                Dim sz As SizeF = g.MeasureString(txt, TileFont, CInt(r.Width), fmt)
+                Using textBrush As New SolidBrush(FontColor)
+                    g.DrawString(txt, TileFont, textBrush, r, fmt)
+                End Using
 
-            ' 最後にダブルバッファの内容を描画して完了
-            r.Y += (sz.Height + 1)
-            buffered.Render()
-            buffered.Dispose()
-            Return True
+                ' 最後にダブルバッファの内容を描画して完了
+                r.Y += (sz.Height + 1)
+                buffered.Render()
+                fmt.Dispose()
+                path.Dispose()
+                b.Dispose()
+                p.Dispose()
+                Return True
+            Finally
+                buffered.Dispose()
+            End Try
         End Function
 
         ''' <summary>
@@ -231,9 +244,11 @@ Partial Public Class demoMPX2
 
             ' ファイルフォーマットチェック
             args = LineInput(fno).Split(vbTab)
+            err = True
             If args.Length >= 2 Then
                 If args(0) = "MPX" Then
                     If Not (args(1) <> "0" And args(1) <> "4" And args(1) <> "16") Then
+                        err = False
 
                         If args(1) = "0" Then
                             chkMUX_Enable.Checked = False
@@ -363,6 +378,7 @@ Partial Public Class demoMPX2
             If fno <> -1 Then
                 FileClose(fno)
             End If
+            MsgBox("UID保存ファイルの読み込みに失敗しました" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
 
@@ -424,7 +440,7 @@ Partial Public Class demoMPX2
 
         ' Highlighting applies only with a column selected and both keep mode and chkUnknown
         ' checked.
-        If gridUID.SelectedColumns.Count < 1 Then Exit Sub
+        If gridUID.SelectedColumns.Count < 1 And m_SelectedColumn = -1 Then Exit Sub
         If chkUnknown.Checked = False Or optKeepUID.Checked = False Then Exit Sub
 
         Dim col As Integer
