@@ -128,6 +128,9 @@ Public Class demoScanWay
             Next
             m_RapTime(ch) = -1
         Next
+        For buf = 0 To MAX_BUF
+            m_RapTime(buf) = -1
+        Next
 
         ' Start point for the first scan interval.
         m_LastTime = Now
