@@ -172,9 +172,9 @@ Partial Public Class demoAntiCollision2
     End Sub
 
     Private Function TimeSpanFormat(tmspan As TimeSpan) As String
-        ' Days are dropped because Hours only covers 0 to 23. For example, 1 day, 2 hours, 3
-        ' minutes and 4 seconds shows as "02:03:04".
-        TimeSpanFormat = tmspan.Hours.ToString("00") & ":" & tmspan.Minutes.ToString("00") & ":" & tmspan.Seconds.ToString("00")
+        ' Days are folded into the hours. For example, 1 day, 2 hours, 3 minutes and 4 seconds
+        ' shows as "26:03:04".
+        TimeSpanFormat = (tmspan.Days * 24 + tmspan.Hours).ToString("00") & ":" & tmspan.Minutes.ToString("00") & ":" & tmspan.Seconds.ToString("00")
     End Function
 
 End Class

@@ -256,8 +256,8 @@ Partial Public Class demoMPX2
     End Sub
 
     Private Function TimeSpanFormat(tmspan As TimeSpan) As String
-        ' Days are dropped: 1 day 2 h 3 min 4 s shows as "02:03:04".
-        Return tmspan.Hours.ToString("00") & ":" & tmspan.Minutes.ToString("00") & ":" & tmspan.Seconds.ToString("00")
+        ' Days are folded into the hours: 1 day 2 h 3 min 4 s shows as "26:03:04".
+        Return (tmspan.Days * 24 + tmspan.Hours).ToString("00") & ":" & tmspan.Minutes.ToString("00") & ":" & tmspan.Seconds.ToString("00")
     End Function
 
     ''' <summary>
