@@ -665,9 +665,9 @@ Partial Public Class demoAntiCollision2
     End Sub
 
     Private Sub ClearErrUids(bCtlSuspend As Boolean)
-        ' This returns unless a column is selected, chkUnknown is checked and the list is being
-        ' held.
-        If gridUID.SelectedColumns.Count < 1 OrElse Not chkUnknown.Checked Or Not optKeepUID.Checked Then Return
+        ' This returns unless a column is selected or was just deselected, chkUnknown is checked
+        ' and the list is being held.
+        If (gridUID.SelectedColumns.Count < 1 And m_SelectedColumn = -1) OrElse Not chkUnknown.Checked Or Not optKeepUID.Checked Then Return
         Dim i As Integer, j As Integer
         With gridUID
             If bCtlSuspend Then .SuspendLayout()
