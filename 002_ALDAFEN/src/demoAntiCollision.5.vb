@@ -143,6 +143,7 @@ Partial Public Class demoAntiCollision
                     Else
                         optMUX_T16.Checked = True
                     End If
+                    ctrlMUX()
                 End If
 
                 txtCaption = LineInput(FN).Split(Chr(&H9))

@@ -261,6 +261,7 @@ Partial Public Class demoMPX2
                             Else
                                 optMUX_AMI2010_T4.Checked = True
                             End If
+                            ctrlMUX()
 
                         End If
 
