@@ -657,11 +657,11 @@ Partial Public Class demoAntiCollision
         If chkMUX_Enable.Checked Then
             SplitContainer1.Panel1Collapsed = False
             Me.gridUID.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
-            Me.tpAntChart.Show()
+            TabPageControl(Me.tpAntChart, True)
         Else
             SplitContainer1.Panel1Collapsed = True
             Me.gridUID.SelectionMode = DataGridViewSelectionMode.CellSelect
-            Me.tpAntChart.Hide()
+            TabPageControl(Me.tpAntChart, False)
         End If
         Me.tcMain.Update()
 
