@@ -324,7 +324,7 @@ Partial Public Class demoMPX2
                                     Else
                                         ' マルチプレクサなし時はアンテナ数を最大値とする
                                         .Columns.Add("Column" + (rt + 1).ToString, "")
-                                        .Columns(rt).HeaderText = (rt * 25).ToString
+                                        .Columns(rt).HeaderText = (rt * .RowCount).ToString
                                     End If
 
                                 End If
@@ -334,7 +334,7 @@ Partial Public Class demoMPX2
                                     .Columns(rt).HeaderText = "CH" + (rt + 1).ToString
                                 Else
                                     ' アンテナ数をセット
-                                    .Columns(rt).HeaderText = (rt * 25).ToString
+                                    .Columns(rt).HeaderText = (rt * .RowCount).ToString
                                 End If
                             End If
 
