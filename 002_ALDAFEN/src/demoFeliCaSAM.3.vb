@@ -562,7 +562,9 @@ Partial Public Class demoFeliCaSAM
             End If
             reqData.Add(Convert.ToByte(num5000SAesServiceKeyNum.Value))
             For i As Integer = 0 To Convert.ToInt32(num5000SAesServiceKeyNum.Value) - 1
-                AddHexStrToByteList(lst5000SAesServiceKey.Items(i).ToString, 16, reqData, 0, "サービス鍵")
+                If Not AddHexStrToByteList(lst5000SAesServiceKey.Items(i).ToString, 16, reqData, 0, "サービス鍵") Then
+                    Exit Sub
+                End If
             Next
 
             'RW-SAMコマンド発行
