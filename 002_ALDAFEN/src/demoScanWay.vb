@@ -229,6 +229,9 @@ Public Class demoScanWay
     End Function
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If Me.IsDisposed OrElse Me.Disposing OrElse Not Me.IsHandleCreated Then
+            Return
+        End If
         ' The UI update and the next scan are run through Invoke on the form's thread.
         Me.Invoke(New SimpleDelegate(AddressOf UpdateOnCompleted))
     End Sub
