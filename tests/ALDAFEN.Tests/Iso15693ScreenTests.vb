@@ -49,6 +49,17 @@ Public Class Iso15693ScreenTests
         P.Connect()
         ALDAFEN.MainForm.AsiRw.SelectAntenna(ASI4API.AntennaCh.Ch3)
         Dim demo = P.OpenDemo(Of ALDAFEN.demoInventoryRead)("mnuDemoInventoryRead")
+        ' a start refused for its AFI leaves the reader's frames to MainForm's log
+        P.UI(Sub()
+                 demo.txtCmdSDMCmd_AFI.Text = ""
+                 P.Form.lstLog.Items.Clear()
+             End Sub)
+        P.ClickLater(Sub() demo.btnStart.PerformClick())
+        Assert.Equal("ISO15693 AFIに16進数値文字列を入力してください", P.TakeMessage())
+        Dim version As String = "", versionDate As String = ""
+        Assert.Equal(0, ALDAFEN.MainForm.AsiRw.GetVersion(version, versionDate))
+        Assert.True(P.WaitFor(Function() P.Form.lstLog.Items.Count > 0))
+        P.UI(Sub() demo.txtCmdSDMCmd_AFI.Text = "00")
         P.UI(Sub() demo.btnStart.PerformClick())
         Assert.True(P.WaitFor(Function() Val(demo.lblCounter.Text) >= 3))
         P.UI(Sub() demo.btnStop.PerformClick())

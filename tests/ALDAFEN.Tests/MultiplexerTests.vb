@@ -56,6 +56,18 @@ Public Class MultiplexerTests
         Assert.Equal({"E004010000000022"}, HeldUids(demo, 1))
         Assert.Equal({"E004010000000033"}, HeldUids(demo, 2))
         IO.File.Delete(file)
+
+        ' the antenna chart tab goes with the multiplexer and comes back with it; turned on with 16
+        ' channels, the grid keeps the held UIDs
+        P.UI(Sub() demo.chkMUX_Enable.Checked = False)
+        Assert.False(P.UI(Function() demo.tcMain.TabPages.Contains(demo.tpAntChart)))
+        P.UI(Sub()
+                 demo.optMUX_T16.Checked = True
+                 demo.chkMUX_Enable.Checked = True
+             End Sub)
+        Assert.True(P.UI(Function() demo.tcMain.TabPages.Contains(demo.tpAntChart)))
+        Assert.Equal(16, P.UI(Function() demo.gridUID.ColumnCount))
+        Assert.Equal({"E004010000000033"}, HeldUids(demo, 2))
         P.CloseDemo(demo)
         P.Disconnect()
     End Sub
