@@ -1,4 +1,0 @@
-Partial Class demoAntiCollision2
-    Inherits System.Windows.Forms.Form
-
-End Class
