@@ -1677,7 +1677,7 @@ Partial Class demoAntiCollision2
         Me.Label32.Location = New System.Drawing.Point(21, 55)
         Me.Label32.Name = "Label32"
         Me.Label32.Size = New System.Drawing.Size(124, 12)
-        Me.Label32.TabIndex = m_HoldUidRows
+        Me.Label32.TabIndex = 25
         Me.Label32.Text = "(Inventory2の検出件数)"
         '
         'lblCount8

@@ -778,7 +778,7 @@ Partial Class demoMPX2
         Me.scMain.Panel2.Controls.Add(Me.SplitContainer1)
         Me.scMain.Size = New System.Drawing.Size(1016, 590)
         Me.scMain.SplitterDistance = 160
-        Me.scMain.TabIndex = m_HoldUidRows
+        Me.scMain.TabIndex = 10
         '
         'scSub
         '
@@ -1897,7 +1897,7 @@ Partial Class demoMPX2
         Me.tcMain.Name = "tcMain"
         Me.tcMain.SelectedIndex = 0
         Me.tcMain.Size = New System.Drawing.Size(852, 423)
-        Me.tcMain.TabIndex = m_HoldUidRows
+        Me.tcMain.TabIndex = 10
         '
         'tpListingUIDs
         '

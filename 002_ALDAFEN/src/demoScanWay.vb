@@ -217,8 +217,8 @@ Public Class demoScanWay
         End If
 
         ' Shifts this side's history down one slot and drops the oldest, so index 0 is always the
-        ' latest pass. The literal 9 equals MAX_BUF - 1.
-        For i As Integer = 9 To 1 Step -1
+        ' latest pass.
+        For i As Integer = MAX_BUF - 1 To 1 Step -1
             m_Uids(m_SelectCH, i) = m_Uids(m_SelectCH, i - 1)
             m_Times(m_SelectCH, i) = m_Times(m_SelectCH, i - 1)
         Next
