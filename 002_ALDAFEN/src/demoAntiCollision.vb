@@ -137,7 +137,7 @@ Partial Public Class demoAntiCollision
 
 #Region "Initialization"
 
-  Private Sub demoAntiCllision_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub demoAntiCollision_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     ' Double buffering with all painting in WM_PAINT keeps the frequently refreshed lists and
     ' chart from flickering.
     Me.SetStyle(ControlStyles.DoubleBuffer, True)

@@ -57,7 +57,7 @@ Partial Public Class demoAntiCollision2
 
 #End Region
 
-    Private Sub demoAntiCollision_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub demoAntiCollision2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Completion events of a BackgroundWorker are raised on the UI thread, so DoEvents must
         ' pump messages here or IsBusy would never turn False and closing would hang.
         Do While BackgroundWorker1.IsBusy

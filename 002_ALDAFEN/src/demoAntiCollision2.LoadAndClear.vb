@@ -1,7 +1,7 @@
 Partial Public Class demoAntiCollision2
     Inherits System.Windows.Forms.Form
 
-    Private Sub demoAntiCllision_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub demoAntiCollision2_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         '画面リサイズ時のチラツキをなくす
         Me.SetStyle(ControlStyles.DoubleBuffer, True)
         ' OptimizedDoubleBuffer only takes effect when UserPaint and AllPaintingInWmPaint are also
@@ -80,7 +80,7 @@ Partial Public Class demoAntiCollision2
         Call Countrol_lblCount()
     End Sub
 
-    Private Sub demoAntiCollision_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub demoAntiCollision2_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         ' This is set only once the form is first displayed, so Loaded stays False for the whole
         ' of Load.
         Loaded = True

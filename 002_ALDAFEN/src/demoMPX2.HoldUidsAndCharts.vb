@@ -639,7 +639,7 @@ Partial Public Class demoMPX2
         tcMain.SelectedTab = tpTimeChart
     End Sub
 
-    Private Sub demoAntiCollision_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub demoMPX2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Pumping messages lets the worker's completion run on the UI thread. ProcessEnabled is
         ' set each time in case the completion handler sets it again.
         While BackgroundWorker1.IsBusy

@@ -75,7 +75,7 @@ Public Class demoScanWay
     Delegate Sub SimpleDelegate()
 
 
-    Private Sub demoMPX_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub demoScanWay_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AsiRw = MainForm.AsiRw
 
         cmbLEFT.SelectedIndex = 0
