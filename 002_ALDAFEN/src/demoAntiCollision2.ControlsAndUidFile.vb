@@ -494,7 +494,6 @@ Partial Public Class demoAntiCollision2
         Dim condSqz As Boolean = False
         Dim iRowCnt As Integer = -1
         Dim iColCnt As Integer = -1
-        Dim layoutSuspended As Boolean = False
         Try
             OpenFileDialog2.FileName = ""
             OpenFileDialog2.Title = "UID保存ファイルを選択して下さい"
@@ -551,7 +550,6 @@ Partial Public Class demoAntiCollision2
 
             With gridUID
                 .SuspendLayout()
-                layoutSuspended = True
                 While EOF(fno) = False And condSqz = False
                     tabs = LineInput(fno).Split(vbTab)
                     If tabs.Length >= 2 AndAlso IsNumeric(tabs(0)) Then
@@ -604,13 +602,12 @@ Partial Public Class demoAntiCollision2
                     End If
                 End While
                 .ResumeLayout()
-                layoutSuspended = False
                 ' The loaded list is held. This also enables chkUnknown through its handler.
                 optKeepUID.Checked = True
             End With
             FileClose(fno)
         Catch ex As Exception
-            If layoutSuspended Then gridUID.ResumeLayout()
+            gridUID.ResumeLayout()
             ' fno stays -1 until FreeFile is called, which marks that no file number was taken.
             If fno <> -1 Then FileClose(fno)
             MsgBox("ファイルの読み込みに失敗しました" & vbCr & ex.Message, MsgBoxStyle.Exclamation)

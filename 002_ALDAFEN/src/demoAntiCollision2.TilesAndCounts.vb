@@ -243,8 +243,6 @@ Partial Public Class demoAntiCollision2
         grdUidList.CurrentCell = grdUidList.Item(0, newadded)
     End Sub
 
-    Private m_TotalCountFont As Font
-
     Private Sub SetTotalCount(ByVal a_Count As Integer)
         ' The font shrinks as digits are added so the number still fits: 120 pt below 1000, 90 pt
         ' below 10000, otherwise 64 pt. With this format, 12345 shows as "12,345".
@@ -256,13 +254,10 @@ Partial Public Class demoAntiCollision2
         Else
             fontSize = 64
         End If
-        If m_TotalCountFont Is Nothing OrElse m_TotalCountFont.Size <> fontSize Then
-            Dim oldFont As Font = m_TotalCountFont
-            m_TotalCountFont = New Font("MS UI Gothic", fontSize)
-            lblTotalCount.Font = m_TotalCountFont
-            If oldFont IsNot Nothing Then
-                oldFont.Dispose()
-            End If
+        If lblTotalCount.Font.Size <> fontSize Then
+            Dim oldFont As Font = lblTotalCount.Font
+            lblTotalCount.Font = New Font("MS UI Gothic", fontSize)
+            oldFont.Dispose()
         End If
         lblTotalCount.Text = a_Count.ToString("###,##0")
     End Sub
