@@ -45,14 +45,10 @@ Public Class demoAntTuner
     ''' Runs on the worker thread. A negative reading keeps the previous value on screen.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Try
-            Dim lngValue As Integer = m_Asirw.GetAntSig(0)
-            If lngValue >= 0 Then
-                m_SigVal = lngValue
-            End If
-        Catch ex As Exception
-            Throw
-        End Try
+        Dim lngValue As Integer = m_Asirw.GetAntSig(0)
+        If lngValue >= 0 Then
+            m_SigVal = lngValue
+        End If
     End Sub
 
     Public Delegate Sub SimpleDelegate()
