@@ -480,9 +480,8 @@ Public Class demoMPX
         MainForm.rbtnCmdSDMRFControlNormal.Checked = True
 
         ' RF出力を行うFlagをセット            
-        Flag = Flag And ASI4API.ModeFlag.RF_CONTINUE
-        ' The And above keeps only the CMD_RF bit of the current flags and clears every other
-        ' flag.
+        Flag = Flag Or ASI4API.ModeFlag.RF_CONTINUE
+        ' The Or above adds the RF_CONTINUE bit and keeps the other current flags.
         AsiRw.SetMode(Mode, Flag)
         AsiRw.SetRFPower(False)
 
@@ -609,10 +608,14 @@ Public Class demoMPX
                                 ' Each block is four bytes shown as two-digit hex. Block i uses
                                 ' m_Blocks(i*4) to m_Blocks(i*4+3), so Block2 is bytes 4 to 7,
                                 ' shown like "0A 00 FF 12".
-                                .Rows(index).Cells(4 + i).Value = Hex(m_Blocks(i * 4 + 0)).PadLeft(2, "0") & " " &
-                                Hex(m_Blocks(i * 4 + 1)).PadLeft(2, "0") & " " &
-                                Hex(m_Blocks(i * 4 + 2)).PadLeft(2, "0") & " " &
-                                Hex(m_Blocks(i * 4 + 3)).PadLeft(2, "0")
+                                If m_BlockStatus = 0 Then
+                                    .Rows(index).Cells(4 + i).Value = Hex(m_Blocks(i * 4 + 0)).PadLeft(2, "0") & " " &
+                                    Hex(m_Blocks(i * 4 + 1)).PadLeft(2, "0") & " " &
+                                    Hex(m_Blocks(i * 4 + 2)).PadLeft(2, "0") & " " &
+                                    Hex(m_Blocks(i * 4 + 3)).PadLeft(2, "0")
+                                Else
+                                    .Rows(index).Cells(4 + i).Value = "Error"
+                                End If
                             Next
                             m_BlockStatuses(m_SelectCH) = m_BlockStatus
                         End If
