@@ -678,6 +678,13 @@ Partial Public Class demoAntiCollision
 
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            ' A cycle that failed stops the run and its results are not shown.
+            btnStopAntiCollision_Click(sender, e)
+            AsyncRunCommand()
+            MsgBox(e.Error.Message)
+            Return
+        End If
         UpdateOnCompleted()
 
     End Sub

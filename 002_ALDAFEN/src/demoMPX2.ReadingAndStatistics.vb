@@ -662,6 +662,13 @@ Partial Public Class demoMPX2
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            ' A cycle that failed stops the run and its results are not shown.
+            btnStopAntiCollision_Click(sender, e)
+            AsyncRunCommand()
+            MsgBox(e.Error.Message)
+            Return
+        End If
         ' Invoke blocks until UpdateOnCompleted has run on the form's thread.
         Invoke(New SimpleDelegate(AddressOf UpdateOnCompleted))
     End Sub

@@ -108,6 +108,22 @@ Public Class AntiCollisionTests
     End Sub
 
     <Fact>
+    Public Sub WriteThatFailsInTheWorkerStopsTheRunAndSaysWhy()
+        Dim demo = Open()
+        P.UI(Sub()
+                 demo.optWrite.Checked = True
+                 demo.optWriteData.Checked = True
+                 demo.txtData01.Text = "100" ' more than a byte: the worker's conversion throws
+                 demo.btnStartAntiCollision.PerformClick()
+             End Sub)
+        Dim message As String = P.TakeMessage()
+        P.UI(Sub() demo.btnStopAntiCollision.PerformClick())
+        Assert.NotNull(message)
+        Assert.True(P.WaitFor(Function() demo.btnStartAntiCollision.Enabled AndAlso Not demo.btnStopAntiCollision.Enabled))
+        Close(demo)
+    End Sub
+
+    <Fact>
     Public Sub MultiplexerPassFindsATagOnlyOnItsAntenna()
         Dim demo = Open()
         P.UI(Sub()

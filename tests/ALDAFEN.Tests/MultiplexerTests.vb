@@ -73,16 +73,47 @@ Public Class MultiplexerTests
     End Sub
 
     <Fact>
+    Public Sub Mpx2WriteThatFailsInTheWorkerStopsTheRunAndSaysWhy()
+        P.Connect()
+        Dim demo = P.OpenDemo(Of ALDAFEN.demoMPX2)("mnuDemoMPX2")
+        P.UI(Sub()
+                 demo.chkMUX_Enable.Checked = True
+                 demo.optMUX_T4.Checked = True
+                 ProgramFixture.RaiseClick(demo.optMUX_T4)
+                 demo.optWrite.Checked = True
+                 demo.optWriteData.Checked = True
+                 demo.txtData01.Text = "100" ' more than a byte: the worker's conversion throws
+             End Sub)
+        TickChannels(demo, 2)
+        P.UI(Sub() demo.btnStartAntiCollision.PerformClick())
+        Dim message As String = P.TakeMessage()
+        P.UI(Sub() demo.btnStopAntiCollision.PerformClick())
+        Assert.NotNull(message)
+        Assert.True(P.WaitFor(Function() demo.btnStartAntiCollision.Enabled AndAlso Not demo.btnStopAntiCollision.Enabled))
+        P.CloseDemo(demo)
+        P.Disconnect()
+    End Sub
+
+    <Fact>
     Public Sub MpxRunListsTheTagPerAntenna()
         P.Connect()
         Dim demo = P.OpenDemo(Of ALDAFEN.demoMPX)("mnuDemoMPX")
         TickChannels(demo, 1, 2, 3)
+        P.UI(Sub() ALDAFEN.MainForm.AsiRw.SetMode(AlnoNex.Asi.ASI4API.ModeType.COMMAND, AlnoNex.Asi.ASI4API.ModeFlag.LOW_POWER))
         P.UI(Sub() demo.btnStart.PerformClick())
         Dim uids As Func(Of String()) = Function() demo.gridCH.Rows.Cast(Of DataGridViewRow)().Take(3).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
         Dim met As Boolean = P.WaitFor(Function() uids().SequenceEqual({"E0040100000000A1", "E004010000000022", "E004010000000033"}))
         P.UI(Sub() demo.btnStop.PerformClick())
         Assert.True(met, String.Join(",", P.UI(uids)))
         Assert.Equal("3", P.UI(Function() demo.txtUidNum.Text))
+        ' Start adds the RF output flag to the flags the reader had
+        Assert.True(P.WaitFor(Function() demo.btnStart.Enabled))
+        Assert.Equal(AlnoNex.Asi.ASI4API.ModeFlag.LOW_POWER Or AlnoNex.Asi.ASI4API.ModeFlag.RF_CONTINUE,
+                     P.UI(Function()
+                              Dim mode As AlnoNex.Asi.ASI4API.ModeType, flag As AlnoNex.Asi.ASI4API.ModeFlag
+                              ALDAFEN.MainForm.AsiRw.GetMode(mode, flag)
+                              Return flag
+                          End Function))
         P.CloseDemo(demo)
         P.Disconnect()
     End Sub
