@@ -101,7 +101,7 @@ Partial Public Class ASI4API
                 nSum += m_RecvBuff(i)
             Next i
             If m_RecvBuff(no) <> CType(nSum And &HFF, Byte) Then
-                Ans = 66
+                Ans = -104
                 GoTo TAG_EXIT
             End If
 
