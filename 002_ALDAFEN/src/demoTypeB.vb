@@ -415,7 +415,7 @@ Public Class demoTypeB
         SendBuff(cur) = 0 : cur = cur + 1
         SendBuff(cur) = 164 : cur = cur + 1
         SendBuff(cur) = 4 : cur = cur + 1
-        SendBuff(cur) = 14 : cur = cur + 1
+        SendBuff(cur) = 12 : cur = cur + 1
         SendBuff(cur) = 16 : cur = cur + 1
         For loopc = 0 To 15
             SendBuff(cur) = ProFileBuff(loopc) : cur = cur + 1
